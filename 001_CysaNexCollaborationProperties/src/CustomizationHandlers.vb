@@ -15,6 +15,24 @@ Private Const mdlOnCstmz_marker As String = "^*|mdlOnCstmz.bas," _
 
 Public IsFormLoading As Boolean
 
+''' <summary>
+''' Row numbers of frmCstmzCB's group grid, in the order InitializeGrid adds the rows. InbxHm and
+''' ClndrHm switch the two "Open" rows under them (EnableTabRows).
+''' </summary>
+Friend Enum Tab
+    EmlHm = 0
+    EmlCstm = 1
+    AptmntHm = 2
+    AptmntCstm = 3
+    InbxHm = 4
+    InbxOpnEml = 5
+    InbxOpnAptmnt = 6
+    ClndrHm = 7
+    ClndrOpnEml = 8
+    ClndrOpnAptmnt = 9
+    ExplCstm = 10
+End Enum
+
 
 ''' <summary>
 ''' Shared OK pattern: validate, copy the form's values, then save. Returns True only when the save
@@ -94,7 +112,7 @@ Dim strSW As String
 
     With ofrmCstmzCB
 
-        strSW = String.Empty
+        strSW = g_Parameters.CntrlBtn
 
         ' True while controls are filled from stored settings, so change handlers can tell loading
         ' apart from user edits. Reset only when the load reaches its end.

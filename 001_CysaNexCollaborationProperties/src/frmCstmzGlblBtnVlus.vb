@@ -13,7 +13,7 @@ Public Class frmCstmzGlblBtnVlus
         Me.Close()
     End Sub
 
-    Private Sub txtOptnLbl_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtOptnLbl_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtOptnLbl.Enter
         With txtOptnLbl
             .SelectionStart = 0
             .SelectionLength = Len(.Text)

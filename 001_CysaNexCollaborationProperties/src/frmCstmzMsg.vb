@@ -19,7 +19,7 @@ Friend Class frmCstmzMsg
 		onMsgForm_Load()
 	End Sub
 	
-	Private Sub txtMsgHprlnk_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub txtMsgHprlnk_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtMsgHprlnk.Enter
 		With txtMsgHprlnk
 			' Selecting the whole text on entry makes the first keystroke replace the old value.
 			.SelectionStart = 0
@@ -27,7 +27,7 @@ Friend Class frmCstmzMsg
 		End With
 	End Sub
 	
-	Private Sub txtMsgHprlnk_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+	Private Sub txtMsgHprlnk_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtMsgHprlnk.KeyPress
 		Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
 		' A rejected key is turned into code 0 and beeped, and is then marked handled so the
 		' TextBox drops it.
@@ -42,14 +42,14 @@ Friend Class frmCstmzMsg
 		End If
 	End Sub
 	
-	Private Sub txtMsgTxt_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub txtMsgTxt_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtMsgTxt.Enter
 		With txtMsgTxt
 			.SelectionStart = 0
 			.SelectionLength = Len(.Text)
 		End With
 	End Sub
 	
-	Private Sub txtMsgTxt_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+	Private Sub txtMsgTxt_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtMsgTxt.KeyPress
 		Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
 		If Not ValidChar(KeyAscii) Then
 			KeyAscii = 0
@@ -61,14 +61,14 @@ Friend Class frmCstmzMsg
 		End If
 	End Sub
 	
-	Private Sub txtMsgURL_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub txtMsgURL_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtMsgURL.Enter
 		With txtMsgURL
 			.SelectionStart = 0
 			.SelectionLength = Len(.Text)
 		End With
 	End Sub
 	
-	Private Sub txtMsgURL_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+	Private Sub txtMsgURL_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtMsgURL.KeyPress
 		Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
 		If Not ValidChar(KeyAscii) Then
 			KeyAscii = 0

@@ -57,6 +57,23 @@ Friend Module mdlCollabCustom
         Update
     End Enum
     ''' <summary>
+    ''' Bit of each ribbon group in a tab's stored value (EmailHome, InboxHome...). Each is a single
+    ''' bit, so GetGridValues can test a group by masking and dividing.
+    ''' </summary>
+    Friend Enum ProfileGroupValues
+        Group1 = 1
+        Group2 = 2
+        Group3 = 4
+    End Enum
+    ''' <summary>
+    ''' Indices of frmCstmzCB's optnBtns: 0 puts each button on the command bar itself (CntrlBtn
+    ''' "0"), 1 puts them in one drop-down with its own caption and tool tip (CntrlBtn "1").
+    ''' </summary>
+    Friend Enum CommandBarStyle As Short
+        UseAdminValue = 0
+        Collab = 1
+    End Enum
+    ''' <summary>
     '''  Does data validation on Collaboration Addin customization form
     ''' </summary>
     Public Function ValidateData(ByRef Frm As String) As Boolean
@@ -577,6 +594,24 @@ Friend Module mdlCollabCustom
         End If
 
     End Sub
+
+    ''' <summary>
+    ''' File version of strFlNm in the program's own folder, with its product version in
+    ''' strPrdctVrsn. Both are "" when the file is absent or holds no version.
+    ''' </summary>
+    Public Function GetFileVersion(ByVal strFlNm As String, ByRef strPrdctVrsn As String) As String
+        Dim objVrsn As FileVersionInfo
+
+        strPrdctVrsn = ""
+        Try
+            objVrsn = FileVersionInfo.GetVersionInfo(Path.Combine(My.Application.Info.DirectoryPath, strFlNm))
+            strPrdctVrsn = If(objVrsn.ProductVersion, "")
+            Return If(objVrsn.FileVersion, "")
+        Catch ex As Exception
+            Return ""
+        End Try
+
+    End Function
 
     '   *************************************************************
     '*    Procedure to write error messages to the error log       *

@@ -336,7 +336,7 @@ Public Function GetSettingStr(Section As String, _
        Loop
       
        ' The API null-terminates the text; everything from the first Chr(0) on is buffer padding.
-       GetSettingStr = Left$(FnsdStrng, InStr(FnsdStrng, Chr$(0)) - 1)
+       GetSettingStr = Left$(FnsdStrng, InStr(FnsdStrng, Chr(0)) - 1)
        
        Exit Try
        

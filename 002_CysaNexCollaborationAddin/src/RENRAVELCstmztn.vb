@@ -3,6 +3,12 @@ Imports Microsoft.Office.Interop
 Module RENRAVELCstmztn
     Const RENRAVELCstmztn_marker As String = "^*|RENRAVELCstmztn.bas,$Revision: 8 $,$Date: 11/11/15 10:47p $|"
     ' Constants required by code from UTIL035
+    ''' <summary>
+    ''' Name prefixes of the profile's custom parameters (CSPPRMTR0 to 9) and lists (CSPLST0 to 1),
+    ''' as bookmarks and hyperlink variables in the Word documents.
+    ''' </summary>
+    Friend Const PRMTR_VARIABLE As String = "CSPPRMTR"
+    Friend Const LIST_VARIABLE As String = "CSPLST"
     Friend Const CNST_PRTCPNT_CD As String = PRMTR_VARIABLE & "0"
     ''' <summary>
     ''' Same name as the literal profile key that GetInsrtDocNm reads and writes.

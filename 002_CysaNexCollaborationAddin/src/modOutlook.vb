@@ -852,6 +852,33 @@ Module modOutlook
     End Sub
 
     ''' <summary>
+    ''' The appointment twin of HndlMlSnd for the web-conference state. Indx is the appointment's
+    ''' slot, which DoWD keeps as BtnInstncId; the state of another item is left alone, and a
+    ''' cancelled send keeps it.
+    ''' </summary>
+    Public Sub HndlApntmntSnd(ByVal Indx As Integer, ByRef Cancel As Boolean)
+
+        If g_objWD IsNot Nothing Then
+            If g_objWD.BtnInstncId = Indx Then
+                ' Saving defaults stores the address and resets the email check to unchecked.
+                If g_objWD.SvDfltVlus = CheckState.Checked Then
+                    ParametersINI.g_Parameters.EmlChkVlu = CStr(CheckState.Unchecked)
+                    g_objWD.EmlChkVlu = CheckState.Unchecked
+                    ParametersINI.g_Parameters.EmlAdrs = g_objWD.EmlAdrs
+                    ParametersINI.g_Parameters.Write()
+                End If
+
+                If Not Cancel Then
+                    g_objWD = Nothing
+                End If
+            End If
+        End If
+
+        g_StaticBdy = ""
+
+    End Sub
+
+    ''' <summary>
     ''' This checks the fixed logo, then the CSP logo, then the display logo, each by CRC32 against
     ''' its stored value. The first mismatch shows a message and returns False. On success,
     ''' g_LogoImg, g_LogoLink and g_LogoTxt are set for HndlBtnClck.

@@ -355,14 +355,14 @@ Friend Module modStUp
                     ' renamed to PrflNm.
                     TmpPrflNm = g_objCurrentProfile.ProfilePrmtrName
                     g_objCurrentProfile.ProfilePrmtrName = PrflNm
-                    ' A new profile is added once. After that its Action becomes EvtChg, so later
+                    ' A new profile is added once. After that its Action becomes Update, so later
                     ' saves go through updateProfile. If the add fails, Rslt is False, so RanOnce
                     ' is not written and HideForm stays False.
-                    If g_objCurrentProfile.Action = ProfileActions.Create Then
+                    If g_objCurrentProfile.Action = ProfileAction.Add Then
                         If Not g_colProfiles.addProfile(g_objCurrentProfile, True) Then
                             Rslt = False
                         Else
-                            g_objCurrentProfile.Action = ProfileActions.EvtChg
+                            g_objCurrentProfile.Action = ProfileAction.Update
                         End If
                     Else
                         g_colProfiles.updateProfile(TmpPrflNm, g_objCurrentProfile)

@@ -55,6 +55,10 @@ Public Class RENRAVELRgstr
                 MsgBox("Protocol Exception on Activation: " + PrtclEx.ToString)
                 jcssqlhsvc.Close()
             End If
+        Catch WebEx As WebException When InStr(WebEx.Message, "407", CompareMethod.Text) <> 0
+            ' Mono's HTTP channel reports the 407 as a WebException, not as a ProtocolException.
+            jcssqlhsvc.Close()
+            RtrnMsg = AuthViaPrxy(RgstrMsg)
         Catch ex2 As Exception
             MsgBox("Exception on Activation: " + ex2.ToString)
             jcssqlhsvc.Close()

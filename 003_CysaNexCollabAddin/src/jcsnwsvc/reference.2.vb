@@ -28,6 +28,25 @@ Namespace jcsnwsvc
         End Sub
     End Class
     
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced),  _
+     System.Runtime.Serialization.DataContractAttribute([Namespace]:="http://addinsvc.example")>  _
+    Partial Public Class JCSOAddinRegResponseBody
+        
+        <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=false, Order:=0)>  _
+        Public JCSOAddinRegResult As String
+        
+        Public Sub New()
+            MyBase.New
+        End Sub
+        
+        Public Sub New(ByVal JCSOAddinRegResult As String)
+            MyBase.New
+            Me.JCSOAddinRegResult = JCSOAddinRegResult
+        End Sub
+    End Class
+    
     ''' <summary>
     ''' ConfigurationName must equal the contract attribute of the endpoint in the config file, or
     ''' no endpoint is found.
