@@ -631,8 +631,8 @@ Friend Sub ON_grdGroupLocations_CellContentClick( _
                 If .grdGroupLocations.Rows(RowIndex).Cells(ColumnIndex).Style.BackColor _
                         <> System.Drawing.Color.LightGray Then
                     .grdGroupLocations.Rows(RowIndex + 1).Cells(ColumnIndex).Value = _
-                    Not .grdGroupLocations.Rows(RowIndex). _
-                    Cells(ColumnIndex).EditedFormattedValue
+                    If(CBool(.grdGroupLocations.Rows(RowIndex). _
+                    Cells(ColumnIndex).EditedFormattedValue), "0", "1")
                 End If
             ' Mirror of the case above, writing to the row before, e.g. clicking row 9 updates row
             ' 8.
@@ -640,8 +640,8 @@ Friend Sub ON_grdGroupLocations_CellContentClick( _
                 If .grdGroupLocations.Rows(RowIndex).Cells(ColumnIndex).Style.BackColor _
                         <> System.Drawing.Color.LightGray Then
                     .grdGroupLocations.Rows(RowIndex - 1).Cells(ColumnIndex).Value = _
-                    Not .grdGroupLocations.Rows(RowIndex). _
-                    Cells(ColumnIndex).EditedFormattedValue
+                    If(CBool(.grdGroupLocations.Rows(RowIndex). _
+                    Cells(ColumnIndex).EditedFormattedValue), "0", "1")
                 End If
             ' Rows 4 and 7 are the switches for the two rows under them.
             Case 4, 7

@@ -82,7 +82,7 @@ DoNotIncldMsg:
             If (Trim(OldL2(BtnIndx)) <> "") And (InStr(HoldBdy, OldL2(BtnIndx), CompareMethod.Text) <> 0) Then
                 HoldBdy = Replace(HoldBdy, OldL2(BtnIndx), ThisL2)
             Else
-                If NumericOnly(CBButtonArray(17, BtnIndx)) = 0 Then
+                If NumericOnly(CBButtonArray(16, BtnIndx)) = 0 Then
                     CmpThsTxt = InStr(HoldBdy, AltLogoTxt, CompareMethod.Text) - 2
                     TxtBfrHTMLEnd = Mid(HoldBdy, CmpThsTxt)
                     HoldBdy = Left(HoldBdy, CmpThsTxt - 1) & ThisL2 & vbCrLf & TxtBfrHTMLEnd
@@ -155,7 +155,7 @@ DoNotIncldMsg:
             ThsButtonL1 = ParametersINI.CBButtonArray(2, BtnIndx)
         End If
         If ParametersINI.CBButtonArray(8, BtnIndx) = "1" Then
-            ThsButtonL2 = ParametersINI.CBButtonArray(7, BtnIndx) & " <A href='" & ParametersINI.CBButtonArray(4, BtnIndx) & "'>" &
+            ThsButtonL2 = ParametersINI.CBButtonArray(7, BtnIndx) & " <A href='" & ParametersINI.CBButtonArray(9, BtnIndx) & "'>" &
                 ParametersINI.CBButtonArray(10, BtnIndx) & "</A> " & ParametersINI.CBButtonArray(11, BtnIndx)
         Else
             ThsButtonL2 = ParametersINI.CBButtonArray(7, BtnIndx)

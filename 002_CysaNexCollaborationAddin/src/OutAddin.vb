@@ -192,10 +192,6 @@ L1:
 
         Try
 
-            If g_Parameters.UseCookies = "1" Then  ' set up cookies 
-                ReadCstmData()
-            End If
-
             'Read the profile file and maintain pointers to active profile
             g_colProfiles = New clsProfileCollection
             ' With no stored profile, one is made from the template under the Outlook user name,
@@ -209,6 +205,9 @@ L1:
             Else
                 g_objCurrentProfile = g_colProfiles.getProfileByIndex(0)
                 g_objCurrentProfile.Action = 2  'to make sure it gets written
+            End If
+            If g_Parameters.UseCookies = "1" Then  ' set up cookies 
+                ReadCstmData()
             End If
 
             Dim fvi As FileVersionInfo = FileVersionInfo.GetVersionInfo(System.Reflection.Assembly.GetExecutingAssembly().Location)
@@ -277,6 +276,7 @@ L1:
             Else
                 g_CntrlBtn = True
             End If
+            AddCmdBrExpl(m_olExplorer.CommandBars, g_OECmdBrNm)
 
             ' This is cleared before OutlookStart so code it reaches sees initialization as
             ' finished.
@@ -464,8 +464,13 @@ Class SystemIONamedPipeClient
             namedPipe.Connect(20000) ' wait 20 seconds
 
             ' Message read mode can only be set on a connected pipe, and it is what lets
-            ' IsMessageComplete mark the end of one reply.
-            namedPipe.ReadMode = IO.Pipes.PipeTransmissionMode.Message
+            ' IsMessageComplete mark the end of one reply. Mono's pipes have no message mode: there
+            ' the pipe stays in byte mode and the reply ends with the empty read after the server
+            ' closes the pipe.
+            Try
+                namedPipe.ReadMode = IO.Pipes.PipeTransmissionMode.Message
+            Catch ex As PlatformNotSupportedException
+            End Try
 
             ' Write the request to the pipe.
             Dim buf As Byte() = System.Text.Encoding.Unicode.GetBytes(CkURL)
@@ -496,7 +501,7 @@ Class SystemIONamedPipeClient
                 ca(0) = ChrW(0)
                 Slf = Slf.TrimEnd(ca)
                 sbReply.Append(Slf)
-            Loop Until namedPipe.IsMessageComplete
+            Loop Until If(namedPipe.ReadMode = IO.Pipes.PipeTransmissionMode.Message, namedPipe.IsMessageComplete, Slf = "")
 
         Finally
             If namedPipe IsNot Nothing Then

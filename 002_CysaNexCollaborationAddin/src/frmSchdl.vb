@@ -49,6 +49,9 @@ Friend Class frmSchdl
     End Sub
 
     Private Sub frmSchdl_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        ' Mono raises Load on every ShowDialog, .NET on the first only: a later opening keeps the
+        ' tags and fields that DoSchdl and the last OK left.
+        If cmdOK.Tag IsNot Nothing Then Exit Sub
         ' The click handlers read these tags, so they must be set before any button is used.
         cmdCncl.Tag = "CANCEL"
         cmdOK.Tag = "NEW"

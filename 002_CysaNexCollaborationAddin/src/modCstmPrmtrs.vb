@@ -293,12 +293,12 @@ Module modCstmPrmtrs
             ' Only names listed in VldCstmPrmtr are applied. Any other name is reported and
             ' skipped, and the loop goes on to the next pair.
             If VldCstmPrmtr(key, PrmtrAbbrvtn) Then
-                ' The custom parameter routine is set up to use either the parameter name
-                ' or the parameter abbreviation.  If setPropertyByName fails then there is no
-                ' matching parameter name.  Then assume the abbreviation was passed
+                ' The profile holds some of the parameters under their abbreviation. If
+                ' setPropertyByName finds no such property, the abbreviation names a parameter of
+                ' the parameters file.
 
-                If Not g_objCurrentProfile.setPropertyByName(key, Vlu) Then
-                    g_Parameters.UpdateParameter(key, Vlu)
+                If Not g_objCurrentProfile.setPropertyByName(PrmtrAbbrvtn, Vlu) Then
+                    g_Parameters.UpdateParameter(PrmtrAbbrvtn, Vlu)
                 End If
             Else
                 MsgBoxMsg("Message ID 5002 - Invalid Parameter Name " & key & ". The parameter has not been updated.", MsgBoxStyle.Critical)
@@ -365,7 +365,7 @@ Module modCstmPrmtrs
                 writer.Write(decodedBytes)
 
                 objCrC32 = New CRC32()
-                g_Parameters.DsplyLogoCRC = objCrC32.GetCrc32String(reader)
+                g_Parameters.DsplyLogoCRC = objCrC32.GetCrc32String(New MemoryStream(decodedBytes))
                 reader.Dispose()
             End If
         End If

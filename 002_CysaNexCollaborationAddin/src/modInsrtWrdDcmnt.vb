@@ -42,12 +42,12 @@ Module modInsrtWrdDcmnt
             strTmp = strTxtButtonTxt.Replace(" ", "")
             strTmp = strTmp.Replace("-", "")
             ' Build the full DOCX file name so that we can recompute its Crc value for comparison below
-            strWrdDocNm = ParametersINI.g_DataFolder & "\documents\" & strTxtButtonTxt & ".docx"
+            strWrdDocNm = ParametersINI.g_DataFolder & "\Documents\" & strTxtButtonTxt & ".docx"
             ' The .docx wins when both exist; the .doc is tried only when no .docx is found.
             If My.Computer.FileSystem.FileExists(strWrdDocNm) Then
                 InsertFileName = strWrdDocNm
             Else
-                strWrdDocNm = ParametersINI.g_DataFolder & "\documents\" & strTxtButtonTxt & ".doc"
+                strWrdDocNm = ParametersINI.g_DataFolder & "\Documents\" & strTxtButtonTxt & ".doc"
                 If My.Computer.FileSystem.FileExists(strWrdDocNm) Then
                     InsertFileName = strWrdDocNm
                 Else
@@ -56,7 +56,7 @@ Module modInsrtWrdDcmnt
                 End If
             End If
             If blnReturn Then
-                strTxtDocNm = ParametersINI.g_DataFolder & "\documents\" & strTxtButtonTxt & ".txt"
+                strTxtDocNm = ParametersINI.g_DataFolder & "\Documents\" & strTxtButtonTxt & ".txt"
                 ' A .txt file beside the Word file turns off the checksum check for that button.
                 If Not My.Computer.FileSystem.FileExists(strTxtDocNm) Then
                     ' Compare the checksums of the doc or docx file as distributed and what's currently in the customization parameter file to verify the docx file has not been modified after installation
@@ -130,5 +130,130 @@ Module modInsrtWrdDcmnt
             End If
         Next
         oWrdHyprlnks = Nothing
+    End Sub
+    ''' <summary>
+    ''' The empty bookmarks that EditWordBody leaves above the logo and below the alternative
+    ''' message. A line placed above the logo ("H") goes in at HOLD_ABOVE, one placed below it ("L") at
+    ''' HOLD_BELOW; the bookmark then moves on past the new line, so the next line stacks below it.
+    ''' </summary>
+    Private Const BKMRK_ABOVE As String = "HOLD_ABOVE"
+    Private Const BKMRK_BELOW As String = "HOLD_BELOW"
+
+    ''' <summary>
+    ''' The Word counterpart of EditTextBody and EditHTMLBody. The first call appends the separator,
+    ''' the logo picture linked to ThisWebSite (in a plain text mail its alternative text instead) and
+    ''' the alternative message. Each call then adds, changes or deletes (g_LineChanges) the button's
+    ''' lines in their bookmarks: the profile-language document of the button when GetInsrtDocNm
+    ''' finds it, else the INI lines through AddINIDoc. Last, CSPRplcBdyVrbls fills the bookmarks.
+    ''' </summary>
+    Friend Sub EditWordBody(ByVal WdDoc As Word.Document, ByVal MyBodyFormat As Integer, ByVal BtnIndx As Integer, ByVal ThisHdrTxt As String,
+                            ByVal ThisL1 As String, ByVal ThisL2 As String, ByVal ThisLogo As String, ByVal ThisWebSite As String,
+                            ByVal ThisAltLogoTxt As String, ByVal ThisMessage As String, ByVal ThisAltMsgTxt As String, ByVal ThisMsgLnk As String,
+                            ByVal ThsBtnTyp As Integer, ByVal ThsBdyTyp As Integer)
+        Dim rng As Word.Range
+        Dim oShp As Word.InlineShape
+        Dim lngAbv As Integer
+        Dim strInsrtFl As String = String.Empty
+        Dim strBkMrkNm As String
+
+        If Not WdDoc.Bookmarks.Exists(BKMRK_ABOVE) Then
+            ' As in EditTextBody: an empty line, then the separator on a line of its own.
+            rng = WdDoc.Range(WdDoc.Content.End, WdDoc.Content.End)
+            If ThisHdrTxt <> "" Then rng.Text = vbCr & vbCr & ThisHdrTxt & vbCr Else rng.Text = vbCr
+            lngAbv = rng.End
+            rng = WdDoc.Range(lngAbv, lngAbv)
+            If MyBodyFormat = g_olFormatPlain Then
+                ' A plain text mail holds no picture.
+                If ThisAltLogoTxt <> "" Then rng.Text = ThisAltLogoTxt & vbCr
+            ElseIf ThisLogo <> "" Then
+                oShp = WdDoc.InlineShapes.AddPicture(ThisLogo, False, True, rng)
+                oShp.AlternativeText = ThisAltLogoTxt
+                WdDoc.Hyperlinks.Add(oShp, ThisWebSite)
+                rng = WdDoc.Range(oShp.Range.End, oShp.Range.End)
+                rng.Text = vbCr
+            End If
+            If (ThisAltMsgTxt <> "") And Not ((g_Parameters.CSPName = "RENRAVEL Technologies, Inc.") And (g_Parameters.PrvtLbl = "1")) Then
+                rng = WdDoc.Range(rng.End, rng.End)
+                rng.Text = ThisAltMsgTxt & vbCr
+            End If
+            WdDoc.Bookmarks.Add(BKMRK_ABOVE, WdDoc.Range(lngAbv, lngAbv))
+            WdDoc.Bookmarks.Add(BKMRK_BELOW, WdDoc.Range(rng.End, rng.End))
+        End If
+
+        If GetInsrtDocNm(BtnIndx, strInsrtFl) Then
+            ' The document stands for both lines of the button, in line 1's place.
+            If NumericOnly(CBButtonArray(CBB_INDX_L1_PSTN, BtnIndx)) = 0 Then strBkMrkNm = "H" Else strBkMrkNm = "L"
+            AddBkMrkLnLocation(BtnIndx, "L1", strBkMrkNm, WdDoc)
+            strBkMrkNm = "Btn" & BtnIndx & "L1" & strBkMrkNm
+            If g_LineChanges = g_DELETE Then
+                ' Takes the document out as it does a line.
+                AddBtnTxtToWrdBody(MyBodyFormat, "", "", "", "", "", WdDoc, "", strBkMrkNm)
+            Else
+                rng = WdDoc.Bookmarks(strBkMrkNm).Range
+                rng.InsertFile(strInsrtFl)
+                WdDoc.Bookmarks.Add(strBkMrkNm, rng)
+                RplcLnkVrbls(WdDoc)
+            End If
+        Else
+            AddINIDoc(BtnIndx, WdDoc, MyBodyFormat, ThisL1, ThisL2)
+        End If
+
+        CSPRplcBdyVrbls(WdDoc)
+    End Sub
+
+    ''' <summary>
+    ''' Makes the empty bookmark Btn&lt;BtnIndx&gt;&lt;LineNumber&gt;&lt;HL&gt; on a new line where the line
+    ''' goes: at HOLD_ABOVE for "H", at HOLD_BELOW for "L". A line that has its bookmark keeps it, and a
+    ''' delete makes none.
+    ''' </summary>
+    Friend Sub AddBkMrkLnLocation(ByVal BtnIndx As Integer, ByVal LineNumber As String, ByVal HL As String, ByVal MyWordDoc As Word.Document)
+        Dim strBkMrkNm As String = "Btn" & BtnIndx & LineNumber & HL
+        Dim strHld As String
+        Dim lngPos As Integer
+
+        If MyWordDoc.Bookmarks.Exists(strBkMrkNm) Or (g_LineChanges = g_DELETE) Then Exit Sub
+        If HL = "H" Then strHld = BKMRK_ABOVE Else strHld = BKMRK_BELOW
+        lngPos = MyWordDoc.Bookmarks(strHld).Range.Start
+        MyWordDoc.Range(lngPos, lngPos).Text = vbCr
+        MyWordDoc.Bookmarks.Add(strBkMrkNm, MyWordDoc.Range(lngPos, lngPos))
+        MyWordDoc.Bookmarks.Add(strHld, MyWordDoc.Range(lngPos + 1, lngPos + 1))
+    End Sub
+
+    ''' <summary>
+    ''' Writes a button line into its bookmark BkMrkNm, as EditHTMLBody builds it: BfrTxt, then when
+    ''' DoURL is "1" DsplyTxt linked to URL (in a plain text mail the address itself) and AftrTxt, the
+    ''' variables replaced; small when FntSz is 1. A delete takes the line out with its line end.
+    ''' </summary>
+    Friend Sub AddBtnTxtToWrdBody(ByVal MyBodyFormat As Integer, ByVal DoURL As String, ByVal BfrTxt As String, ByVal URL As String, ByVal DsplyTxt As String,
+                                  ByVal AftrTxt As String, ByVal MyWordDoc As Word.Document, ByVal FntSz As String, ByVal BkMrkNm As String)
+        Dim rng As Word.Range
+        Dim rngLnk As Word.Range
+
+        If Not MyWordDoc.Bookmarks.Exists(BkMrkNm) Then Exit Sub
+        rng = MyWordDoc.Bookmarks(BkMrkNm).Range
+        If g_LineChanges = g_DELETE Then
+            MyWordDoc.Range(rng.Start, rng.End + 1).Text = ""
+            Exit Sub
+        End If
+
+        If DoURL = "1" Then
+            rng.Text = RplcVrbls(BfrTxt, "Text") & " "
+            rngLnk = MyWordDoc.Range(rng.End, rng.End)
+            URL = RplcVrbls(URL, "Text")
+            If MyBodyFormat = g_olFormatPlain Then
+                rngLnk.Text = URL
+            Else
+                rngLnk.Text = RplcVrbls(DsplyTxt, "Text")
+                MyWordDoc.Hyperlinks.Add(rngLnk, URL)
+            End If
+            rngLnk = MyWordDoc.Range(rngLnk.End, rngLnk.End)
+            rngLnk.Text = " " & RplcVrbls(AftrTxt, "Text")
+        Else
+            rng.Text = RplcVrbls(BfrTxt, "Text")
+            rngLnk = rng
+        End If
+        rng = MyWordDoc.Range(rng.Start, rngLnk.End)
+        MyWordDoc.Bookmarks.Add(BkMrkNm, rng)
+        If NumericOnly(FntSz) = 1 Then rng.Font.Size = 8
     End Sub
 End Module

@@ -343,14 +343,6 @@ Friend Module modOnConnect
             If objCurItem IsNot Nothing Then
                 reference = getReference(objCurItem)
             End If
-            ' Open Hidden Windows, if needed
-            If CInt(ParametersINI.CBButtonArray(13, CInt(Btn.Tag))) = 1 Then
-                If g_objSchdl Is Nothing Then
-                    AddProperty("Sched")
-                End If
-            ElseIf CInt(ParametersINI.CBButtonArray(13, CInt(Btn.Tag))) = 2 Then
-                If g_objWD Is Nothing Then AddProperty("WD")
-            End If
             ' Only the integer reference is passed on, so the inspector is released before the
             ' click handler runs.
             ReleaseComObject(objCurItem)

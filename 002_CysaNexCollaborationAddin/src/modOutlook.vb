@@ -473,6 +473,12 @@ Module modOutlook
             End If
 		Else
 			BtnStrt(BtnIndx, InstncID)
+			' Open Hidden Windows, if needed: HndlMlSnd acts on an item that has these properties.
+			If lngBtnType = 1 Then
+				If g_objSchdl Is Nothing Then AddProperty("Sched")
+			ElseIf lngBtnType = 2 Then
+				If g_objWD Is Nothing Then AddProperty("WD")
+			End If
 			' This is set to g_ADD before any dialog runs. The edits below run only if it is
 			' nonzero when checked, and the location code treats 1, 2 and 3 as add, change and
 			' delete.
@@ -766,7 +772,7 @@ Module modOutlook
 
     End Sub
 
-    Public Sub HndlMlSnd(ByVal ThisMailItem As Outlook.MailItem, ByVal Indx As Integer, ByVal Cancel As Boolean)
+    Public Sub HndlMlSnd(ByVal ThisMailItem As Outlook.MailItem, ByVal Indx As Integer, ByRef Cancel As Boolean)
 
         Dim mydoc As Word.Document
         Dim blnUpdtprmtr As Boolean
@@ -1012,9 +1018,9 @@ L0:
         Dim strN As String = BtnIndx.ToString
         Dim lngHrdLnOrLst As Integer
 
-        ' Column 14 picks the suffix. For example, button 3, line "L1" and column 14 = 0 give
-        ' "Btn3L1H".
-        lngHrdLnOrLst = ParametersINI.CBButtonArray(14, BtnIndx)
+        ' Column 14 (line 1) or 16 (line 2) picks the suffix, as in AddBkMrkLine. For example,
+        ' button 3, line "L1" and column 14 = 0 give "Btn3L1H".
+        lngHrdLnOrLst = ParametersINI.CBButtonArray(IIf(LineNumber = "L1", 14, 16), BtnIndx)
         If lngHrdLnOrLst = 0 Then
             strLnTxt = "Btn" & strN & LineNumber & "H"
         Else
@@ -1060,7 +1066,7 @@ L0:
     Public Sub HndlApntmntCls(ByVal Indx As Integer)
 
         If g_objWD IsNot Nothing Then
-            If g_objWD.ItmIndx = Indx Then
+            If g_objWD.BtnInstncId = Indx Then
                 g_objWD = Nothing
             End If
         End If
@@ -1398,11 +1404,21 @@ L0:
 
 	End Sub
 
+    ''' <summary>
+    ''' Hides the inline logo, the attachment of the logo file, as EditHTMLBody does, so that no
+    ''' paper clip shows for it.
+    ''' </summary>
     Public Sub HidePaperClipMail(ByVal colAttach As Outlook.Attachments)
+        Dim ThsAttchmnt As Outlook.Attachment
 
+        For Each ThsAttchmnt In colAttach
+            If ThsAttchmnt.PathName = g_DataFolder & "\" & g_LogoImg Then
+                ThsAttchmnt.PropertyAccessor.SetProperty("http://schemas.microsoft.com/mapi/proptag/0x7FFE000B", True)
+            End If
+        Next
     End Sub
 
-    Private Sub AddINIDoc(ByVal BtnIndx As Integer, ByVal oWrdDoc As Microsoft.Office.Interop.Word.Document, ByVal Mybodyformat As Integer, ByVal L1Txt As String, ByVal L2Txt As String)
+    Friend Sub AddINIDoc(ByVal BtnIndx As Integer, ByVal oWrdDoc As Microsoft.Office.Interop.Word.Document, ByVal Mybodyformat As Integer, ByVal L1Txt As String, ByVal L2Txt As String)
 
 		' Bookmarks are created before the text is added, and only for lines that have text.
 		CreateButtonBookMarks(BtnIndx, oWrdDoc, CBool(L1Txt <> ""), CBool(L2Txt <> ""))

@@ -150,7 +150,7 @@ Module modSchdl
 	''' <summary>
 	''' Indx picks the location from g_LctnStrng, not from g_objSchdl.Lctn.
 	''' </summary>
-	Public Sub AtchClndrFl(ByVal ThisMailItem As Outlook.MailItem, ByVal Indx As Integer, ByVal Cancel As Boolean)
+	Public Sub AtchClndrFl(ByVal ThisMailItem As Outlook.MailItem, ByVal Indx As Integer, ByRef Cancel As Boolean)
 		Dim i As Integer, a As Integer
 		Dim strInvPth As String
 		Dim objInv As Outlook.AppointmentItem

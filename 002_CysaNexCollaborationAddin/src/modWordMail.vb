@@ -30,7 +30,7 @@ Module modWordMail
     ''' For mail edited in Word, stores the Word application behind the editor in m_olWordApp so its
     ''' Quit and window events are handled. Any failure is shown as message 400001.
     ''' </summary>
-    Friend Sub m_olInspector_Activate()
+    Friend Sub m_olInspector_Activate() Handles m_olInspector.Activate
 
         Try
             'Test the inspector to see if it is using Microsoft Word for email.
@@ -75,7 +75,7 @@ Module modWordMail
     ''' Adds the bar to Word mail windows when e-mail buttons are enabled. It removes the bar from
     ''' windows without the envelope, or when both settings are zero.
     ''' </summary>
-    Friend Sub m_olWordApp_WindowActivate(ByVal Doc As Word.Document, ByVal Wn As Word.Window)
+    Friend Sub m_olWordApp_WindowActivate(ByVal Doc As Word.Document, ByVal Wn As Word.Window) Handles m_olWordApp.WindowActivate
 
         Dim oApp As Object = Nothing
         Try

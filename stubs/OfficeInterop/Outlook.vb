@@ -339,7 +339,7 @@ Namespace Microsoft.Office.Interop.Outlook
                 If m_App.m_ActvInsp Is Me Then m_App.m_ActvInsp = m_App.Inspectors.Last()
                 RaiseEvent Close()
             End If
-            If m_Doc IsNot Nothing Then m_Itm.m_Body = m_Doc.Content.Text
+            If m_Doc IsNot Nothing Then m_Itm.m_Body = m_Doc.PlnTxt
             m_Doc = Nothing
             m_Itm.m_Insp = Nothing
         End Sub
@@ -371,7 +371,7 @@ Namespace Microsoft.Office.Interop.Outlook
         ''' </summary>
         Public Overridable Property Body As String
             Get
-                If m_Insp IsNot Nothing AndAlso m_Insp.m_Doc IsNot Nothing Then Return m_Insp.m_Doc.Content.Text
+                If m_Insp IsNot Nothing AndAlso m_Insp.m_Doc IsNot Nothing Then Return m_Insp.m_Doc.PlnTxt
                 Return m_Body
             End Get
             Set(ByVal value As String)
@@ -389,8 +389,12 @@ Namespace Microsoft.Office.Interop.Outlook
             End Get
         End Property
 
+        ''' <summary>
+        ''' While a Word editor is open, its pictures are attachments too, as in Outlook.
+        ''' </summary>
         Public ReadOnly Property Attachments As Attachments
             Get
+                If m_Insp IsNot Nothing AndAlso m_Insp.m_Doc IsNot Nothing Then m_Insp.m_Doc.InlineShapes.Atch(m_Atchs)
                 Return m_Atchs
             End Get
         End Property
@@ -591,11 +595,18 @@ Namespace Microsoft.Office.Interop.Outlook
         End Function
 
         ''' <summary>
-        ''' By name; Nothing when the item has no such property.
+        ''' By number from 1, or by name (Nothing when the item has no such property).
         ''' </summary>
         Default Public ReadOnly Property Item(ByVal Index As Object) As UserProperty
             Get
+                If TypeOf Index Is Integer Then Return m_Lst(CInt(Index) - 1)
                 Return m_Lst.Find(Function(p) String.Equals(p.Name, CStr(Index), StringComparison.OrdinalIgnoreCase))
+            End Get
+        End Property
+
+        Public ReadOnly Property Count As Integer
+            Get
+                Return m_Lst.Count
             End Get
         End Property
 

@@ -1,6 +1,9 @@
 ' Stand-in for the Word primary interop assembly (Microsoft.Office.Interop.Word): Word is a host
-' program that cannot be had here. A plain text model: a document is one string; ranges,
-' bookmarks and hyperlinks are spans of it that move along when text before them changes.
+' program that cannot be had here. A plain text model: a document is one string in which, as in
+' Word, a paragraph ends with vbCr and an inline picture is one character (here U+FFFC); ranges,
+' bookmarks, hyperlinks, pictures and font sizes are spans of it that move along when text before
+' them changes and go with the text they lay in. Range.InsertFile reads a .docx with the Open XML
+' SDK.
 
 Namespace Microsoft.Office.Interop.Word
 
@@ -41,20 +44,30 @@ Namespace Microsoft.Office.Interop.Word
         Private m_CmdBrs As Office.Core.CommandBars
         Private m_Bkmrks As Bookmarks
         Private m_Lnks As Hyperlinks
+        Private m_Shps As InlineShapes
         Friend m_Wn As New Window
         Friend m_Txt As String
         ''' <summary>
         ''' The spans that follow edits: those of bookmarks and hyperlinks.
         ''' </summary>
         Friend m_Spns As New List(Of Range)
+        ''' <summary>
+        ''' Font sizes set on spans, latest last.
+        ''' </summary>
+        Friend m_Szs As New List(Of KeyValuePair(Of Range, Single))
+        ''' <summary>
+        ''' The character that stands for an inline picture.
+        ''' </summary>
+        Friend Const PCTR_CHR As Char = ChrW(&HFFFC)
 
         Friend Sub New(ByVal App As Application, ByVal Caption As String, ByVal EnvelopeVisible As Boolean, ByVal Txt As String)
             m_App = App
             m_Wn.Caption = Caption
             m_Wn.EnvelopeVisible = EnvelopeVisible
-            m_Txt = If(Txt, "")
+            m_Txt = Prgrphs(Txt)
             m_Bkmrks = New Bookmarks(Me)
             m_Lnks = New Hyperlinks(Me)
+            m_Shps = New InlineShapes(Me)
         End Sub
 
         Public ReadOnly Property Application As Application
@@ -109,6 +122,71 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
 
+        Public ReadOnly Property InlineShapes As InlineShapes
+            Get
+                Return m_Shps
+            End Get
+        End Property
+
+        ''' <summary>
+        ''' The text as Outlook's plain Body gives it: paragraph marks as vbCrLf, pictures left out.
+        ''' </summary>
+        Friend Function PlnTxt() As String
+            Return m_Txt.Replace(PCTR_CHR, "").Replace(vbCr, vbCrLf)
+        End Function
+
+        ''' <summary>
+        ''' The text as the host prints it: [Name:...] around each bookmark, &lt;address|...&gt; around
+        ''' each hyperlink (address#subaddress when there is one), {file} for each picture, a line
+        ''' break for each paragraph mark.
+        ''' </summary>
+        Public Function MarkedText() As String
+            Dim lstMrks As New List(Of Tuple(Of Integer, Integer, Integer, String))
+            Dim sb As New StringBuilder
+            Dim i As Integer = 0
+            For Each b As Bookmark In m_Bkmrks
+                Mrk(lstMrks, b.Range, "[" & b.Name & ":", "]")
+            Next
+            For Each h As Hyperlink In m_Lnks
+                Mrk(lstMrks, h.m_Rng, "<" & h.Address & If(h.SubAddress = "", "", "#" & h.SubAddress) & "|", ">")
+            Next
+            lstMrks.Add(Tuple.Create(m_Txt.Length, 3, 0, ""))
+            lstMrks.Sort()
+            For Each t In lstMrks
+                For i = i To t.Item1 - 1
+                    If m_Txt(i) = vbCr Then
+                        sb.Append(Environment.NewLine)
+                    ElseIf m_Txt(i) = PCTR_CHR Then
+                        sb.Append("{" & Path.GetFileName(m_Shps.At(i).m_Fl) & "}")
+                    Else
+                        sb.Append(m_Txt(i))
+                    End If
+                Next
+                sb.Append(t.Item4)
+            Next
+            Return sb.ToString
+        End Function
+
+        ''' <summary>
+        ''' Where a span's marks go: at one place, closing marks (inner first) before empty spans
+        ''' before opening marks (outer first).
+        ''' </summary>
+        Private Shared Sub Mrk(ByVal lstMrks As List(Of Tuple(Of Integer, Integer, Integer, String)), ByVal r As Range, ByVal Opn As String, ByVal Cls As String)
+            If r.m_Strt = r.m_End Then
+                lstMrks.Add(Tuple.Create(r.m_Strt, 1, 0, Opn & Cls))
+            Else
+                lstMrks.Add(Tuple.Create(r.m_Strt, 2, -r.m_End, Opn))
+                lstMrks.Add(Tuple.Create(r.m_End, 0, -r.m_Strt, Cls))
+            End If
+        End Sub
+
+        ''' <summary>
+        ''' As Word reads text in: a line end (vbCrLf or vbLf) becomes a paragraph mark.
+        ''' </summary>
+        Private Shared Function Prgrphs(ByVal Txt As String) As String
+            Return If(Txt, "").Replace(vbCrLf, vbCr).Replace(vbLf, vbCr)
+        End Function
+
         ''' <summary>
         ''' A span that follows later edits.
         ''' </summary>
@@ -120,35 +198,113 @@ Namespace Microsoft.Office.Interop.Word
 
         ''' <summary>
         ''' Puts Txt in place of r's text; spans behind it move, spans around it grow or shrink, and
-        ''' r then covers the new text.
+        ''' r then covers the new text. Text put in at a point goes behind the spans that end there
+        ''' and before those that start there. Spans that lay within the replaced text go with it.
         ''' </summary>
         Friend Sub Rplc(ByVal r As Word.Range, ByVal Txt As String)
-            Txt = If(Txt, "")
+            Txt = Prgrphs(Txt)
             Dim s As Integer = r.Start, e As Integer = r.End
             Dim d As Integer = Txt.Length - (e - s)
             m_Txt = m_Txt.Substring(0, s) & Txt & m_Txt.Substring(e)
-            For Each o As Word.Range In m_Spns
+            For Each o As Word.Range In m_Spns.ToArray
                 If o IsNot r Then
-                    If o.m_Strt >= e Then
-                        o.m_Strt += d
-                    ElseIf o.m_Strt > s Then
-                        o.m_Strt = s
-                    End If
-                    If o.m_End >= e Then
-                        o.m_End += d
-                    ElseIf o.m_End > s Then
-                        o.m_End = s + Txt.Length
+                    Dim os As Integer = o.m_Strt, oe As Integer = o.m_End
+                    If os >= s AndAlso oe <= e AndAlso oe - os < e - s AndAlso (oe > os OrElse (os > s AndAlso os < e)) Then
+                        o.m_Dead = True
+                        m_Spns.Remove(o)
+                    Else
+                        If os >= e Then
+                            o.m_Strt += d
+                        ElseIf os > s Then
+                            o.m_Strt = s
+                        End If
+                        If oe > e OrElse (oe = e AndAlso (e > s OrElse os = oe)) Then
+                            o.m_End += d
+                        ElseIf oe > s Then
+                            o.m_End = s + Txt.Length
+                        End If
                     End If
                 End If
             Next
             r.m_End = s + Txt.Length
         End Sub
+
+        ''' <summary>
+        ''' The size set last on a span holding r; 11 points (Outlook's default) when none.
+        ''' </summary>
+        Friend Function SzOf(ByVal r As Word.Range) As Single
+            For i As Integer = m_Szs.Count - 1 To 0 Step -1
+                Dim k As Word.Range = m_Szs(i).Key
+                If Not k.m_Dead AndAlso k.m_Strt <= r.m_Strt AndAlso r.m_End <= k.m_End Then Return m_Szs(i).Value
+            Next
+            Return 11
+        End Function
+
+        ''' <summary>
+        ''' Range.InsertFile: the paragraphs of the .docx FileName (joined by vbCr) in place of r's
+        ''' text, with the file's bookmarks (hidden ones left out) and hyperlinks.
+        ''' </summary>
+        Friend Sub InsrtDocx(ByVal r As Word.Range, ByVal FileName As String)
+            Dim sb As New StringBuilder
+            Dim dicBkStrt As New Dictionary(Of String, Tuple(Of String, Integer))
+            Dim lstBks As New List(Of Tuple(Of String, Integer, Integer))
+            Dim lstLnks As New List(Of Tuple(Of String, String, Integer, Integer))
+            Dim blnNxt As Boolean = False
+            If Not FileName.EndsWith(".docx", StringComparison.OrdinalIgnoreCase) Then Throw New NotSupportedException("Only .docx files can be inserted here: " & FileName)
+            Using oPkg As DocumentFormat.OpenXml.Packaging.WordprocessingDocument = DocumentFormat.OpenXml.Packaging.WordprocessingDocument.Open(FileName, False)
+                Dim oMn As DocumentFormat.OpenXml.Packaging.MainDocumentPart = oPkg.MainDocumentPart
+                For Each p As DocumentFormat.OpenXml.Wordprocessing.Paragraph In oMn.Document.Body.Descendants(Of DocumentFormat.OpenXml.Wordprocessing.Paragraph)()
+                    If blnNxt Then sb.Append(vbCr)
+                    blnNxt = True
+                    For Each x As DocumentFormat.OpenXml.OpenXmlElement In p.Descendants
+                        If TypeOf x Is DocumentFormat.OpenXml.Wordprocessing.Text Then
+                            sb.Append(x.InnerText)
+                        ElseIf TypeOf x Is DocumentFormat.OpenXml.Wordprocessing.TabChar Then
+                            sb.Append(vbTab)
+                        ElseIf TypeOf x Is DocumentFormat.OpenXml.Wordprocessing.Break Then
+                            sb.Append(vbCr)
+                        ElseIf TypeOf x Is DocumentFormat.OpenXml.Wordprocessing.BookmarkStart Then
+                            Dim b As DocumentFormat.OpenXml.Wordprocessing.BookmarkStart = CType(x, DocumentFormat.OpenXml.Wordprocessing.BookmarkStart)
+                            dicBkStrt(b.Id.Value) = Tuple.Create(b.Name.Value, sb.Length)
+                        ElseIf TypeOf x Is DocumentFormat.OpenXml.Wordprocessing.BookmarkEnd Then
+                            Dim b As DocumentFormat.OpenXml.Wordprocessing.BookmarkEnd = CType(x, DocumentFormat.OpenXml.Wordprocessing.BookmarkEnd)
+                            If dicBkStrt.ContainsKey(b.Id.Value) Then lstBks.Add(Tuple.Create(dicBkStrt(b.Id.Value).Item1, dicBkStrt(b.Id.Value).Item2, sb.Length))
+                        ElseIf TypeOf x Is DocumentFormat.OpenXml.Wordprocessing.Hyperlink Then
+                            Dim h As DocumentFormat.OpenXml.Wordprocessing.Hyperlink = CType(x, DocumentFormat.OpenXml.Wordprocessing.Hyperlink)
+                            Dim strAdrs As String = ""
+                            If h.Id IsNot Nothing Then
+                                For Each oRl As DocumentFormat.OpenXml.Packaging.HyperlinkRelationship In oMn.HyperlinkRelationships
+                                    If oRl.Id = h.Id.Value Then strAdrs = oRl.Uri.OriginalString
+                                Next
+                            End If
+                            Dim intLn As Integer = 0
+                            For Each t As DocumentFormat.OpenXml.Wordprocessing.Text In h.Descendants(Of DocumentFormat.OpenXml.Wordprocessing.Text)()
+                                intLn += t.Text.Length
+                            Next
+                            lstLnks.Add(Tuple.Create(strAdrs, If(h.Anchor Is Nothing, "", h.Anchor.Value), sb.Length, sb.Length + intLn))
+                        End If
+                    Next
+                Next
+            End Using
+            Dim s As Integer = r.Start
+            Rplc(r, sb.ToString)
+            For Each b In lstBks
+                If Not b.Item1.StartsWith("_") Then m_Bkmrks.Add(b.Item1, New Word.Range(Me, s + b.Item2, s + b.Item3))
+            Next
+            For Each h In lstLnks
+                If h.Item4 > h.Item3 Then m_Lnks.Add(New Word.Range(Me, s + h.Item3, s + h.Item4), h.Item1, h.Item2)
+            Next
+        End Sub
     End Class
 
     Public Class Range
-        Private m_Doc As Document
+        Friend m_Doc As Document
         Friend m_Strt As Integer
         Friend m_End As Integer
+        ''' <summary>
+        ''' True once the text a span lay in was replaced.
+        ''' </summary>
+        Friend m_Dead As Boolean
 
         Friend Sub New(ByVal Doc As Document, ByVal Start As Integer, ByVal [End] As Integer)
             m_Doc = Doc
@@ -176,6 +332,98 @@ Namespace Microsoft.Office.Interop.Word
                 m_Doc.Rplc(Me, value)
             End Set
         End Property
+
+        Public ReadOnly Property Font As Font
+            Get
+                Return New Font(Me)
+            End Get
+        End Property
+
+        ''' <summary>
+        ''' Puts the content of a .docx file in place of this range's text; the range then covers it.
+        ''' </summary>
+        Public Sub InsertFile(ByVal FileName As String)
+            m_Doc.InsrtDocx(Me, FileName)
+        End Sub
+    End Class
+
+    ''' <summary>
+    ''' Only the size, in points; set on a range it holds for that text.
+    ''' </summary>
+    Public Class Font
+        Private m_Rng As Range
+
+        Friend Sub New(ByVal Rng As Range)
+            m_Rng = Rng
+        End Sub
+
+        Public Property Size As Single
+            Get
+                Return m_Rng.m_Doc.SzOf(m_Rng)
+            End Get
+            Set(ByVal value As Single)
+                m_Rng.m_Doc.m_Szs.Add(New KeyValuePair(Of Range, Single)(m_Rng.m_Doc.Spn(m_Rng), value))
+            End Set
+        End Property
+    End Class
+
+    Public Class InlineShapes
+        Private m_Doc As Document
+        Private m_Lst As New List(Of InlineShape)
+
+        Friend Sub New(ByVal Doc As Document)
+            m_Doc = Doc
+        End Sub
+
+        ''' <summary>
+        ''' Puts the picture of FileName (it must exist) in place of Range's text (at the start of the
+        ''' document by default).
+        ''' </summary>
+        Public Function AddPicture(ByVal FileName As String, Optional ByVal LinkToFile As Object = Nothing, Optional ByVal SaveWithDocument As Object = Nothing, Optional ByVal Range As Object = Nothing) As InlineShape
+            If Not File.Exists(FileName) Then Throw New FileNotFoundException("The file could not be found.", FileName)
+            Dim r As Range = If(CType(Range, Range), m_Doc.Range(0, 0))
+            r = New Range(m_Doc, r.Start, r.End)
+            r.Text = Document.PCTR_CHR
+            Dim shp As New InlineShape(m_Doc.Spn(r), FileName)
+            m_Lst.Add(shp)
+            Return shp
+        End Function
+
+        ''' <summary>
+        ''' The picture at character position Pos.
+        ''' </summary>
+        Friend Function At(ByVal Pos As Integer) As InlineShape
+            Return m_Lst.Find(Function(x) Not x.m_Rng.m_Dead AndAlso x.m_Rng.m_Strt = Pos)
+        End Function
+
+        ''' <summary>
+        ''' Outlook: the pictures of a mail's document are attachments of the item; each one not yet
+        ''' attached is added to Atchs.
+        ''' </summary>
+        Friend Sub Atch(ByVal Atchs As Outlook.Attachments)
+            For Each shp As InlineShape In m_Lst
+                If Not shp.m_Rng.m_Dead AndAlso shp.m_Atch Is Nothing Then shp.m_Atch = Atchs.Add(shp.m_Fl)
+            Next
+        End Sub
+    End Class
+
+    Public Class InlineShape
+        Friend m_Rng As Range
+        Friend m_Fl As String
+        Friend m_Atch As Outlook.Attachment
+
+        Friend Sub New(ByVal Rng As Range, ByVal FileName As String)
+            m_Rng = Rng
+            m_Fl = FileName
+        End Sub
+
+        Public Property AlternativeText As String = ""
+
+        Public ReadOnly Property Range As Range
+            Get
+                Return m_Rng
+            End Get
+        End Property
     End Class
 
     Public Class Bookmarks
@@ -193,13 +441,17 @@ Namespace Microsoft.Office.Interop.Word
         ''' </summary>
         Public Function Add(ByVal Name As String, Optional ByVal Range As Object = Nothing) As Bookmark
             Dim r As Range = If(CType(Range, Range), m_Doc.Content)
-            m_Lst.RemoveAll(Function(x) String.Equals(x.Name, Name, StringComparison.OrdinalIgnoreCase))
+            For Each x As Bookmark In m_Lst.FindAll(Function(y) String.Equals(y.Name, Name, StringComparison.OrdinalIgnoreCase))
+                m_Doc.m_Spns.Remove(x.Range)
+                m_Lst.Remove(x)
+            Next
             Dim b As New Bookmark(Name, m_Doc.Spn(r))
             m_Lst.Add(b)
             Return b
         End Function
 
         Public Function Exists(ByVal Name As String) As Boolean
+            m_Lst.RemoveAll(Function(x) x.Range.m_Dead)
             Return m_Lst.Exists(Function(x) String.Equals(x.Name, Name, StringComparison.OrdinalIgnoreCase))
         End Function
 
@@ -208,6 +460,7 @@ Namespace Microsoft.Office.Interop.Word
         ''' </summary>
         Default Public ReadOnly Property Item(ByVal Index As Object) As Bookmark
             Get
+                m_Lst.RemoveAll(Function(x) x.Range.m_Dead)
                 Dim b As Bookmark = m_Lst.Find(Function(x) String.Equals(x.Name, CStr(Index), StringComparison.OrdinalIgnoreCase))
                 If b Is Nothing Then Throw New ArgumentException("The requested member of the collection does not exist.")
                 Return b
@@ -215,6 +468,7 @@ Namespace Microsoft.Office.Interop.Word
         End Property
 
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            m_Lst.RemoveAll(Function(x) x.Range.m_Dead)
             Return m_Lst.ToArray.GetEnumerator
         End Function
     End Class
@@ -250,11 +504,16 @@ Namespace Microsoft.Office.Interop.Word
         End Sub
 
         ''' <summary>
-        ''' Links the text of Anchor (a Range), first replaced by TextToDisplay when given.
+        ''' Links the text of Anchor (a Range or an InlineShape), first replaced by TextToDisplay when
+        ''' given; an empty range shows the address.
         ''' </summary>
         Public Function Add(ByVal Anchor As Object, Optional ByVal Address As Object = Nothing, Optional ByVal SubAddress As Object = Nothing, Optional ByVal ScreenTip As Object = Nothing, Optional ByVal TextToDisplay As Object = Nothing) As Hyperlink
-            Dim r As Range = CType(Anchor, Range)
-            If TextToDisplay IsNot Nothing Then r.Text = CStr(TextToDisplay)
+            Dim r As Range = If(TypeOf Anchor Is InlineShape, CType(Anchor, InlineShape).Range, CType(Anchor, Range))
+            If Not String.IsNullOrEmpty(CStr(TextToDisplay)) Then
+                r.Text = CStr(TextToDisplay)
+            ElseIf r.Start = r.End Then
+                r.Text = CStr(Address)
+            End If
             Dim h As New Hyperlink(m_Doc.Spn(r))
             h.Address = If(Address Is Nothing, "", CStr(Address))
             h.SubAddress = If(SubAddress Is Nothing, "", CStr(SubAddress))
@@ -263,6 +522,7 @@ Namespace Microsoft.Office.Interop.Word
         End Function
 
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            m_Lst.RemoveAll(Function(x) x.m_Rng.m_Dead)
             Return m_Lst.ToArray.GetEnumerator
         End Function
     End Class

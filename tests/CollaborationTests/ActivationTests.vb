@@ -32,32 +32,23 @@ Public Class ActivationTests
     Public Sub ProxyLoginOn407RetriesThroughTheProxyTheFormNames()
         Dim objServer As New ActivationServer.ActivationServer
         Dim intPort As Integer = objServer.Start(0, "proxyuser", "secret")
-        Dim intShown As Integer = 0
-        Dim objTimer As New Timer With {.Interval = 200}
-        AddHandler objTimer.Tick, Sub()
-                                      For Each objForm As Form In Application.OpenForms
-                                          Dim objLgIn As frmLgIn = TryCast(objForm, frmLgIn)
-                                          If objLgIn IsNot Nothing AndAlso objLgIn.Visible Then
-                                              intShown += 1
-                                              objLgIn.txtAddress.Text = "127.0.0.1"
-                                              objLgIn.txtPrt.Text = intPort.ToString
-                                              objLgIn.txtDmn.Text = "WORKGROUP"
-                                              objLgIn.UsernameTextBox.Text = "proxyuser"
-                                              objLgIn.PasswordTextBox.Text = "secret"
-                                              objLgIn.OK.PerformClick()
-                                              Exit For
-                                          End If
-                                      Next
-                                  End Sub
-        objTimer.Start()
+        Dim objAnswerer As New FormAnswerer(Sub(objForm)
+                                                Dim objLgIn As frmLgIn = CType(objForm, frmLgIn)
+                                                objLgIn.txtAddress.Text = "127.0.0.1"
+                                                objLgIn.txtPrt.Text = intPort.ToString
+                                                objLgIn.txtDmn.Text = "WORKGROUP"
+                                                objLgIn.UsernameTextBox.Text = "proxyuser"
+                                                objLgIn.PasswordTextBox.Text = "secret"
+                                                objLgIn.OK.PerformClick()
+                                            End Sub)
         Try
             WebRequest.DefaultWebProxy = New WebProxy("127.0.0.1", intPort)
             Dim strReply As String = New RENRAVELRgstr().Register(Request())
-            Assert.Equal(1, intShown)
+            Assert.Equal(1, objAnswerer.Shown.Count)
             Assert.True(objServer.ProxyRefusals >= 1)
             Assert.Equal("Invalid Product Key", Split(New cls_Crypto().Decrypt(strReply), ";")(4))
         Finally
-            objTimer.Stop()
+            objAnswerer.Dispose()
             objServer.Stop()
         End Try
     End Sub

@@ -1,0 +1,106 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports Microsoft.Office.Interop
+Imports CysaNex.CollaborationAddin
+
+''' <summary>
+''' The add-in (002) under the stand-in Outlook: load, ribbons, the text button, the unregistered
+''' prompt and unload, then the rules these rest on.
+''' </summary>
+Public Class AddinTests
+
+    Private Const MAIL As String = "Microsoft.Outlook.Mail.Compose"
+    Private Const APPOINTMENT As String = "Microsoft.Outlook.Appointment"
+
+    <Fact>
+    Public Sub LoadReadsSettingsProfilesAndLanguageAndStaysUnregistered()
+        Using objSession As New AddinSession
+            Assert.DoesNotContain(objSession.Forms.Shown, Function(s) s.Contains("Message ID"))
+            Assert.Equal(6, g_Max_Btn_Indx + 1)
+            Assert.Equal("Example Conferencing Ltd", g_Parameters.CSPName)
+            Assert.False(g_RegMode)
+            Assert.Contains(objSession.Forms.Shown, Function(s) s.StartsWith("frmUnrgstrd"))
+            Assert.Equal(1, g_colProfiles.ProfileCount)
+            Assert.NotEqual("", g_colUITextValues.getTextString("strMsgTtl"))
+        End Using
+    End Sub
+
+    <Theory>
+    <InlineData("16.0", MAIL, "EmlHmGrp1Btn0Std", False)>
+    <InlineData("16.0", APPOINTMENT, "AptHmGrp2Btn0Std", False)>
+    <InlineData("16.0", "Microsoft.Outlook.Explorer", "InbxEmlHmGrp1Btn0Std", True)>
+    <InlineData("12.0", "Microsoft.Outlook.Explorer", "InbxEmlHmGrp1Btn0Std", False)>
+    Public Sub RibbonXmlHoldsTheGroupsOfTheTabMasksAndTheExplorersBackstageFrom2010(ByVal strVersion As String, ByVal strRibbon As String, ByVal strButton As String, ByVal blnBackstage As Boolean)
+        Using objSession As New AddinSession(strVersion)
+            Dim objXml As Xml.Linq.XElement = objSession.Ribbon(strRibbon)
+            Dim colIds As List(Of String) = objXml.Descendants.Select(Function(x) CStr(x.Attribute("id"))).ToList
+            Assert.Contains(strButton, colIds)
+            Assert.Contains(strButton.Replace("Btn0Std", "Btn5Std"), colIds)
+            Assert.DoesNotContain(strButton.Replace("Grp", "CstmGrp").Replace("HmCstm", "Cstm"), colIds)
+            Assert.Equal(blnBackstage, objXml.Descendants.Any(Function(x) x.Name.LocalName = "backstage"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TextButtonWritesItsLinesIntoAnHtmlMail()
+        Using objSession As New AddinSession(blnWord:=False)
+            Dim objMail As Outlook.MailItem = objSession.NewItem(Outlook.OlItemType.olMailItem)
+            objSession.Click(MAIL, "EmlHmGrp1Btn0Std")
+            Assert.Contains("Dial-in: 555-0100, participant code 246810", objMail.HTMLBody)
+            Assert.Contains("href='https://www.example.com/dial-in'", objMail.HTMLBody)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TextButtonWritesItsLinesIntoAPlainTextMail()
+        Using objSession As New AddinSession(blnWord:=False)
+            Dim objMail As Outlook.MailItem = objSession.NewItem(Outlook.OlItemType.olMailItem)
+            objMail.BodyFormat = Outlook.OlBodyFormat.olFormatPlain
+            objMail.Body = "Hello"
+            objSession.Click(MAIL, "EmlHmGrp1Btn0Std")
+            Assert.StartsWith("Hello", objMail.Body)
+            Assert.Contains("Dial-in: 555-0100, participant code 246810", objMail.Body)
+            Assert.DoesNotContain("<", objMail.Body)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TextButtonOnAnAppointmentAppendsItsLocation()
+        Using objSession As New AddinSession(blnWord:=False)
+            Dim objAppt As Outlook.AppointmentItem = objSession.NewItem(Outlook.OlItemType.olAppointmentItem)
+            objAppt.Location = "Room 4"
+            objSession.Click(APPOINTMENT, "AptHmGrp2Btn0Std")
+            Assert.Equal("Room 4 | Dial-in: 555-0100", objAppt.Location)
+            Assert.Contains("participant code 246810", objAppt.Body)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub UnregisteredPromptsDontAskAgainChoiceIsSaved()
+        Using objSession As New AddinSession
+            objSession.Answer = Sub(objForm)
+                                    CType(objForm.Controls.Find("chkRgstrDAA", True)(0), CheckBox).Checked = True
+                                    AddinSession.PressDefault(objForm)
+                                End Sub
+            Dim intShown As Integer = objSession.Forms.Shown.Count
+            modCollabReg.Register()
+            Assert.Equal(intShown + 1, objSession.Forms.Shown.Count)
+            Assert.Equal("1", g_Parameters.strRgstrDAA)
+            Assert.True(g_Parameters.Write())
+            Assert.True(ReadData())
+            Assert.Equal("1", g_Parameters.strRgstrDAA)
+            modCollabReg.Register()
+            Assert.Equal(intShown + 1, objSession.Forms.Shown.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub UnloadReleasesTheAddinState()
+        Dim objSession As New AddinSession
+        objSession.Dispose()
+        Assert.Null(m_OutAddin)
+        Assert.Null(g_colProfiles)
+        Assert.Null(g_Ribbon)
+    End Sub
+
+End Class
