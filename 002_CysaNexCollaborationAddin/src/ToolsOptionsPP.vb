@@ -40,8 +40,8 @@ Partial Public Class ToolsOptionsPP
     End Sub
 
     ''' <summary>
-    ''' Uses the non-public OLE client site to get Outlook's page site. If that type is not found,
-    ''' GetMethod throws. If the site is another kind, m_site stays Nothing and SetDirty skips
+    ''' Uses the non-public OLE client site to get Outlook's page site. Where that type is absent
+    ''' (Mono's Windows Forms) or the site is another kind, m_site stays Nothing and SetDirty skips
     ''' notifying.
     ''' </summary>
     Private Sub ToolsOptionsPP_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -51,8 +51,10 @@ Partial Public Class ToolsOptionsPP
 
         t = GetType(System.Windows.Forms.UserControl)
         clientSite = t.Assembly.GetType("System.Windows.Forms.UnsafeNativeMethods+IOleObject")
-        mi = clientSite.GetMethod("GetClientSite")
-        m_site = TryCast(mi.Invoke(Me, Nothing), Outlook.PropertyPageSite)
+        If clientSite IsNot Nothing Then
+            mi = clientSite.GetMethod("GetClientSite")
+            m_site = TryCast(mi.Invoke(Me, Nothing), Outlook.PropertyPageSite)
+        End If
 
         BldPg() 'initialize controls on the property page
     End Sub
@@ -174,11 +176,11 @@ Partial Public Class ToolsOptionsPP
 
     Private Sub cmdPrfrncs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrfrncs.Click
         Dim AddinDirectory As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().GetName().CodeBase) 'default Addin directory
-        Dim AddinPath As String = Replace(AddinDirectory, "file:\", "") 'fix corrupt directory path
+        Dim AddinPath As String = Replace(Replace(AddinDirectory, "file:\", ""), "file:", "") 'fix corrupt directory path
         Dim NewProcessID As Long = 0
 
         ' Wait is left False, so this returns at once and the timeout is not used.
-        NewProcessID = Microsoft.VisualBasic.Shell(AddinPath & "\RENRAVELCollab2010Page.exe", vbNormalFocus, , -1)
+        NewProcessID = Microsoft.VisualBasic.Shell(System.IO.Path.Combine(AddinPath, "RENRAVELCollab2010Page.exe"), vbNormalFocus, , -1)
     End Sub
 
     ''' <summary>

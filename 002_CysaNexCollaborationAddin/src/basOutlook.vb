@@ -75,10 +75,16 @@ Public Module basOutlook
     End Sub
 
     ''' <summary>
-    ''' Shows frm modally; the caller closes it.
+    ''' Shows frm modally; the caller closes it. The forms that were enabled before are enabled
+    ''' again: Mono's ShowDialog disables the other open forms and enables them again only when the
+    ''' dialog closes, not when it hides itself as the setup form does.
     ''' </summary>
     Public Sub ShwMsgMdl(ByVal frm As Form)
+        Dim colEnbld As List(Of Form) = System.Windows.Forms.Application.OpenForms.Cast(Of Form).Where(Function(f) f.Enabled).ToList
         frm.ShowDialog()
+        For Each f As Form In colEnbld
+            If Not f.IsDisposed Then f.Enabled = True
+        Next
     End Sub
 
     ''' <summary>

@@ -131,6 +131,7 @@ Module modInsrtWrdDcmnt
         Next
         oWrdHyprlnks = Nothing
     End Sub
+
     ''' <summary>
     ''' The empty bookmarks that EditWordBody leaves above the logo and below the alternative
     ''' message. A line placed above the logo ("H") goes in at HOLD_ABOVE, one placed below it ("L") at

@@ -421,7 +421,7 @@ Friend Module modOnConnect
         MsgBox(g_colUITextValues.getTextString("lblMsg"), MsgBoxStyle.Information, g_colUITextValues.getTextString("strMsgTtl").ToString)
 
     End Sub
-    Public Sub m_objOutlook_OptionsPagesAdd(ByVal Pages As PropertyPages)
+    Public Sub m_objOutlook_OptionsPagesAdd(ByVal Pages As PropertyPages) Handles m_objOutlook.OptionsPagesAdd
 
         Dim myOptions As ToolsOptionsPP = New ToolsOptionsPP
         Dim strPage As String = ""
@@ -442,9 +442,9 @@ Friend Module modOnConnect
     End Sub
     Friend Sub OnCnfgrtn_OnClick(ByVal Btn As IRibbonControl)
         Dim app_path As String = IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().GetName().CodeBase)
-        app_path = Replace(app_path, "file:\", "", Compare:=CompareMethod.Text)
+        app_path = Replace(Replace(app_path, "file:\", "", Compare:=CompareMethod.Text), "file:", "", Compare:=CompareMethod.Text)
         ' Shell starts the configuration program without waiting for it to exit.
-        Dim procId As Long = Shell(app_path + "\RENRAVELCollab2010Page.exe", AppWinStyle.NormalFocus, False)
+        Dim procId As Long = Shell(IO.Path.Combine(app_path, "RENRAVELCollab2010Page.exe"), AppWinStyle.NormalFocus, False)
     End Sub
     ''' <summary>
     ''' The closed Explorer is released so this module no longer holds it.

@@ -24,7 +24,7 @@ Module Program
         "send | close                 raise the item's Send (then its window closes) or Close" & vbLf &
         "options                      raise OptionsPagesAdd and show the pages in the Options window" & vbLf &
         "bars | press <tag>           list the command bars, press a command-bar button by its tag" & vbLf &
-        "dialog [<button>|<name> = <text>]   show the open dialog, press its button, fill its field" & vbLf &
+        "dialog [<button>|<name> = <text>]   show the open dialog, press its button, fill its field (or choose a list's item)" & vbLf &
         "quit                         unload and leave" & vbLf &
         "Switches: --version 11.0 (command bars instead of the ribbon), --no-word (no Word editor)."
 
@@ -605,6 +605,8 @@ Module Program
                 Console.WriteLine(Indnt & "[ " & c.Text & " ] (" & c.Name & ")")
             ElseIf TypeOf c Is Label Then
                 If c.Text <> "" Then PrintTxt(Indnt & "label " & c.Name, c.Text)
+            ElseIf TypeOf c Is ListBox Then
+                Console.WriteLine(Indnt & c.Name & " = """ & c.Text & """ of " & String.Join(", ", CType(c, ListBox).Items.Cast(Of Object).Select(Function(o) """" & o.ToString & """")))
             ElseIf TypeOf c Is TextBoxBase OrElse TypeOf c Is ComboBox OrElse TypeOf c Is DateTimePicker OrElse TypeOf c Is UpDownBase Then
                 Console.WriteLine(Indnt & c.Name & " = """ & c.Text & """")
             End If

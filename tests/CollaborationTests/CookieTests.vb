@@ -32,7 +32,7 @@ Public Class CookieTests
     End Function
 
     <Fact>
-    Public Sub CookiesForTheUrlChangeButtonParameterAndLogoAndAreStoredInTheIni()
+    Public Sub CookiesForTheUrlChangeButtonAndParameterAreStoredInTheIniAndTheLogoStaysLicensed()
         Dim strCookies As String = Path.Combine(Path.GetTempPath(), "cookies-" & Guid.NewGuid.ToString("N") & ".txt")
         File.WriteAllText(strCookies, "http://other.example/" & vbTab & "Button1=Caption%3DOther%7C;" & vbLf &
                           URL & vbTab & "Button1=Caption%3DCookie%20Mail%7C;Parameters=Message%20Text%3DHello%20from%20cookies%7CCustom%20Parameter%201%3DC-42%7C" &
@@ -42,20 +42,20 @@ Public Class CookieTests
                                                                 GetIniFilePath() : g_Parameters.Read()
                                                                 g_Parameters.UpdateParameter("UseCookies", "1")
                                                                 g_Parameters.UpdateParameter("CstmztnFlNm", URL)
-                                                                g_Parameters.UpdateParameter("DsplyLogoLcns", "1")
                                                                 g_Parameters.Write()
                                                             End Sub)
             Assert.DoesNotContain(objSession.Forms.Shown, Function(s) s.Contains("Message ID"))
             Dim objBtn As XElement = objSession.Ribbon("Microsoft.Outlook.Mail.Compose").Descendants.First(Function(x) CStr(x.Attribute("id")) = "EmlHmGrp1Btn0Std")
             Assert.Equal("Cookie Mail", CStr(objBtn.Attribute("label")).Trim)
             Assert.Equal("C-42", g_objCurrentProfile.CstmPrmtr1)
-            Assert.Equal("123456789", File.ReadAllText(Path.Combine(objSession.DataFolder, "CookieLogo.jpg")))
+            ' The logo licence stays in force: without it the Logo cookie is not written.
+            Assert.False(File.Exists(Path.Combine(objSession.DataFolder, "CookieLogo.jpg")))
         End Using
         Environment.SetEnvironmentVariable("COOKIE_FILE", Nothing)
         GetIniFilePath() : ReadData() : DeCryptButtons()
         Assert.Equal("Cookie Mail", CBButtonArray(0, 0))
         Assert.Equal("Hello from cookies", g_Parameters.AltMsgTxt)
-        Assert.Equal({"1", "CookieLogo.jpg", "CBF43926"}, {g_Parameters.UseDsplyLogo, g_Parameters.DsplyLogo, g_Parameters.DsplyLogoCRC})
+        Assert.Equal({"1", "CookieLogo.jpg"}, {g_Parameters.UseDsplyLogo, g_Parameters.DsplyLogo})
     End Sub
 
     <Fact>

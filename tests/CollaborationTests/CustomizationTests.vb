@@ -28,8 +28,8 @@ Public Class CustomizationTests
     ''' </summary>
     Private Shared Function OpenMain(Optional ByVal strCSP As String = Nothing) As frmMain
         NewDataFolder()
-        If strCSP IsNot Nothing Then Reread() : g_Parameters.UpdateParameter("CSPName", strCSP) : g_Parameters.Write()
-        g_IniFileName = "" : g_Max_Btn_Indx = 7 : g_Parameters = New clsParameters
+        Reread()
+        If strCSP IsNot Nothing Then g_Parameters.UpdateParameter("CSPName", strCSP) : g_Parameters.Write()
         Dim objMain As New frmMain
         objMain.Show()
         Return objMain
@@ -44,13 +44,27 @@ Public Class CustomizationTests
                                                   If objForm.GetType.DeclaringType Is GetType(MessageBox) Then
                                                       objForm.DialogResult = enmAnswer
                                                   Else
-                                                      objFill(objForm)
-                                                      If objForm.Visible Then objForm.Close()
+                                                      Try
+                                                          objFill(objForm)
+                                                      Finally
+                                                          If objForm.Visible Then objForm.Close()
+                                                      End Try
                                                   End If
                                               End Sub)
             objDo()
             Return objAnswerer.Shown
         End Using
+    End Function
+
+    ''' <summary>
+    ''' A job: starts the program, presses the main window's button strButton, lets objFill fill
+    ''' and OK the dialogs, then re-reads the saved INI. Returns what was shown.
+    ''' </summary>
+    Private Shared Function Job(ByVal strButton As String, ByVal objFill As Action(Of Form), Optional ByVal strCSP As String = Nothing) As List(Of String)
+        Using objMain As frmMain = OpenMain(strCSP)
+            Job = Press(AddressOf CType(objMain.Controls.Find(strButton, True)(0), Button).PerformClick, objFill)
+        End Using
+        Reread()
     End Function
 
     Private Shared Function Row(ByVal intBtn As Integer, ParamArray intFields() As Integer) As String()
@@ -62,198 +76,177 @@ Public Class CustomizationTests
         Using objMain As frmMain = OpenMain()
             Assert.Equal("Example Conferencing Ltd", objMain.lblCSP.Text)
             Assert.Contains("I1.1en-US", objMain.lblVrsn.Text)
-            Dim objBtns() As Button = {objMain.cmdBtn0, objMain.cmdBtn1, objMain.cmdBtn2, objMain.cmdBtn3, objMain.cmdBtn4, objMain.cmdBtn5, objMain.cmdBtn6, objMain.cmdBtn7}
-            Assert.Equal({True, True, True, True, True, True, False, False}, objBtns.Select(Function(b) b.Visible))
+            Assert.Equal({True, True, True, True, True, True, False, False}, Enumerable.Range(0, 8).Select(Function(i) objMain.grpBtns.Controls("cmdBtn" & i).Visible))
         End Using
     End Sub
 
     <Fact>
     Public Sub TextButtonSavesTheSelectedTextAsHyperlinkWithItsUrl()
-        Using objMain As frmMain = OpenMain()
-            Press(AddressOf objMain.cmdBtn0.PerformClick, Sub(objForm)
-                                       With CType(objForm, frmCstmzBtns)
-                                           .txtTHTxt0.Text = "Call Example now"
-                                           .txtTHTxt0.Select(5, 7)
-                                           .chkTHAdUrl0.Checked = True
-                                           .txtTHURL0.Text = "https://example.com/call"
-                                           .cmdOK.PerformClick()
-                                       End With
-                                   End Sub)
-        End Using
-        Reread()
+        Job("cmdBtn0", Sub(objForm)
+                           With CType(objForm, frmCstmzBtns)
+                               .txtTHTxt0.Text = "Call Example now" : .txtTHTxt0.Select(5, 7)
+                               .chkTHAdUrl0.Checked = True : .txtTHURL0.Text = "https://example.com/call"
+                               .cmdOK.PerformClick()
+                           End With
+                       End Sub)
         Assert.Equal({"Call", "1", "https://example.com/call", "Example", "now", "0"}, Row(0, 2, 3, 4, 5, 6, 13))
     End Sub
 
     <Fact>
     Public Sub ScheduleButtonSavesItsTextWithoutBlanksBeforeLineBreaksAndItsLocation()
-        Using objMain As frmMain = OpenMain()
-            Press(AddressOf objMain.cmdBtn1.PerformClick, Sub(objForm)
-                                       With CType(objForm, frmCstmzBtns)
-                                           .txtSchdlTxt.Text = "Call at #StartTime#  " & vbCrLf & "Bridge"
-                                           .txtLctn.Text = "Room 1"
-                                           .cmdOK.PerformClick()
-                                       End With
-                                   End Sub)
-        End Using
-        Reread()
+        Job("cmdBtn1", Sub(objForm)
+                           With CType(objForm, frmCstmzBtns)
+                               .txtSchdlTxt.Text = "Call at #StartTime#  " & vbCrLf & "Bridge" : .txtLctn.Text = "Room 1"
+                               .cmdOK.PerformClick()
+                           End With
+                       End Sub)
         Assert.Equal({"Call at #StartTime##NewLine#Bridge", "Room 1", "1"}, Row(1, 2, 19, 13))
     End Sub
 
     <Fact>
     Public Sub WebDialogsButtonSavesItsAdvancedSettingsAndParticipantCode()
-        Using objMain As frmMain = OpenMain()
-            Press(AddressOf objMain.cmdBtn2.PerformClick, Sub(objForm)
-                                       If TypeOf objForm Is frmCstmzWD Then
-                                           With CType(objForm, frmCstmzWD)
-                                               .txtBrndNm.Text = "Brand" : .txtSrvcPrvdr.Text = "SP1" : .txtHstNm.Text = "http://conf.example"
-                                               .cmdOK.PerformClick()
-                                           End With
-                                       Else
-                                           With CType(objForm, frmCstmzBtns)
-                                               .cmdAdvncd.PerformClick()
-                                               .txtPrtcpntCd.Text = "24680"
-                                               .cmdOK.PerformClick()
-                                           End With
-                                       End If
-                                   End Sub)
-        End Using
-        Reread()
+        Job("cmdBtn2", Sub(objForm)
+                           If TypeOf objForm Is frmCstmzWD Then
+                               With CType(objForm, frmCstmzWD)
+                                   .txtBrndNm.Text = "Brand" : .txtSrvcPrvdr.Text = "SP1" : .txtHstNm.Text = "http://conf.example"
+                                   .cmdOK.PerformClick()
+                               End With
+                           Else
+                               With CType(objForm, frmCstmzBtns)
+                                   .cmdAdvncd.PerformClick()
+                                   .txtPrtcpntCd.Text = "24680" : .cmdOK.PerformClick()
+                               End With
+                           End If
+                       End Sub)
         Assert.Equal({"Brand", "SP1", "http://conf.example"}, {g_Parameters.BrndNm, g_Parameters.SrvcPrvdr, g_Parameters.HstNm})
         Assert.Equal({"24680", "2"}, Row(2, 18, 13))
     End Sub
 
     <Fact>
     Public Sub CspDefinedButtonSavesItsButtonId()
-        Using objMain As frmMain = OpenMain()
-            Press(AddressOf objMain.cmdBtn3.PerformClick, Sub(objForm)
-                                       CType(objForm, frmCstmzBtns).txtCspBtnID.Text = "CSP9"
-                                       CType(objForm, frmCstmzBtns).cmdOK.PerformClick()
-                                   End Sub)
-        End Using
-        Reread()
+        Job("cmdBtn3", Sub(objForm)
+                           CType(objForm, frmCstmzBtns).txtCspBtnID.Text = "CSP9"
+                           CType(objForm, frmCstmzBtns).cmdOK.PerformClick()
+                       End Sub)
         Assert.Equal({"CSP9", "3"}, Row(3, 22, 13))
     End Sub
 
     <Fact>
     Public Sub SetupButtonSavesTheSharedSetupTexts()
-        Using objMain As frmMain = OpenMain()
-            Press(AddressOf objMain.cmdBtn4.PerformClick, Sub(objForm)
-                                       With CType(objForm, frmCstmzBtns)
-                                           .txtFrmTtl.Text = "My setup"
-                                           .txtCSPPrmtrLbl2.Text = "Room:"
-                                           .txtLst0.Text = "US 1" & vbCrLf & "UK 2"
-                                           .cmdOK.PerformClick()
-                                       End With
-                                   End Sub)
-        End Using
-        Reread()
-        Assert.Equal({"My setup", "Room:", "US 1#NewLine#UK 2"}, {g_Parameters.CSPStUpFrmTtl, g_Parameters.CSPPRMTRLBL2, g_Parameters.CSPLST0})
-        Assert.Equal("4", CBButtonArray(13, 4))
+        Job("cmdBtn4", Sub(objForm)
+                           With CType(objForm, frmCstmzBtns)
+                               .txtFrmTtl.Text = "My setup" : .txtCSPPrmtrLbl2.Text = "Room:" : .txtLst0.Text = "US 1" & vbCrLf & "UK 2"
+                               .cmdOK.PerformClick()
+                           End With
+                       End Sub)
+        Assert.Equal({"My setup", "Room:", "US 1#NewLine#UK 2", "4"}, {g_Parameters.CSPStUpFrmTtl, g_Parameters.CSPPRMTRLBL2, g_Parameters.CSPLST0, CBButtonArray(13, 4)})
     End Sub
 
     <Fact>
     Public Sub ProfileButtonSavesItsGroupsAsBitMask()
-        Using objMain As frmMain = OpenMain()
-            Press(AddressOf objMain.cmdBtn5.PerformClick, Sub(objForm)
-                                       With CType(objForm, frmCstmzBtns)
-                                           .chkGrp1.Checked = False : .chkGrp2.Checked = True : .chkGrp3.Checked = True
-                                           .txtTltp.Text = "Pick a profile"
-                                           .cmdOK.PerformClick()
-                                       End With
-                                   End Sub)
-        End Using
-        Reread()
+        Job("cmdBtn5", Sub(objForm)
+                           With CType(objForm, frmCstmzBtns)
+                               .chkGrp1.Checked = False : .chkGrp2.Checked = True : .chkGrp3.Checked = True
+                               .txtTltp.Text = "Pick a profile" : .cmdOK.PerformClick()
+                           End With
+                       End Sub)
         Assert.Equal({"6", "Pick a profile", "5"}, Row(5, 12, 1, 13))
     End Sub
 
     <Fact>
     Public Sub EmptyCaptionOfAShownButtonShowsMessage6009AndSavesNothing()
-        Dim strIni As String = Nothing
-        Dim colShown As List(Of String)
-        Using objMain As frmMain = OpenMain()
-            strIni = File.ReadAllText(g_IniFileName)
-            colShown = Press(AddressOf objMain.cmdBtn0.PerformClick, Sub(objForm)
-                                                  CType(objForm, frmCstmzBtns).txtCptn.Text = ""
-                                                  CType(objForm, frmCstmzBtns).cmdOK.PerformClick()
-                                              End Sub)
-        End Using
+        Dim colShown As List(Of String) = Job("cmdBtn0", Sub(objForm)
+                                                             CType(objForm, frmCstmzBtns).txtCptn.Text = ""
+                                                             CType(objForm, frmCstmzBtns).cmdOK.PerformClick()
+                                                         End Sub)
         Assert.Contains(colShown, Function(s) s.EndsWith("Message ID 6009 Caption is a required field"))
-        Assert.Equal(strIni, File.ReadAllText(g_IniFileName))
+        Assert.Equal(File.ReadAllText(Path.Combine(RepoRoot, "002_CysaNexCollaborationAddin", "Collaboration Addin", "JCSOAdIn.ini")), File.ReadAllText(g_IniFileName))
     End Sub
 
     ''' <summary>
-    ''' The group grid: Email Home gains group 3, and in the Calendar pair (rows 8/9, exclusive)
+    ''' The group grid: Email Home gains group 3, and in the exclusive Calendar pair (rows 8/9)
     ''' unticking "Open Appointment" for group 2 ticks "Open Email" for it.
     ''' </summary>
     <Fact>
     Public Sub RibbonSettingsSaveCaptionLabelsAndTheGroupGrid()
-        Using objMain As frmMain = OpenMain(RENRAVEL)
-            Press(AddressOf objMain.cmdCB.PerformClick, Sub(objForm)
-                                     With CType(objForm, frmCstmzCB)
-                                         .optnBtns(1).Checked = True
-                                         .txtCntrlBtnCptn.Text = "Meetings"
-                                         .txtGrp3Lbl.Text = ""
-                                         .grdGroupLocations.Rows(0).Cells(3).Value = "1"
-                                         .grdGroupLocations.Rows(9).Cells(2).Value = "0"
-                                         ON_grdGroupLocations_CellContentClick(9, 2)
-                                         .cmdOK.PerformClick()
-                                     End With
-                                 End Sub)
-        End Using
-        Reread()
+        Job("cmdCB", Sub(objForm)
+                         With CType(objForm, frmCstmzCB)
+                             .optnBtns(1).Checked = True : .txtCntrlBtnCptn.Text = "Meetings" : .txtGrp3Lbl.Text = ""
+                             .grdGroupLocations.Rows(0).Cells(3).Value = "1"
+                             .grdGroupLocations.Rows(9).Cells(2).Value = "0"
+                             ON_grdGroupLocations_CellContentClick(9, 2)
+                             .cmdOK.PerformClick()
+                         End With
+                     End Sub, RENRAVEL)
         Assert.Equal({"1", "Meetings", "Collaboration"}, {g_Parameters.CntrlBtn, g_Parameters.CntrlBtnCptn, g_Parameters.Group3Label})
         Assert.Equal({"5", "2", "2"}, {g_Parameters.EmailHome, g_Parameters.CalendarHome, g_Parameters.CalendarOpenEmail})
     End Sub
 
     <Fact>
     Public Sub LogoRefusesAMissingFileThenSavesTheLicensedLogoWithItsCrc()
-        Dim colShown As List(Of String)
-        Using objMain As frmMain = OpenMain(RENRAVEL)
-            colShown = Press(AddressOf objMain.cmdChngLogo.PerformClick, Sub(objForm)
-                                                      With CType(objForm, frmCstmzLogo)
-                                                          .txtLogoFlNm.Text = "Missing.jpg"
-                                                          .cmdOK.PerformClick()
-                                                          .txtLogoFlNm.Text = "CSPLogo.jpg"
-                                                          .txtLogoTxt.Text = "Our logo"
-                                                          .cmdOK.PerformClick()
-                                                      End With
-                                                  End Sub)
-        End Using
+        Dim colShown As List(Of String) = Job("cmdChngLogo", Sub(objForm)
+                                                                 With CType(objForm, frmCstmzLogo)
+                                                                     .txtLogoFlNm.Text = "Missing.jpg" : .cmdOK.PerformClick()
+                                                                     .txtLogoFlNm.Text = "CSPLogo.jpg" : .txtLogoTxt.Text = "Our logo" : .cmdOK.PerformClick()
+                                                                 End With
+                                                             End Sub, RENRAVEL)
         Assert.Contains(colShown, Function(s) s.Contains("Message ID 6001"))
-        Reread()
         Assert.Equal({"CSPLogo.jpg", "Our logo", "87D32798"}, {g_Parameters.Logo, g_Parameters.AltLogoTxt, g_Parameters.LogoCRC})
     End Sub
 
     <Fact>
     Public Sub MiscellaneousSavesSeparatorAndOptionsCaption()
-        Using objMain As frmMain = OpenMain(RENRAVEL)
-            Press(AddressOf objMain.Command2.PerformClick, Sub(objForm)
-                                        With CType(objForm, frmCstmzST)
-                                            .txtSprtrTxt.Text = "Details" : .txtOptnCptn.Text = "Meetings"
-                                            .cmdOK.PerformClick()
-                                        End With
-                                    End Sub)
-        End Using
-        Reread()
+        Job("Command2", Sub(objForm)
+                            With CType(objForm, frmCstmzST)
+                                .txtSprtrTxt.Text = "Details" : .txtOptnCptn.Text = "Meetings" : .cmdOK.PerformClick()
+                            End With
+                        End Sub, RENRAVEL)
         Assert.Equal({"Details", "Meetings", "0"}, {g_Parameters.SeparatorTxt, g_Parameters.OptnCptn, g_Parameters.Lngge})
     End Sub
 
     <Fact>
     Public Sub GlobalButtonSettingsSaveAccessProfileChoiceAndInsertPlace()
-        Using objMain As frmMain = OpenMain(RENRAVEL)
-            Press(AddressOf objMain.btnGlblStngs.PerformClick, Sub(objForm)
-                                            With CType(objForm, frmCstmzGlblBtnVlus)
-                                                .chkEdtAcs.Checked = False
-                                                .radUserChoice.Checked = True : .chkShowProfileButton.Checked = True
-                                                .txtOptnLbl.Text = ""
-                                                .rdoInsrtAbvSgntr.Checked = True
-                                                .cmdOK.PerformClick()
-                                            End With
-                                        End Sub)
-        End Using
-        Reread()
+        Job("btnGlblStngs", Sub(objForm)
+                                With CType(objForm, frmCstmzGlblBtnVlus)
+                                    .chkEdtAcs.Checked = False : .radUserChoice.Checked = True : .chkShowProfileButton.Checked = True
+                                    .txtOptnLbl.Text = "" : .rdoInsrtAbvSgntr.Checked = True : .cmdOK.PerformClick()
+                                End With
+                            End Sub, RENRAVEL)
         Assert.Equal({"0", "2", "1", "1", "Show Profile DropDown", "_MailAutoSig"},
                      {g_Parameters.EditAccess, g_Parameters.PrflBtnRadio, g_Parameters.ShwPrflBtn, g_Parameters.ShwPrflOptnChkBx, g_Parameters.PrflOptnChkBxLbl, g_Parameters.Insert})
+    End Sub
+
+    ''' <summary>
+    ''' Done ends the whole program (End), so it is pressed in a child process: a launcher exe
+    ''' written beside the test's data runs PressDone, which prints "shown" once the main window is
+    ''' up and exits with 3 if Done returns.
+    ''' </summary>
+    <Fact>
+    Public Sub DoneEndsTheProgram()
+        Dim strDir As String = Path.GetDirectoryName(NewDataFolder())
+        Dim objAsm As AssemblyBuilder = AppDomain.CurrentDomain.DefineDynamicAssembly(New AssemblyName("DoneLauncher"), AssemblyBuilderAccess.Save, strDir)
+        Dim objType As TypeBuilder = objAsm.DefineDynamicModule("DoneLauncher", "DoneLauncher.exe").DefineType("Launcher")
+        Dim objMain As MethodBuilder = objType.DefineMethod("Main", MethodAttributes.Public Or MethodAttributes.Static)
+        objMain.GetILGenerator.Emit(OpCodes.Call, GetType(CustomizationTests).GetMethod("PressDone"))
+        objMain.GetILGenerator.Emit(OpCodes.Ret)
+        objType.CreateType()
+        objAsm.SetEntryPoint(objMain)
+        objAsm.Save("DoneLauncher.exe")
+        Dim objStart As New ProcessStartInfo("mono", """" & Path.Combine(strDir, "DoneLauncher.exe") & """") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        objStart.EnvironmentVariables("MONO_PATH") = Path.GetDirectoryName(GetType(CustomizationTests).Assembly.Location)
+        Using objProc As Process = Process.Start(objStart)
+            If Not objProc.WaitForExit(60000) Then objProc.Kill()
+            Assert.Equal("shown", objProc.StandardOutput.ReadToEnd.Trim)
+            Assert.Equal(0, objProc.ExitCode)
+        End Using
+    End Sub
+
+    Public Shared Sub PressDone()
+        Dim objMain As New frmMain
+        objMain.Show()
+        Console.WriteLine("shown")
+        objMain.cmdDone.PerformClick()
+        Environment.Exit(3)
     End Sub
 
     ''' <summary>
@@ -269,15 +262,11 @@ Public Class CustomizationTests
     <InlineData(3, "rdoProfile", "", "5")>
     Public Sub TypeChoiceShowsItsFramesAndSavesItsCode(ByVal intBtn As Integer, ByVal strRadio As String, ByVal strFrames As String, ByVal strCode As String)
         Dim strShown As String = Nothing
-        Using objMain As frmMain = OpenMain()
-            Press(AddressOf CType(objMain.grpBtns.Controls("cmdBtn" & intBtn), Button).PerformClick,
-                  Sub(objForm)
-                      CType(objForm.Controls(strRadio), RadioButton).Checked = True
-                      strShown = Join({"grpTextHyperlink1", "frmSchdlTxt", "frmWD", "frmCspBtnID", "grpWlcmStUp"}.Where(Function(n) objForm.Controls(n).Visible).ToArray)
-                      CType(objForm, frmCstmzBtns).cmdOK.PerformClick()
-                  End Sub)
-        End Using
-        Reread()
+        Job("cmdBtn" & intBtn, Sub(objForm)
+                                   CType(objForm.Controls.Find(strRadio, True)(0), RadioButton).Checked = True
+                                   strShown = String.Join(" ", {"grpTextHyperlink1", "frmSchdlTxt", "frmWD", "frmCspBtnID", "grpWlcmStUp"}.Where(Function(n) objForm.Controls.Find(n, True)(0).Visible))
+                                   CType(objForm, frmCstmzBtns).cmdOK.PerformClick()
+                               End Sub)
         Assert.Equal(strFrames, strShown)
         Assert.Equal(strCode, CBButtonArray(13, intBtn))
     End Sub
@@ -328,13 +317,13 @@ Public Class CustomizationTests
     ''' A button's caption is required for groups 1 and 2 only; a participant code must be a number.
     ''' </summary>
     <Theory>
-    <InlineData(False, "", "", "")>
-    <InlineData(True, "", "", "Message ID 6009 Caption is a required field")>
-    <InlineData(False, "", "12a", "Message ID 6010 The Participant Code must be numeric.")>
-    Public Sub CheckRequiredBtnFieldsWantsCaptionForGroups1And2AndANumericCode(ByVal blnGrp2 As Boolean, ByVal strCptn As String, ByVal strCode As String, ByVal strExpected As String)
+    <InlineData(False, "", "")>
+    <InlineData(True, "", "Message ID 6009 Caption is a required field")>
+    <InlineData(False, "12a", "Message ID 6010 The Participant Code must be numeric.")>
+    Public Sub CheckRequiredBtnFieldsWantsCaptionForGroups1And2AndANumericCode(ByVal blnGrp1 As Boolean, ByVal strCode As String, ByVal strExpected As String)
         ofrmCstmzBtns = New frmCstmzBtns
-        ofrmCstmzBtns.chkGrp3.Checked = True : ofrmCstmzBtns.chkGrp2.Checked = blnGrp2
-        ofrmCstmzBtns.txtCptn.Text = strCptn : ofrmCstmzBtns.txtPrtcpntCd.Text = strCode
+        ofrmCstmzBtns.chkGrp3.Checked = True : ofrmCstmzBtns.chkGrp1.Checked = blnGrp1
+        ofrmCstmzBtns.txtCptn.Text = "" : ofrmCstmzBtns.txtPrtcpntCd.Text = strCode
         Dim strMsg As String = Nothing
         Assert.Equal(strExpected = "", CheckRequiredBtnFields(strMsg))
         Assert.Equal(strExpected, strMsg)
@@ -375,38 +364,6 @@ Public Class CustomizationTests
         ofrmCstmzGlblBtnVlus.chkShowProfileButton.Checked = blnShow
         ToArray("frmCstmzGlblBtnVlus")
         Assert.Equal({strRadioVlu, strShwBtn, strShwChkBx}, {g_Parameters.PrflBtnRadio, g_Parameters.ShwPrflBtn, g_Parameters.ShwPrflOptnChkBx})
-    End Sub
-
-    ''' <summary>
-    ''' Done ends the whole program (End), so it is pressed in a child process: a launcher written
-    ''' here runs PressDone, which prints "shown" once the main window is up.
-    ''' </summary>
-    <Fact>
-    Public Sub DoneEndsTheProgram()
-        NewDataFolder()
-        Dim strDir As String = Path.GetDirectoryName(GetType(CustomizationTests).Assembly.Location)
-        Dim objAsm As AssemblyBuilder = AppDomain.CurrentDomain.DefineDynamicAssembly(New AssemblyName("DoneLauncher"), AssemblyBuilderAccess.Save, strDir)
-        Dim objType As TypeBuilder = objAsm.DefineDynamicModule("DoneLauncher", "DoneLauncher.exe").DefineType("Launcher")
-        Dim objMain As MethodBuilder = objType.DefineMethod("Main", MethodAttributes.Public Or MethodAttributes.Static)
-        objMain.GetILGenerator.Emit(OpCodes.Call, GetType(CustomizationTests).GetMethod("PressDone"))
-        objMain.GetILGenerator.Emit(OpCodes.Ret)
-        objType.CreateType()
-        objAsm.SetEntryPoint(objMain)
-        objAsm.Save("DoneLauncher.exe")
-        Using objProc As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(strDir, "DoneLauncher.exe") & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            Dim strOut As String = objProc.StandardOutput.ReadToEnd
-            objProc.WaitForExit()
-            Assert.Equal("shown", strOut.Trim)
-            Assert.Equal(0, objProc.ExitCode)
-        End Using
-    End Sub
-
-    Public Shared Sub PressDone()
-        Dim objMain As New frmMain
-        objMain.Show()
-        Console.WriteLine("shown")
-        objMain.cmdDone.PerformClick()
-        Environment.Exit(3)
     End Sub
 
 End Class
