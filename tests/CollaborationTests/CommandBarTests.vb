@@ -17,8 +17,6 @@ Public Class CommandBarTests
     ''' </summary>
     Private Shared Function Session(Optional ByVal blnWord As Boolean = True, Optional ByVal strCntrlBtn As String = "0", Optional ByVal strVersion As String = "11.0") As AddinSession
         Return New AddinSession(strVersion, blnWord, Sub(strData)
-                                                         SetIni(strData, "Button 3", 12, "7")
-                                                         SetIni(strData, "Button 4", 12, "7")
                                                          SetIni(strData, "CntrlBtn", -1, strCntrlBtn)
                                                      End Sub)
     End Function

@@ -93,6 +93,24 @@ Public Class CustomizationTests
     End Sub
 
     <Fact>
+    Public Sub TheAddinShowsAndWritesTheButtonSavedHere()
+        Job("cmdBtn0", Sub(objForm)
+                           With CType(objForm, frmCstmzBtns)
+                               .txtCptn.Text = "Bridge" : .txtTHTxt0.Text = "Call the bridge now"
+                               .cmdOK.PerformClick()
+                           End With
+                       End Sub)
+        Dim strSaved As String = g_IniFileName
+        Using objSession As New AddinSession(blnWord:=False, objBeforeLoad:=Sub(strData) File.Copy(strSaved, Path.Combine(strData, "JCSOAdIn.ini"), True))
+            Dim objBtn As Xml.Linq.XElement = objSession.Ribbon("Microsoft.Outlook.Mail.Compose").Descendants.First(Function(x) CStr(x.Attribute("id")) = "EmlHmGrp1Btn0Std")
+            Assert.Equal("Bridge", CStr(objBtn.Attribute("label")).Trim)
+            Dim objMail As Object = objSession.NewItem(Microsoft.Office.Interop.Outlook.OlItemType.olMailItem)
+            objSession.Click("Microsoft.Outlook.Mail.Compose", "EmlHmGrp1Btn0Std")
+            Assert.Contains("Call the bridge now", CStr(objMail.HTMLBody))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ScheduleButtonSavesItsTextWithoutBlanksBeforeLineBreaksAndItsLocation()
         Job("cmdBtn1", Sub(objForm)
                            With CType(objForm, frmCstmzBtns)

@@ -52,6 +52,7 @@ Friend Module TestSupport
         Private ReadOnly m_objAnswer As Action(Of Form)
         Private ReadOnly m_objTimer As System.Threading.Timer
         Private ReadOnly m_colSeen As New List(Of Form)
+        Private ReadOnly m_colTicks As New Dictionary(Of Form, Integer)
         Public ReadOnly Shown As New List(Of String)
 
         Public Sub New(ByVal objAnswer As Action(Of Form))
@@ -71,6 +72,10 @@ Friend Module TestSupport
             For Each objForm As Form In colForms
                 SyncLock m_colSeen
                     If Not objForm.Visible OrElse Not objForm.Modal OrElse m_colSeen.Contains(objForm) Then Continue For
+                    ' A Load that pumps messages (DoEvents) shows the form before it ends: answer it
+                    ' once it has stayed visible for three looks.
+                    m_colTicks(objForm) = If(m_colTicks.ContainsKey(objForm), m_colTicks(objForm), 0) + 1
+                    If m_colTicks(objForm) < 3 Then Continue For
                     m_colSeen.Add(objForm)
                 End SyncLock
                 objForm.BeginInvoke(New Action(Sub()
