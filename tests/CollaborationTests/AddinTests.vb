@@ -103,4 +103,72 @@ Public Class AddinTests
         Assert.Null(g_Ribbon)
     End Sub
 
+    <Fact>
+    Public Sub RplcVrblsFillsProfileValuesAndLineBreaksPerFormat()
+        Using objSession As New AddinSession
+            Assert.Equal("Code 246810<BR>end", RplcVrbls("Code #CSPPRMTR0##NewLine#end", "HTML"))
+            Assert.Equal("Code 246810" & Environment.NewLine & "end", RplcVrbls("Code #cspprmtr0##NewLine#end", "Text"))
+            Assert.Equal("", RplcVrbls(Nothing, "Text"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EditTextBodyAddsChangesAndDeletesTheRememberedLine()
+        Dim strBdy As String = "Hello"
+        g_LineChanges = 1
+        EditTextBody(strBdy, "Conference details", "", "", "Meet at 10", "", 1, 3)
+        Assert.Matches("^Hello\r\n\r\nConference details(\r\n)+Meet at 10", strBdy)
+        g_LineChanges = 2
+        EditTextBody(strBdy, "Conference details", "", "", "Meet at 11", "", 1, 3)
+        Assert.Contains("Meet at 11", strBdy)
+        Assert.DoesNotContain("Meet at 10", strBdy)
+        g_LineChanges = 3
+        EditTextBody(strBdy, "Conference details", "", "", "Meet at 11", "", 1, 3)
+        Assert.DoesNotContain("Meet at", strBdy)
+        Assert.Contains("Conference details", strBdy)
+        g_LineChanges = 0
+    End Sub
+
+    <Fact>
+    Public Sub ButtonsAndParametersWrittenToTheIniReadBack()
+        Using objSession As New AddinSession
+            CBButtonArray(CBB_INDX_CPTN, 2) = "Meet | now"
+            g_Parameters.SeparatorTxt = "-- Conference --"
+            Assert.True(UpdateData())
+            CBButtonArray(CBB_INDX_CPTN, 2) = ""
+            Assert.True(ReadData())
+            DeCryptButtons()
+            Assert.Equal("Meet | now", CBButtonArray(CBB_INDX_CPTN, 2))
+            Assert.Equal("Dial-in", CBButtonArray(CBB_INDX_CPTN, 0))
+            Assert.Equal("-- Conference --", g_Parameters.SeparatorTxt)
+        End Using
+    End Sub
+
+    <Theory>
+    <InlineData("")>
+    <InlineData("key;Example CSP;user;ABC;1;;;")>
+    <InlineData("a|b ""quoted"" ü" & vbCrLf & "next")>
+    Public Sub CryptoRoundTripsIntoAPrintableTokenWithoutSeparators(ByVal strValue As String)
+        Dim objCrypto As New cls_Crypto
+        Dim strToken As String = objCrypto.Crypt(strValue, 10)
+        Assert.Matches("^[A-Za-z0-9+/=]{13,}$", strToken)
+        Assert.Equal(strValue, objCrypto.Decrypt(strToken))
+        Assert.NotEqual(strToken, objCrypto.Crypt(strValue, 10))
+    End Sub
+
+    <Fact>
+    Public Sub CryptoDecryptsForeignTextToEmpty()
+        Dim objCrypto As New cls_Crypto
+        Assert.Equal("", objCrypto.Decrypt(Nothing))
+        Assert.Equal("", objCrypto.Decrypt("Dial-in|"))
+        Assert.Equal("", objCrypto.Decrypt("QUJD"))
+    End Sub
+
+    <Fact>
+    Public Sub Crc32GivesTheStandardValueAndEmptyForAMissingFile()
+        Dim objCrc As New CRC32
+        Assert.Equal("CBF43926", objCrc.GetCrc32String(New MemoryStream(Text.Encoding.ASCII.GetBytes("123456789"))))
+        Assert.Equal("", objCrc.GetCrc32(Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString("N"))))
+    End Sub
+
 End Class
