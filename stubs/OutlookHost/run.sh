@@ -8,7 +8,8 @@
 # its files under the literal name "config\Collaboration Addin\...": Bitmap and Image.FromFile open
 # files natively, where MONO_IOMAP does not turn the code's "\" into "/". Starts Xvfb :99 when no
 # DISPLAY is set, and runs bin/OutlookHost.exe with the given switches (--version 11.0, --no-word).
-# Commands come from standard input; type help. With --prepare it only makes the folder (tests).
+# HOST_DATA names another folder holding a "Collaboration Addin" to install instead (e.g. the one
+# the customization program edited). Commands come from standard input; type help. With --prepare it only makes the folder (tests).
 set -e
 ROOT=$(cd "$(dirname "$0")/../.." && pwd)
 WORK=${HOST_WORK:-$ROOT/run/host}
@@ -20,7 +21,7 @@ cp "$ROOT/bin/OutlookHost.exe" "$WORK/c:/windows/system32/kernel32.dll"
 cp "$ROOT/bin/OutlookHost.exe" "$WORK/c:\\windows\\system32\\kernel32.dll"
 [ -L "$WORK/file:" ] || ln -s / "$WORK/file:"
 rm -rf "$XDG_CONFIG_HOME/Collaboration Addin"
-cp -r "$ROOT/002_CysaNexCollaborationAddin/Collaboration Addin" "$XDG_CONFIG_HOME/"
+cp -r "${HOST_DATA:-$ROOT/002_CysaNexCollaborationAddin}/Collaboration Addin" "$XDG_CONFIG_HOME/"
 find "$WORK" -maxdepth 1 -name 'config\\*' -exec rm -f {} +
 (cd "$XDG_CONFIG_HOME" && find "Collaboration Addin" -type f) | while read -r F; do
     ln -s "$XDG_CONFIG_HOME/$F" "$WORK/config\\$(echo "$F" | tr / '\\')"

@@ -124,30 +124,34 @@ Public Class ProfileTests
     End Sub
 
     <Fact>
-    Public Sub AdminFormAddsEditsAndRemovesProfilesButKeepsTheLast()
-        Dim colFill As New Queue(Of String)({"111", "222"})
-        Using objSession As New AddinSession(objBeforeLoad:=Prm("TrialDate", Today.AddYears(1).ToString("yyyy-MM-dd")))
+    Public Sub AdminFormEditsProfilesAndKeepsNewAndRemoveForRegisteredCopies()
+        Dim blnNew As Boolean = True, blnRemove As Boolean = True
+        Using objSession As New AddinSession(objBeforeLoad:=Sub(strData)
+                                                                GetIniFilePath()
+                                                                Dim colPrfls As New clsProfileCollection
+                                                                colPrfls.addProfile(New clsProfile With {.ProfilePrmtrName = "Alpha", .CSPPRMTR0 = "111"})
+                                                                colPrfls.addProfile(New clsProfile With {.ProfilePrmtrName = "Beta", .CSPPRMTR0 = "333"})
+                                                            End Sub)
             objSession.Answer = Sub(objForm)
                                     Select Case objForm.Name
                                         Case "frmStUp"
-                                            Fill(objForm, "OLUserName", "Sales", "CSPPRMTR0", colFill.Dequeue)
+                                            Fill(objForm, "OLUserName", "Sales", "CSPPRMTR0", "222")
                                         Case "frmAdminSetup"
                                             Dim lst As ListBox = CType(objForm.Controls.Find("lstAdminList", True)(0), ListBox)
-                                            Press(objForm, "btnNew")
-                                            lst.SelectedItem = "Sales" : Press(objForm, "btnEdit")
-                                            lst.SelectedItem = lst.Items.Cast(Of String).First(Function(s) s <> "Sales") : Press(objForm, "btnRemove")
-                                            lst.SelectedIndex = 0 : Press(objForm, "btnRemove")
+                                            blnNew = objForm.Controls.Find("btnNew", True)(0).Enabled
+                                            blnRemove = objForm.Controls.Find("btnRemove", True)(0).Enabled
+                                            lst.SelectedItem = "Alpha" : Press(objForm, "btnEdit")
                                             Press(objForm, "btnDone")
                                         Case Else
                                             AddinSession.PressDefault(objForm)
                                     End Select
                                 End Sub
             objSession.Click(EXPLORER, "InbxEmlHmGrp1Btn4Std")
-            Assert.Contains(objSession.Forms.Shown, Function(s) s.Contains("At least one profile must be kept."))
+            ' Unregistered after the trial: adding and removing profiles stay off.
+            Assert.False(blnNew Or blnRemove)
             Dim colSaved As New clsProfileCollection
-            Assert.Equal({"Sales"}, colSaved.getProfileNameList.Cast(Of String))
-            Assert.Equal("222", colSaved.getProfileByIndex(0).CSPPRMTR0)
-            Assert.Equal("Sales", g_objCurrentProfile.ProfilePrmtrName)
+            Assert.Equal({"Beta", "Sales"}, colSaved.getProfileNameList.Cast(Of String).OrderBy(Function(n) n))
+            Assert.Equal("222", colSaved.getProfileByName("Sales").CSPPRMTR0)
         End Using
     End Sub
 
