@@ -11,37 +11,12 @@ Imports CysaNex.CollaborationAddin
 Public Class CommandBarTests
 
     ''' <summary>
-    ''' The add-in loaded in Outlook 2003 on the shipped data, with the Custom and Setup buttons
-    ''' also shown on the explorer (mask 7), so that its third bar is built; strCntrlBtn "1" puts
-    ''' the buttons in a drop-down.
+    ''' The add-in loaded in Outlook 2003 on the shipped data; strCntrlBtn "1" puts the buttons in
+    ''' a drop-down.
     ''' </summary>
     Private Shared Function Session(Optional ByVal blnWord As Boolean = True, Optional ByVal strCntrlBtn As String = "0", Optional ByVal strVersion As String = "11.0") As AddinSession
-        Return New AddinSession(strVersion, blnWord, Sub(strData)
-                                                         SetIni(strData, "CntrlBtn", -1, strCntrlBtn)
-                                                     End Sub)
+        Return New AddinSession(strVersion, blnWord, Prm("CntrlBtn", strCntrlBtn))
     End Function
-
-    ''' <summary>
-    ''' Sets field intField of the INI entry strEntry ("Button 3"), or with intField -1 the value
-    ''' of the parameter strEntry, encrypted as stored.
-    ''' </summary>
-    Private Shared Sub SetIni(ByVal strData As String, ByVal strEntry As String, ByVal intField As Integer, ByVal strValue As String)
-        Dim objCrypto As New cls_Crypto
-        Dim strFl As String = Path.Combine(strData, "JCSOAdIn.ini")
-        Dim strLns() As String = File.ReadAllLines(strFl)
-        For i As Integer = 0 To strLns.Length - 1
-            Dim strPrts() As String = strLns(i).Split(New Char() {"="c}, 2)
-            Dim strFlds() As String = strPrts.Last.Split("|"c)
-            If intField < 0 AndAlso strPrts(0) = "Parameters" Then
-                intField = Array.FindIndex(strFlds, Function(f) objCrypto.Decrypt(f) = strEntry) + 1
-            ElseIf strPrts(0) <> strEntry Then
-                Continue For
-            End If
-            strFlds(intField) = objCrypto.Crypt(strValue, 0)
-            strLns(i) = strPrts(0) & "=" & String.Join("|", strFlds)
-        Next
-        File.WriteAllLines(strFl, strLns)
-    End Sub
 
     Private Shared Function Tags(ByVal objCtls As CommandBarControls) As String()
         Return objCtls.Cast(Of CommandBarControl).Select(Function(c) c.Tag).ToArray

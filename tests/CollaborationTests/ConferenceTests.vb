@@ -15,20 +15,6 @@ Public Class ConferenceTests
     Private Const APPOINTMENT As String = "Microsoft.Outlook.Appointment"
 
     ''' <summary>
-    ''' frmSchdl gets objFill and its OK; every other form the session's default answer.
-    ''' </summary>
-    Private Shared Function Schedule(ByVal objFill As Action(Of frmSchdl)) As Action(Of Form)
-        Return Sub(objForm)
-                   If TypeOf objForm Is frmSchdl Then
-                       objFill(CType(objForm, frmSchdl))
-                       If objForm.Visible Then CType(objForm, frmSchdl).cmdOK.PerformClick()
-                   Else
-                       AddinSession.PressDefault(objForm)
-                   End If
-               End Sub
-    End Function
-
-    ''' <summary>
     ''' A web-conference stand-in on a free port that the settings' HstNm names.
     ''' </summary>
     Private Shared Function StartConferenceServer() As WebConferenceServer.WebConferenceServer

@@ -38,12 +38,7 @@ Public Class CookieTests
                           URL & vbTab & "Button1=Caption%3DCookie%20Mail%7C;Parameters=Message%20Text%3DHello%20from%20cookies%7CCustom%20Parameter%201%3DC-42%7C" &
                           "Alt%20Logo%20Displayed%3D1%7CAlt%20Logo%20Name%3DCookieLogo.jpg%7C;Logo=" & Convert.ToBase64String(Text.Encoding.ASCII.GetBytes("123456789")) & ";")
         Environment.SetEnvironmentVariable("COOKIE_FILE", strCookies)
-        Using objSession As New AddinSession(objBeforeLoad:=Sub(strData)
-                                                                GetIniFilePath() : g_Parameters.Read()
-                                                                g_Parameters.UpdateParameter("UseCookies", "1")
-                                                                g_Parameters.UpdateParameter("CstmztnFlNm", URL)
-                                                                g_Parameters.Write()
-                                                            End Sub)
+        Using objSession As New AddinSession(objBeforeLoad:=Prm("UseCookies", "1", "CstmztnFlNm", URL))
             Assert.DoesNotContain(objSession.Forms.Shown, Function(s) s.Contains("Message ID"))
             Dim objBtn As XElement = objSession.Ribbon("Microsoft.Outlook.Mail.Compose").Descendants.First(Function(x) CStr(x.Attribute("id")) = "EmlHmGrp1Btn0Std")
             Assert.Equal("Cookie Mail", CStr(objBtn.Attribute("label")).Trim)

@@ -15,19 +15,6 @@ Public Class ProfileTests
     Private Const EXPLORER As String = "Microsoft.Outlook.Explorer"
 
     ''' <summary>
-    ''' Before the load: sets the parameters (name, value pairs) in the session's INI.
-    ''' </summary>
-    Private Shared Function Prm(ParamArray arrVals() As String) As Action(Of String)
-        Return Sub(strData)
-                   GetIniFilePath() : g_Parameters.Read()
-                   For i As Integer = 0 To arrVals.Length - 1 Step 2
-                       g_Parameters.UpdateParameter(arrVals(i), arrVals(i + 1))
-                   Next
-                   g_Parameters.Write()
-               End Sub
-    End Function
-
-    ''' <summary>
     ''' A parameter as saved in the INI.
     ''' </summary>
     Private Shared Function Saved(ByVal strKey As String) As String

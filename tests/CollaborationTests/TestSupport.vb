@@ -43,6 +43,35 @@ Friend Module TestSupport
     End Sub
 
     ''' <summary>
+    ''' Before the load (AddinSession's objBeforeLoad): sets the parameters (name, value pairs) in the
+    ''' session's INI through the add-in's own clsParameters.
+    ''' </summary>
+    Friend Function Prm(ParamArray arrVals() As String) As Action(Of String)
+        Return Sub(strData)
+                   GetIniFilePath() : g_Parameters.Read()
+                   For i As Integer = 0 To arrVals.Length - 1 Step 2
+                       g_Parameters.UpdateParameter(arrVals(i), arrVals(i + 1))
+                   Next
+                   g_Parameters.Write()
+               End Sub
+    End Function
+
+    ''' <summary>
+    ''' An answer: frmSchdl gets objFill and its OK (unless objFill closed it); every other form the
+    ''' session's default answer.
+    ''' </summary>
+    Friend Function Schedule(ByVal objFill As Action(Of frmSchdl)) As Action(Of Form)
+        Return Sub(objForm)
+                   If TypeOf objForm Is frmSchdl Then
+                       objFill(CType(objForm, frmSchdl))
+                       If objForm.Visible Then CType(objForm, frmSchdl).cmdOK.PerformClick()
+                   Else
+                       AddinSession.PressDefault(objForm)
+                   End If
+               End Sub
+    End Function
+
+    ''' <summary>
     ''' Hands each modal form that becomes visible to the answer function once, on the form's own
     ''' thread, and keeps the names of the forms and the texts of the message forms it saw.
     ''' </summary>

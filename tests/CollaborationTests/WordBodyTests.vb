@@ -26,20 +26,6 @@ Public Class WordBodyTests
         Return CType(objItm.GetInspector.WordEditor, Word.Document)
     End Function
 
-    ''' <summary>
-    ''' frmSchdl gets objFill and its OK (unless objFill closed it); other forms the default answer.
-    ''' </summary>
-    Private Shared Function Schedule(ByVal objFill As Action(Of frmSchdl)) As Action(Of Form)
-        Return Sub(objForm)
-                   If TypeOf objForm Is frmSchdl Then
-                       objFill(CType(objForm, frmSchdl))
-                       If objForm.Visible Then CType(objForm, frmSchdl).cmdOK.PerformClick()
-                   Else
-                       AddinSession.PressDefault(objForm)
-                   End If
-               End Sub
-    End Function
-
     <Fact>
     Public Sub TextButtonOnAWordMailWritesSeparatorLogoMessageAndItsLinesAboveTheLogo()
         Using objSession As New AddinSession
