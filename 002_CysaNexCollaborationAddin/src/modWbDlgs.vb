@@ -194,6 +194,9 @@ Module modWbDlgs
         Else
             m_frmWD.optOneTmPrtcpntCd.Checked = True
         End If
+        ' .NET fills the checked option's box through its Click when it takes the focus as the
+        ' form opens; Mono raises no such Click, so the box is filled here.
+        If g_objWD.PrtcpntCdindx <> -1 Then onOptPrtcpntCd_Click(g_objWD.PrtcpntCdindx, m_frmWD)
     End Sub
 #End Region
 #Region "DoAllocateConference: Allocate Conference and Initial Participant Code"

@@ -640,7 +640,9 @@ Module Program
         Dim c As Control = Frm.Controls.Find(strNm, True).FirstOrDefault
         If intEq > 0 Then
             If c Is Nothing Then Console.WriteLine("no field " & strNm) : Exit Sub
+            c.Focus()
             c.Text = Arg.Substring(intEq + 1).Trim
+            Frm.SelectNextControl(c, True, True, True, True) ' leaves the field as Tab does, so it validates
             Console.WriteLine(strNm & " = """ & c.Text & """")
             Exit Sub
         End If

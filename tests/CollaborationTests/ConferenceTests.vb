@@ -79,6 +79,36 @@ Public Class ConferenceTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' OK at once: the dialog's box holds the settings' permanent code on a new item, and the
+    ''' item's one-time code when the item is opened again.
+    ''' </summary>
+    <Fact>
+    Public Sub WebConferenceDialogOpensWithTheCodeOfItsChoiceInItsBox()
+        Using objSession As New AddinSession
+            Dim objServer = StartConferenceServer()
+            Dim objOK As Action(Of Form) = Sub(objForm)
+                                               If TypeOf objForm Is frmWD Then CType(objForm, frmWD).btnOK.PerformClick() Else AddinSession.PressDefault(objForm)
+                                           End Sub
+            objSession.Answer = objOK
+            Dim objAppt As Outlook.AppointmentItem = objSession.NewItem(Outlook.OlItemType.olAppointmentItem)
+            objSession.Click(APPOINTMENT, "AptHmGrp2Btn2Std")
+            Assert.Equal("135790", objAppt.UserProperties("PC").Value)
+            Assert.Contains("Participant code: 135790,", objAppt.Body)
+            objAppt.RaiseClose()
+
+            Dim colCodes As New List(Of String)
+            objSession.Answer = ChooseOneTimeCode(colCodes)
+            objAppt = objSession.NewItem(Outlook.OlItemType.olAppointmentItem)
+            objSession.Click(APPOINTMENT, "AptHmGrp2Btn2Std")
+            objSession.Answer = objOK
+            objSession.Click(APPOINTMENT, "AptHmGrp2Btn2Std")
+            Assert.Equal(colCodes.Single, objAppt.UserProperties("PC").Value)
+            Assert.DoesNotContain(objSession.Forms.Shown, Function(s) s.Contains("Message ID 8001"))
+            objServer.Stop()
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ActivateWithAKeyIsRefusedWith1004AndLeavesTheAddinUnregistered()
         Dim objServer As New ActivationServer.ActivationServer
