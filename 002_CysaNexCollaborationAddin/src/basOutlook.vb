@@ -80,7 +80,10 @@ Public Module basOutlook
     ''' dialog closes, not when it hides itself as the setup form does.
     ''' </summary>
     Public Sub ShwMsgMdl(ByVal frm As Form)
-        Dim colEnbld As List(Of Form) = System.Windows.Forms.Application.OpenForms.Cast(Of Form).Where(Function(f) f.Enabled).ToList
+        Dim colEnbld As New List(Of Form)
+        For Each f As Form In System.Windows.Forms.Application.OpenForms
+            If f.Enabled Then colEnbld.Add(f)
+        Next
         frm.ShowDialog()
         For Each f As Form In colEnbld
             If Not f.IsDisposed Then f.Enabled = True

@@ -829,14 +829,13 @@ Namespace Microsoft.Office.Interop.Outlook
     End Interface
 
     ''' <summary>
-    ''' The Options dialog's side of a page: OnStatusChange tells the host that Dirty may have
-    ''' changed.
+    ''' The Options dialog's side of a page.
     ''' </summary>
     Public Class PropertyPageSite
-        Public Event StatusChange()
-
+        ''' <summary>
+        ''' The page's Dirty may have changed: the stand-in's Options dialog has nothing to update.
+        ''' </summary>
         Public Sub OnStatusChange()
-            RaiseEvent StatusChange()
         End Sub
     End Class
 

@@ -22,13 +22,6 @@ Namespace Microsoft.Office.Interop.Word
         Public Sub RaiseWindowActivate(ByVal Doc As Document)
             RaiseEvent WindowActivate(Doc, Doc.m_Wn)
         End Sub
-
-        ''' <summary>
-        ''' Host: Word shuts down.
-        ''' </summary>
-        Public Sub RaiseQuit()
-            RaiseEvent Quit()
-        End Sub
     End Class
 
     ''' <summary>
@@ -134,51 +127,6 @@ Namespace Microsoft.Office.Interop.Word
         Friend Function PlnTxt() As String
             Return m_Txt.Replace(PCTR_CHR, "").Replace(vbCr, vbCrLf)
         End Function
-
-        ''' <summary>
-        ''' The text as the host prints it: [Name:...] around each bookmark, &lt;address|...&gt; around
-        ''' each hyperlink (address#subaddress when there is one), {file} for each picture, a line
-        ''' break for each paragraph mark.
-        ''' </summary>
-        Public Function MarkedText() As String
-            Dim lstMrks As New List(Of Tuple(Of Integer, Integer, Integer, String))
-            Dim sb As New StringBuilder
-            Dim i As Integer = 0
-            For Each b As Bookmark In m_Bkmrks
-                Mrk(lstMrks, b.Range, "[" & b.Name & ":", "]")
-            Next
-            For Each h As Hyperlink In m_Lnks
-                Mrk(lstMrks, h.m_Rng, "<" & h.Address & If(h.SubAddress = "", "", "#" & h.SubAddress) & "|", ">")
-            Next
-            lstMrks.Add(Tuple.Create(m_Txt.Length, 3, 0, ""))
-            lstMrks.Sort()
-            For Each t In lstMrks
-                For i = i To t.Item1 - 1
-                    If m_Txt(i) = vbCr Then
-                        sb.Append(Environment.NewLine)
-                    ElseIf m_Txt(i) = PCTR_CHR Then
-                        sb.Append("{" & Path.GetFileName(m_Shps.At(i).m_Fl) & "}")
-                    Else
-                        sb.Append(m_Txt(i))
-                    End If
-                Next
-                sb.Append(t.Item4)
-            Next
-            Return sb.ToString
-        End Function
-
-        ''' <summary>
-        ''' Where a span's marks go: at one place, closing marks (inner first) before empty spans
-        ''' before opening marks (outer first).
-        ''' </summary>
-        Private Shared Sub Mrk(ByVal lstMrks As List(Of Tuple(Of Integer, Integer, Integer, String)), ByVal r As Range, ByVal Opn As String, ByVal Cls As String)
-            If r.m_Strt = r.m_End Then
-                lstMrks.Add(Tuple.Create(r.m_Strt, 1, 0, Opn & Cls))
-            Else
-                lstMrks.Add(Tuple.Create(r.m_Strt, 2, -r.m_End, Opn))
-                lstMrks.Add(Tuple.Create(r.m_End, 0, -r.m_Strt, Cls))
-            End If
-        End Sub
 
         ''' <summary>
         ''' As Word reads text in: a line end (vbCrLf or vbLf) becomes a paragraph mark.
@@ -387,13 +335,6 @@ Namespace Microsoft.Office.Interop.Word
             Dim shp As New InlineShape(m_Doc.Spn(r), FileName)
             m_Lst.Add(shp)
             Return shp
-        End Function
-
-        ''' <summary>
-        ''' The picture at character position Pos.
-        ''' </summary>
-        Friend Function At(ByVal Pos As Integer) As InlineShape
-            Return m_Lst.Find(Function(x) Not x.m_Rng.m_Dead AndAlso x.m_Rng.m_Strt = Pos)
         End Function
 
         ''' <summary>

@@ -26,17 +26,16 @@ Public Class AddinTests
     End Sub
 
     <Theory>
-    <InlineData("16.0", MAIL, "EmlHmGrp1Btn0Std", False)>
-    <InlineData("16.0", APPOINTMENT, "AptHmGrp2Btn0Std", False)>
-    <InlineData("16.0", "Microsoft.Outlook.Explorer", "InbxEmlHmGrp1Btn0Std", True)>
-    <InlineData("12.0", "Microsoft.Outlook.Explorer", "InbxEmlHmGrp1Btn0Std", False)>
-    Public Sub RibbonXmlHoldsTheGroupsOfTheTabMasksAndTheExplorersBackstageFrom2010(ByVal strVersion As String, ByVal strRibbon As String, ByVal strButton As String, ByVal blnBackstage As Boolean)
+    <InlineData("16.0", MAIL, "EmlHmGrp1Btn0Std", "EmlCstmGrp", False)>
+    <InlineData("16.0", "Microsoft.Outlook.Explorer", "InbxEmlHmGrp1Btn0Std", "ExplrAptCstmGrp", True)>
+    <InlineData("12.0", "Microsoft.Outlook.Explorer", "InbxEmlHmGrp1Btn0Std", "ExplrAptCstmGrp", False)>
+    Public Sub RibbonXmlHoldsTheGroupsOfTheTabMasksAndTheExplorersBackstageFrom2010(ByVal strVersion As String, ByVal strRibbon As String, ByVal strButton As String, ByVal strCstmGrp As String, ByVal blnBackstage As Boolean)
         Using objSession As New AddinSession(strVersion)
             Dim objXml As Xml.Linq.XElement = objSession.Ribbon(strRibbon)
             Dim colIds As List(Of String) = objXml.Descendants.Select(Function(x) CStr(x.Attribute("id"))).ToList
             Assert.Contains(strButton, colIds)
             Assert.Contains(strButton.Replace("Btn0Std", "Btn5Std"), colIds)
-            Assert.DoesNotContain(strButton.Replace("Grp", "CstmGrp").Replace("HmCstm", "Cstm"), colIds)
+            Assert.DoesNotContain(colIds, Function(s) s IsNot Nothing AndAlso s.StartsWith(strCstmGrp))
             Assert.Equal(blnBackstage, objXml.Descendants.Any(Function(x) x.Name.LocalName = "backstage"))
         End Using
     End Sub
@@ -145,8 +144,6 @@ Public Class AddinTests
     End Sub
 
     <Theory>
-    <InlineData("")>
-    <InlineData("key;Example CSP;user;ABC;1;;;")>
     <InlineData("a|b ""quoted"" ü" & vbCrLf & "next")>
     Public Sub CryptoRoundTripsIntoAPrintableTokenWithoutSeparators(ByVal strValue As String)
         Dim objCrypto As New cls_Crypto

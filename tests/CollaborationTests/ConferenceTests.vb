@@ -231,12 +231,12 @@ Public Class ConferenceTests
     End Sub
 
     ''' <summary>
-    ''' Refusals that RegisterWithRENRAVEL tells apart: no key sent (1010), a bad key (1004) and an
-    ''' activation server that cannot be reached (no reply: 1008).
+    ''' Refusals that RegisterWithRENRAVEL tells apart besides a bad key (1004, which
+    ''' ActivateWithAKeyIsRefusedWith1004AndLeavesTheAddinUnregistered shows): no key sent (1010) and
+    ''' an activation server that cannot be reached (no reply: 1008).
     ''' </summary>
     <Theory>
     <InlineData("", True, "Message ID 1010 - Incorrect data sent")>
-    <InlineData("42", True, "Message ID 1004 - 42 is not a valid Key.")>
     <InlineData("42", False, "Message ID 1008 - ")>
     Public Sub RegisterWithRENRAVELShowsTheRefusalAndStaysUnregistered(ByVal strKey As String, ByVal blnServer As Boolean, ByVal strMsg As String)
         Dim objServer As New ActivationServer.ActivationServer

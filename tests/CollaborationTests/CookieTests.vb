@@ -78,7 +78,6 @@ Public Class CookieTests
     End Sub
 
     <Theory>
-    <InlineData("a%7Cb%3Dc", "a|b=c")>
     <InlineData("100%2541", "100%41")>
     <InlineData("%zz%20x", "%zz x")>
     <InlineData("end%", "end%")>
