@@ -201,6 +201,18 @@ Friend Class frmCstmzCB
         ON_grdGroupLocations_CellContentClick(e.RowIndex, e.ColumnIndex)
     End Sub
 
+    ''' <summary>
+    ''' Mono's check-box cells show only Boolean and CheckState values, not the columns' TrueValue
+    ''' "1", and store a tick as True, which CInt makes -1. Each group cell therefore holds a
+    ''' CheckState: it shows, and CInt gives the 1 or 0 that the save weighs into the bit mask.
+    ''' </summary>
+    Private Sub grdGroupLocations_CellValueChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdGroupLocations.CellValueChanged
+        If e.RowIndex < 0 Or e.ColumnIndex < 1 Then Exit Sub
+        With grdGroupLocations.Rows(e.RowIndex).Cells(e.ColumnIndex)
+            If Not TypeOf .Value Is CheckState Then .Value = If(CBool(.Value), CheckState.Checked, CheckState.Unchecked)
+        End With
+    End Sub
+
     Private Const frmCstmzCB_marker As String = "^*|frmCstmzCB.frm,$Revision: 1 $,$Date: 4/27/13 6:10p $|"
 
     ''' <summary>

@@ -24,5 +24,8 @@ Friend Class frmCstmzWD
 	Private Sub frmCstmzWD_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
         onWDForm_Load()
+        ' Mono's font scaling widens the form but leaves its height short of the scaled buttons: the
+        ' designer's margin of 9 stays below OK.
+        ClientSize = New Size(ClientSize.Width, cmdOK.Bottom + 9)
     End Sub
 End Class

@@ -237,7 +237,7 @@ Friend Class frmMain
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
         ' An empty address does nothing; otherwise the shell opens it with its default handler.
         If g_Parameters.UserGuideURL <> "" Then
-            System.Diagnostics.Process.Start(g_Parameters.UserGuideURL)
+            OpnAdrs(g_Parameters.UserGuideURL)
         End If
     End Sub
 

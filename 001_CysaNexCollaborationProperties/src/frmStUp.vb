@@ -77,7 +77,7 @@ Friend Class frmStUp
 
     Private Sub LnkQckStrt_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LnkQckStrt.LinkClicked
 
-        Call Diagnostics.Process.Start("www.cysanex.com/documents/QuickStart.pdf")
+        Call OpnAdrs("www.cysanex.com/documents/QuickStart.pdf")
 
     End Sub
 

@@ -241,8 +241,10 @@ Module mdlOnCstmzBtns
 
                 .txtSubject.Text = ParametersINI.CBButtonArray(24, g_Btn)
 
-                ' Fixed width wide enough for frmTyp placed beside frmAprnc.
-                ofrmCstmzBtns.Width = 775
+                ' Wide enough for frmTyp placed beside frmAprnc and the text frames below, with the
+                ' text frame's left margin on the right (775 at the designer's font; Mono's font
+                ' scaling widens the frames).
+                ofrmCstmzBtns.Width = ofrmCstmzBtns.Width - ofrmCstmzBtns.ClientSize.Width + .grpTextHyperlink1.Right + .grpTextHyperlink1.Left
 
                 .txtCptn.Text = ParametersINI.CBButtonArray(0, g_Btn)
                 .txtTltp.Text = ParametersINI.CBButtonArray(1, g_Btn)

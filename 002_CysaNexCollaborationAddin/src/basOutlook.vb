@@ -40,6 +40,18 @@ Public Module basOutlook
     End Function
 
     ''' <summary>
+    ''' Hands a web address to the shell's default handler; where the shell can't take it (Mono
+    ''' hands no address to a browser), to the desktop's opener, xdg-open.
+    ''' </summary>
+    Public Sub OpnAdrs(ByVal strAdrs As String)
+        Try
+            Process.Start(strAdrs)
+        Catch ex As System.ComponentModel.Win32Exception
+            Process.Start("xdg-open", """" & strAdrs & """")
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' True for a key a text field may take: printable characters and the editing keys (Backspace,
     ''' Ctrl+A, C, V, X, Z). "|" is refused, since it separates the fields of a stored record.
     ''' </summary>

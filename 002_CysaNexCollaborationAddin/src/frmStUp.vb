@@ -60,7 +60,7 @@ Partial Class frmStUp
     End Sub
 
     Private Sub LnkQckStrt_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LnkQckStrt.LinkClicked
-        System.Diagnostics.Process.Start("www.vendor.example/documents/QuickStart.pdf")
+        OpnAdrs("www.vendor.example/documents/QuickStart.pdf")
     End Sub
 
     Private Sub btnTo_Click(sender As System.Object, e As System.EventArgs) Handles btnToList.Click

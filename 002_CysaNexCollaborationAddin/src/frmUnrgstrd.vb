@@ -61,8 +61,8 @@ Private Const frmUnrgstrd_marker As String = _
 
     Private Sub btnPurchaseKey_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnPurchaseKey.Click
         Dim strWebLoc As String = g_Parameters.CSPWebSite & "/" & g_Parameters.RgstrtnPg
-        ' Process.Start hands the URL to the shell's default handler.
-        Process.Start(strWebLoc)
+        ' OpnAdrs hands the URL to the shell's default handler.
+        OpnAdrs(strWebLoc)
 
     End Sub
 

@@ -17,9 +17,9 @@ Public Class AddinTests
         Using objSession As New AddinSession
             Assert.DoesNotContain(objSession.Forms.Shown, Function(s) s.Contains("Message ID"))
             Assert.Equal(6, g_Max_Btn_Indx + 1)
-            Assert.Equal("Example Conferencing Ltd", g_Parameters.CSPName)
+            Assert.Equal("RENRAVEL Technologies, Inc.", g_Parameters.CSPName)
             Assert.False(g_RegMode)
-            Assert.Contains(objSession.Forms.Shown, Function(s) s.StartsWith("frmUnrgstrd"))
+            Assert.Contains(objSession.Forms.Shown, Function(s) s.StartsWith("frmUnrgstrd") AndAlso s.Contains("You can get an Upgrade Key at https://www.example.com/CollabAddin.htm"))
             Assert.Equal(1, g_colProfiles.ProfileCount)
             Assert.NotEqual("", g_colUITextValues.getTextString("strMsgTtl"))
         End Using

@@ -11,8 +11,6 @@ Imports CysaNex.CollaborationProperties
 ''' </summary>
 Public Class CustomizationTests
 
-    Private Const RENRAVEL As String = "RENRAVEL Technologies, Inc."
-
     ''' <summary>
     ''' Reads the INI afresh into 001's globals (settings and decrypted button table), which
     ''' otherwise carry over from the test before.
@@ -23,13 +21,11 @@ Public Class CustomizationTests
     End Sub
 
     ''' <summary>
-    ''' Starts the main window on a fresh copy of the shipped data; strCSP first licenses it to
-    ''' that provider (the ribbon, logo and miscellaneous groups show for RENRAVEL only).
+    ''' Starts the main window on a fresh copy of the shipped data.
     ''' </summary>
-    Private Shared Function OpenMain(Optional ByVal strCSP As String = Nothing) As frmMain
+    Private Shared Function OpenMain() As frmMain
         NewDataFolder()
         Reread()
-        If strCSP IsNot Nothing Then g_Parameters.UpdateParameter("CSPName", strCSP) : g_Parameters.Write()
         Dim objMain As New frmMain
         objMain.Show()
         Return objMain
@@ -60,22 +56,40 @@ Public Class CustomizationTests
     ''' A job: starts the program, presses the main window's button strButton, lets objFill fill
     ''' and OK the dialogs, then re-reads the saved INI. Returns what was shown.
     ''' </summary>
-    Private Shared Function Job(ByVal strButton As String, ByVal objFill As Action(Of Form), Optional ByVal strCSP As String = Nothing) As List(Of String)
-        Using objMain As frmMain = OpenMain(strCSP)
+    Private Shared Function Job(ByVal strButton As String, ByVal objFill As Action(Of Form)) As List(Of String)
+        Using objMain As frmMain = OpenMain()
             Job = Press(AddressOf CType(objMain.Controls.Find(strButton, True)(0), Button).PerformClick, objFill)
         End Using
         Reread()
     End Function
 
+    ''' <summary>
+    ''' A tick in a grid's check box as Mono's mouse click gives it: the cell goes into edit mode,
+    ''' its box toggles, and the edit is committed.
+    ''' </summary>
+    Private Shared Sub Tick(ByVal objGrid As DataGridView, ByVal intRow As Integer, ByVal intCol As Integer)
+        Dim objCell As DataGridViewCell = objGrid.Rows(intRow).Cells(intCol)
+        objGrid.CurrentCell = objCell
+        objGrid.BeginEdit(False)
+        CType(objCell, IDataGridViewEditingCell).EditingCellFormattedValue = Not CBool(objCell.EditedFormattedValue)
+        CType(objCell, IDataGridViewEditingCell).EditingCellValueChanged = True
+        objGrid.EndEdit()
+    End Sub
+
     Private Shared Function Row(ByVal intBtn As Integer, ParamArray intFields() As Integer) As String()
         Return intFields.Select(Function(i) CBButtonArray(i, intBtn)).ToArray
     End Function
 
+    ''' <summary>
+    ''' The shipped data is the maker's edition: the ribbon, logo and miscellaneous groups and
+    ''' Global Settings show beside the buttons, and the version line carries the add-in's version.
+    ''' </summary>
     <Fact>
-    Public Sub MainWindowShowsLicenseeVersionAndOneButtonPerConfiguredButton()
+    Public Sub MainWindowShowsLicenseeItsGroupsVersionAndOneButtonPerConfiguredButton()
         Using objMain As frmMain = OpenMain()
-            Assert.Equal("Example Conferencing Ltd", objMain.lblCSP.Text)
-            Assert.Contains("I1.1en-US", objMain.lblVrsn.Text)
+            Assert.Equal("RENRAVEL Technologies, Inc.", objMain.lblCSP.Text)
+            Assert.Equal({True, True, True, True}, {objMain.grpCmdBr.Visible, objMain.grpLogo.Visible, objMain.grpMsclns.Visible, objMain.btnGlblStngs.Visible})
+            Assert.Matches("I1\.1en-US\.A\d+(\.\d+)*\.API$", objMain.lblVrsn.Text)
             Assert.Equal({True, True, True, True, True, True, False, False}, Enumerable.Range(0, 8).Select(Function(i) objMain.grpBtns.Controls("cmdBtn" & i).Visible))
         End Using
     End Sub
@@ -92,18 +106,33 @@ Public Class CustomizationTests
         Assert.Equal({"Call", "1", "https://example.com/call", "Example", "now", "0"}, Row(0, 2, 3, 4, 5, 6, 13))
     End Sub
 
+    ''' <summary>
+    ''' The captions of two buttons (editable, as the shipped buttons' row 21 allows) and a line
+    ''' typed here show in the add-in's ribbon and mail.
+    ''' </summary>
     <Fact>
-    Public Sub TheAddinShowsAndWritesTheButtonSavedHere()
-        Job("cmdBtn0", Sub(objForm)
-                           With CType(objForm, frmCstmzBtns)
-                               .txtCptn.Text = "Bridge" : .txtTHTxt0.Text = "Call the bridge now"
-                               .cmdOK.PerformClick()
-                           End With
-                       End Sub)
+    Public Sub TheAddinShowsTheCaptionsAndTheLineSavedHere()
+        Dim colEnabled As New List(Of Boolean)
+        Using objMain As frmMain = OpenMain()
+            For intBtn As Integer = 0 To 1
+                Dim strCptn As String = {"Bridge", "Meet"}(intBtn)
+                Press(AddressOf CType(objMain.Controls.Find("cmdBtn" & intBtn, True)(0), Button).PerformClick,
+                      Sub(objForm)
+                          With CType(objForm, frmCstmzBtns)
+                              colEnabled.Add(.txtCptn.Enabled)
+                              .txtCptn.Text = strCptn
+                              If strCptn = "Bridge" Then .txtTHTxt0.Text = "Call the bridge now"
+                              .cmdOK.PerformClick()
+                          End With
+                      End Sub)
+            Next
+        End Using
+        Assert.Equal({True, True}, colEnabled)
         Dim strSaved As String = g_IniFileName
         Using objSession As New AddinSession(blnWord:=False, objBeforeLoad:=Sub(strData) File.Copy(strSaved, Path.Combine(strData, "JCSOAdIn.ini"), True))
-            Dim objBtn As Xml.Linq.XElement = objSession.Ribbon("Microsoft.Outlook.Mail.Compose").Descendants.First(Function(x) CStr(x.Attribute("id")) = "EmlHmGrp1Btn0Std")
-            Assert.Equal("Bridge", CStr(objBtn.Attribute("label")).Trim)
+            Dim colIds As String() = {"EmlHmGrp1Btn0Std", "EmlHmGrp1Btn1Std"}
+            Dim colBtns = objSession.Ribbon("Microsoft.Outlook.Mail.Compose").Descendants.Where(Function(x) colIds.Contains(CStr(x.Attribute("id"))))
+            Assert.Equal({"Bridge", "Meet"}, colBtns.Select(Function(x) CStr(x.Attribute("label")).Trim))
             Dim objMail As Object = objSession.NewItem(Microsoft.Office.Interop.Outlook.OlItemType.olMailItem)
             objSession.Click("Microsoft.Outlook.Mail.Compose", "EmlHmGrp1Btn0Std")
             Assert.Contains("Call the bridge now", CStr(objMail.HTMLBody))
@@ -121,21 +150,29 @@ Public Class CustomizationTests
         Assert.Equal({"Call at #StartTime##NewLine#Bridge", "Room 1", "1"}, Row(1, 2, 19, 13))
     End Sub
 
+    ''' <summary>
+    ''' Advanced... and the web-conference form's OK and Cancel lie inside their forms, where the
+    ''' mouse reaches them.
+    ''' </summary>
     <Fact>
     Public Sub WebDialogsButtonSavesItsAdvancedSettingsAndParticipantCode()
+        Dim colInside As New List(Of Boolean)
         Job("cmdBtn2", Sub(objForm)
                            If TypeOf objForm Is frmCstmzWD Then
                                With CType(objForm, frmCstmzWD)
+                                   colInside.Add(.cmdOK.Bottom <= .ClientSize.Height AndAlso .cmdCncl.Right <= .ClientSize.Width)
                                    .txtBrndNm.Text = "Brand" : .txtSrvcPrvdr.Text = "SP1" : .txtHstNm.Text = "http://conf.example"
                                    .cmdOK.PerformClick()
                                End With
                            Else
                                With CType(objForm, frmCstmzBtns)
+                                   colInside.Add(.cmdAdvncd.Right <= .ClientSize.Width)
                                    .cmdAdvncd.PerformClick()
                                    .txtPrtcpntCd.Text = "24680" : .cmdOK.PerformClick()
                                End With
                            End If
                        End Sub)
+        Assert.Equal({True, True}, colInside)
         Assert.Equal({"Brand", "SP1", "http://conf.example"}, {g_Parameters.BrndNm, g_Parameters.SrvcPrvdr, g_Parameters.HstNm})
         Assert.Equal({"24680", "2"}, Row(2, 18, 13))
     End Sub
@@ -182,22 +219,28 @@ Public Class CustomizationTests
     End Sub
 
     ''' <summary>
-    ''' The group grid: Email Home gains group 3, and in the exclusive Calendar pair (rows 8/9)
-    ''' unticking "Open Appointment" for group 2 ticks "Open Email" for it.
+    ''' The group grid: stored groups show ticked (Mono's check box draws a tick for True or
+    ''' CheckState.Checked only); Email Home gains group 3 and Appointment Custom group 1, and in
+    ''' the exclusive Calendar pair (rows 8/9) unticking "Open Appointment" for group 2 ticks "Open
+    ''' Email" for it.
     ''' </summary>
     <Fact>
     Public Sub RibbonSettingsSaveCaptionLabelsAndTheGroupGrid()
+        Dim objStored As Object = Nothing
         Job("cmdCB", Sub(objForm)
                          With CType(objForm, frmCstmzCB)
+                             objStored = .grdGroupLocations.Rows(0).Cells(1).Value
                              .optnBtns(1).Checked = True : .txtCntrlBtnCptn.Text = "Meetings" : .txtGrp3Lbl.Text = ""
-                             .grdGroupLocations.Rows(0).Cells(3).Value = "1"
-                             .grdGroupLocations.Rows(9).Cells(2).Value = "0"
+                             Tick(.grdGroupLocations, 0, 3)
+                             Tick(.grdGroupLocations, 3, 1)
+                             Tick(.grdGroupLocations, 9, 2)
                              ON_grdGroupLocations_CellContentClick(9, 2)
                              .cmdOK.PerformClick()
                          End With
-                     End Sub, RENRAVEL)
+                     End Sub)
+        Assert.Contains(objStored, {CObj(True), CObj(CheckState.Checked)})
         Assert.Equal({"1", "Meetings", "Collaboration"}, {g_Parameters.CntrlBtn, g_Parameters.CntrlBtnCptn, g_Parameters.Group3Label})
-        Assert.Equal({"5", "2", "2"}, {g_Parameters.EmailHome, g_Parameters.CalendarHome, g_Parameters.CalendarOpenEmail})
+        Assert.Equal({"5", "1", "2", "2"}, {g_Parameters.EmailHome, g_Parameters.AppointmentCustom, g_Parameters.CalendarHome, g_Parameters.CalendarOpenEmail})
     End Sub
 
     <Fact>
@@ -207,7 +250,7 @@ Public Class CustomizationTests
                                                                      .txtLogoFlNm.Text = "Missing.jpg" : .cmdOK.PerformClick()
                                                                      .txtLogoFlNm.Text = "CSPLogo.jpg" : .txtLogoTxt.Text = "Our logo" : .cmdOK.PerformClick()
                                                                  End With
-                                                             End Sub, RENRAVEL)
+                                                             End Sub)
         Assert.Contains(colShown, Function(s) s.Contains("Message ID 6001"))
         Assert.Equal({"CSPLogo.jpg", "Our logo", "87D32798"}, {g_Parameters.Logo, g_Parameters.AltLogoTxt, g_Parameters.LogoCRC})
     End Sub
@@ -218,7 +261,7 @@ Public Class CustomizationTests
                             With CType(objForm, frmCstmzST)
                                 .txtSprtrTxt.Text = "Details" : .txtOptnCptn.Text = "Meetings" : .cmdOK.PerformClick()
                             End With
-                        End Sub, RENRAVEL)
+                        End Sub)
         Assert.Equal({"Details", "Meetings", "0"}, {g_Parameters.SeparatorTxt, g_Parameters.OptnCptn, g_Parameters.Lngge})
     End Sub
 
@@ -229,7 +272,7 @@ Public Class CustomizationTests
                                     .chkEdtAcs.Checked = False : .radUserChoice.Checked = True : .chkShowProfileButton.Checked = True
                                     .txtOptnLbl.Text = "" : .rdoInsrtAbvSgntr.Checked = True : .cmdOK.PerformClick()
                                 End With
-                            End Sub, RENRAVEL)
+                            End Sub)
         Assert.Equal({"0", "2", "1", "1", "Show Profile DropDown", "_MailAutoSig"},
                      {g_Parameters.EditAccess, g_Parameters.PrflBtnRadio, g_Parameters.ShwPrflBtn, g_Parameters.ShwPrflOptnChkBx, g_Parameters.PrflOptnChkBxLbl, g_Parameters.Insert})
     End Sub
@@ -259,6 +302,34 @@ Public Class CustomizationTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Customization Guide hands the settings' guide address on; Mono's shell takes no address,
+    ''' so it goes to the desktop's opener (here a script first on the PATH that writes down its
+    ''' argument), and the program stays open.
+    ''' </summary>
+    <Fact>
+    Public Sub CustomizationGuideHandsItsAddressToTheDesktopsOpener()
+        Dim strBin As String = Path.Combine(Path.GetTempPath(), "opener-" & Guid.NewGuid.ToString("N"))
+        Dim strPath As String = Environment.GetEnvironmentVariable("PATH")
+        Directory.CreateDirectory(strBin)
+        File.WriteAllText(Path.Combine(strBin, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" > """ & Path.Combine(strBin, "address") & """" & vbLf)
+        Process.Start("chmod", "+x """ & Path.Combine(strBin, "xdg-open") & """").WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", strBin & ":" & strPath)
+        Try
+            Using objMain As frmMain = OpenMain()
+                objMain.Button1.PerformClick()
+                Dim dteEnd As Date = Now.AddSeconds(20)
+                Do Until File.Exists(Path.Combine(strBin, "address")) OrElse Now > dteEnd
+                    Threading.Thread.Sleep(100)
+                Loop
+                Assert.Equal("https://www.example.com/guide", File.ReadAllText(Path.Combine(strBin, "address")).Trim)
+                Assert.True(objMain.Visible)
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("PATH", strPath)
+        End Try
+    End Sub
+
     Public Shared Sub PressDone()
         Dim objMain As New frmMain
         objMain.Show()
@@ -280,11 +351,14 @@ Public Class CustomizationTests
     <InlineData(3, "rdoProfile", "", "5")>
     Public Sub TypeChoiceShowsItsFramesAndSavesItsCode(ByVal intBtn As Integer, ByVal strRadio As String, ByVal strFrames As String, ByVal strCode As String)
         Dim strShown As String = Nothing
+        Dim blnTyp As Boolean
         Job("cmdBtn" & intBtn, Sub(objForm)
+                                   blnTyp = objForm.Controls.Find("frmTyp", True)(0).Visible
                                    CType(objForm.Controls.Find(strRadio, True)(0), RadioButton).Checked = True
                                    strShown = String.Join(" ", {"grpTextHyperlink1", "frmSchdlTxt", "frmWD", "frmCspBtnID", "grpWlcmStUp"}.Where(Function(n) objForm.Controls.Find(n, True)(0).Visible))
                                    CType(objForm, frmCstmzBtns).cmdOK.PerformClick()
                                End Sub)
+        Assert.True(blnTyp)
         Assert.Equal(strFrames, strShown)
         Assert.Equal(strCode, CBButtonArray(13, intBtn))
     End Sub

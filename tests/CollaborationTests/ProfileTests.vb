@@ -201,7 +201,7 @@ Public Class ProfileTests
             objForm.Show()
             Assert.Equal("Collaboration", objPage.Caption)
             Assert.EndsWith(g_Parameters.Version, objPage.lblVrsn.Text)
-            Assert.Contains("Example Conferencing Ltd", objPage.lblCspNm.Text)
+            Assert.StartsWith(g_UsrNm & " - ", objPage.lblCspNm.Text)
             objPage.cmbLanguage.SelectedItem = "Deutsch de-DE"
             Assert.Equal("Deutsch de-DE", Saved("UI_Text_Language"))
             Assert.True(Starts001(AddressOf objPage.cmdPrfrncs.PerformClick))
