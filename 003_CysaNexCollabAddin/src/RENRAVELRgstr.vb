@@ -43,7 +43,7 @@ Public Class RENRAVELRgstr
         ' client is created.
         jcssqlhsvc = New jcsnwsvc.JCSOAddinServiceSoapClient(MyBndng, MyEndPntAdrs)
         Try
-            RtrnMsg = jcssqlhsvc.JCSOAddinReg(RgstrMsg)
+            RtrnMsg = CallReg(jcssqlhsvc, RgstrMsg)
             jcssqlhsvc.Close()
         Catch PrtclEx As ProtocolException
             ' 407 is the HTTP status for Proxy Authentication Required. It is matched in the inner
@@ -66,6 +66,20 @@ Public Class RENRAVELRgstr
 
         ' Empty when the call failed or the user cancelled the proxy login.
         Return RtrnMsg
+    End Function
+    ''' <summary>
+    ''' The service call without the calling thread's SynchronizationContext: Mono's HTTP channel
+    ''' can post its completion to the WinForms context of the thread that this synchronous call
+    ''' blocks, which then waits until the call times out.
+    ''' </summary>
+    Private Function CallReg(ByVal jcssqlhsvc As jcsnwsvc.JCSOAddinServiceSoapClient, ByVal RgstrMsg As String) As String
+        Dim objCtx As System.Threading.SynchronizationContext = System.Threading.SynchronizationContext.Current
+        System.Threading.SynchronizationContext.SetSynchronizationContext(Nothing)
+        Try
+            Return jcssqlhsvc.JCSOAddinReg(RgstrMsg)
+        Finally
+            System.Threading.SynchronizationContext.SetSynchronizationContext(objCtx)
+        End Try
     End Function
     ''' <summary>
     ''' Authenticate with Proxy. Display Forms to collect information.
@@ -91,7 +105,7 @@ Public Class RENRAVELRgstr
                 Dim jcssqlhsvc As jcsnwsvc.JCSOAddinServiceSoapClient
                 jcssqlhsvc = New jcsnwsvc.JCSOAddinServiceSoapClient(MyBndng, MyEndPntAdrs)
                 Try
-                    RtrnMsg = jcssqlhsvc.JCSOAddinReg(RgstrMsg)
+                    RtrnMsg = CallReg(jcssqlhsvc, RgstrMsg)
                     jcssqlhsvc.Close()
                     DoLoop = False
                 Catch ex3 As Exception
