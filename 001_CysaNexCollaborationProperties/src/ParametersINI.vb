@@ -86,10 +86,12 @@ Friend Module ParametersINI
       For Indx = 0 To UBound(CBButtonArray)
         ThisString = ThisString & Trim(CBButtonArray(Indx, Entry)) & "|"
       Next
-      ' Each row has a "|" after every field, 25 separators in all. Only rows longer than 336
-      ' characters are written; shorter rows leave the existing INI entry untouched.
-      If Len(ThisString) > 336 Then
-        Call SaveSettingStr("Customizations", "Button " & Entry, ThisString, g_IniFileName)
+      ' Each row has a "|" after every field, 25 separators in all. A row of only the
+      ' separators, an all-empty button, is not written and leaves the existing INI entry untouched.
+      If Len(ThisString) > UBound(CBButtonArray) + 1 Then
+        If WritePrivateProfileString("Customizations", "Button " & Entry, ThisString, g_IniFileName) = 0 Then
+          Return False
+        End If
       End If
     Next
 
@@ -99,8 +101,8 @@ Friend Module ParametersINI
   Public Function UpdateData() As Boolean
     Dim RtrnValue As Boolean = False
 
-    ' Buttons are encrypted only for the write and decrypted afterwards. If either write fails the
-    ' function returns early, and the array stays encrypted.
+    ' Buttons are encrypted only for the write and decrypted afterwards, whether or not the
+    ' writes succeed.
     Call CryptButtons()
 
     If Not UpdateButtons() Then
@@ -111,11 +113,11 @@ Friend Module ParametersINI
       GoTo EndFunction
     End If
 
-    Call DeCryptButtons()
-
     RtrnValue = True
 
 EndFunction:
+
+    Call DeCryptButtons()
 
     Return RtrnValue
 
@@ -189,9 +191,9 @@ EndFunction:
     For Indx = 0 To UBound(CBButtonArray)
       FoundPosition = InStr(StartPos, ThisString, "|", CompareMethod.Text)
       PrmtrLngth = FoundPosition - StartPos
-      ' An empty field or a missing separator (InStr returns 0) ends parsing and leaves the
-      ' remaining fields as they were. For example, "A||C|" loads only field 0.
-      If PrmtrLngth <= 0 Then
+      ' A missing separator (InStr returns 0) ends parsing and leaves the remaining fields as
+      ' they were; an empty field is stored as "".
+      If PrmtrLngth < 0 Then
         Exit Sub
       End If
       CBButtonArray(Indx, BtnIndx) = Trim(Mid(ThisString, StartPos, PrmtrLngth))
