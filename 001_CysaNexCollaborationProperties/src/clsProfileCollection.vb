@@ -205,9 +205,12 @@ Public Class clsProfileCollection
     Friend Sub updateProfile(ByVal strOriginalProfileName As String, ByVal oProfile As clsProfile)
 
         'delete original object, add updated one, and write to file
+        Dim oOriginalProfile As clsProfile = getProfileByName(strOriginalProfileName)
         deleteProfile(strOriginalProfileName, False)
-        ' SvFl False here so the file is written once, on the next line.
-        addProfile(oProfile, False)
+        ' SvFl False here so the file is written once, below.
+        If Not addProfile(oProfile, False) AndAlso oOriginalProfile IsNot Nothing Then
+            m_colProfiles.Add(strOriginalProfileName, oOriginalProfile)
+        End If
         WriteProfilesFile()
 
     End Sub
