@@ -56,9 +56,8 @@ Imports System.Text
         ' "\sub\text.xml".
         strFilePath = Environment.GetFolderPath(intSpclFldr) & strFilePath
         If My.Computer.FileSystem.FileExists(strFilePath) Then
-            ' This constructor still detects a byte order mark, so a UTF-8 file with a BOM is read
-            ' as UTF-8. Otherwise bytes are decoded as UTF-7.
-            Using DataFileStream As New StreamReader(strFilePath, System.Text.Encoding.UTF7)
+            ' This constructor still detects a byte order mark; without one the bytes are read as UTF-8.
+            Using DataFileStream As New StreamReader(strFilePath, System.Text.Encoding.UTF8)
                 m_objTxtVlus = CType(DataSerializer.Deserialize(DataFileStream), clsTextValues)
             End Using
         Else
@@ -78,7 +77,7 @@ Imports System.Text
         ' Lets pending window messages run here, so UI handlers may execute between clearing and
         ' refilling the list.
         System.Windows.Forms.Application.DoEvents()
-        If Not IsNothing(m_objTxtVlus) Then
+        If Not IsNothing(m_objTxtVlus) AndAlso Not IsNothing(m_objTxtVlus.Strings) Then
             For i As Integer = 0 To m_objTxtVlus.Strings.Length - 1
                 ' A duplicate name throws and leaves the list partly filled.
                 colGlobalCollection.Add(m_objTxtVlus.Strings(i).Name, m_objTxtVlus.Strings(i).Value)
