@@ -544,7 +544,7 @@ Me.AcceptButton = Me.cmdOK
 Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
 Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
 Me.BackColor = System.Drawing.SystemColors.Control
-Me.CancelButton = Me.cmdOK
+Me.CancelButton = Me.cmdCncl
 Me.ClientSize = New System.Drawing.Size(801, 340)
 Me.Controls.Add(Me.fraOL2000)
 Me.Controls.Add(Me.cmdCncl)
