@@ -20,6 +20,7 @@ Public Class frmPrpty
         ofrmCstmzBtns.ShowDialog()
 
         btn = Nothing
+        ofrmCstmzBtns.Dispose()
         ofrmCstmzBtns = Nothing
 
     End Sub
