@@ -167,7 +167,7 @@ Friend Module mdlCollabCustom
                                 ' MsgBox returns 1 for OK and 2 for Cancel, so the answer becomes
                                 ' the error flag directly: OK keeps the new checksum and lets the
                                 ' save go on, Cancel fails validation.
-                                intFldinError = MsgBox("Message ID 6003 - Caution must be exercised when changing your logo file." & vbNewLine & "If this file is registered with RENRAVEL Technologies," & vbNewLine & "the file must be re-registered before this setup is distributed to your customers." & vbNewLine & "Press OK to continue, CANCEL to return without saving the changes", vbOKCancel + vbCritical + vbQuestion, "Collaboration Addin for Outlook")
+                                intFldinError = MsgBox("Message ID 6003 - Caution must be exercised when changing your logo file." & vbNewLine & "If this file is registered with RENRAVEL Technologies," & vbNewLine & "the file must be re-registered before this setup is distributed to your customers." & vbNewLine & "Press OK to continue, CANCEL to return without saving the changes", vbOKCancel + vbCritical, "Collaboration Addin for Outlook")
                             End If
                             fs.Close()
                         End If
