@@ -48,6 +48,18 @@ Partial Public Class frmCstmzBtns
 
     End Sub
 
+    Private Sub chkFnPrnt0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkFnPrnt0.Click
+
+        Call onChkFnPrnt_Click(0, Me)
+
+    End Sub
+
+    Private Sub chkFnPrnt1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkFnPrnt1.Click
+
+        Call onChkFnPrnt_Click(1, Me)
+
+    End Sub
+
     Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
 
         ' The form stays open when onBtnsOK_Click returns anything but True, so the user can

@@ -295,6 +295,7 @@ Module mdlOnCstmzBtns
 
             .chkEdtCptnTltp.Visible = False
             .chkSlctTyp.Visible = False
+            .cmdAdvncd.Visible = False
 
             .txtCptn.Enabled = ParametersINI.CBButtonArray(21, g_Btn) = "1"
             .txtTltp.Enabled = ParametersINI.CBButtonArray(21, g_Btn) = "1"
@@ -1016,6 +1017,18 @@ Module mdlOnCstmzBtns
                 Else
 
                     .txtTHTxt0.Font = New Font("MS Sans Serif", 6)
+
+                End If
+
+            Else
+
+                If .chkFnPrnt1.CheckState = CheckState.Unchecked Then
+
+                    .txtTHTxt1.Font = New Font("MS Sans Serif", 8)
+
+                Else
+
+                    .txtTHTxt1.Font = New Font("MS Sans Serif", 6)
 
                 End If
 
