@@ -178,6 +178,7 @@ L1:
         ' The rest of startup runs on a background thread so Outlook is not blocked, and the
         ' thread does not keep the process alive at shutdown.
         Thrd = New Threading.Thread(AddressOf InitContinuation)
+        Thrd.SetApartmentState(Threading.ApartmentState.STA)
         Thrd.IsBackground = True
         Thrd.Start()
 
@@ -307,8 +308,8 @@ L1:
         Dim strVer As String
         Dim OSVer As Integer
 
-        ' Only the first character of kernel32.dll's file version is used, so "6.1.7601" gives 6.
-        strVer = Left(fvi.FileVersion, 1)
+        ' Only the major part of kernel32.dll's file version is used, so "6.1.7601" gives 6.
+        strVer = CStr(fvi.FileMajorPart)
         OSVer = CInt(strVer)
 
         Return OSVer
