@@ -121,7 +121,7 @@ End Enum
 
 ''' <summary>
 ''' Writes each button to Customizations "Button N" as its 25 trimmed fields, each followed by "|".
-''' Always returns True.
+''' Returns False when a write fails.
 ''' </summary>
 Private Function UpdateButtons() As Boolean
 
@@ -140,11 +140,12 @@ Dim BtnString As String
             BtnString = BtnString & Trim(CBButtonArray(BtnPrmtr, BtnIndx)) & "|"
         Next
     
-        ' A record of 336 characters or fewer, counting the 25 separators, is not written, so the
-        ' entry already in the file stays. An all-empty button is 25 characters and is skipped
-        ' this way.
-        If Len(BtnString) > 336 Then
-            SaveSettingStr("Customizations", "Button " & CStr(BtnIndx), BtnString, g_IniFileName)
+        ' A record of only the 25 separators, an all-empty button, is not written, so the entry
+        ' already in the file stays.
+        If Len(BtnString) > UBound(CBButtonArray) + 1 Then
+            If WritePrivateProfileString("Customizations", "Button " & CStr(BtnIndx), BtnString, g_IniFileName) = 0 Then
+                Exit Function
+            End If
         End If
     Next
 
@@ -153,8 +154,8 @@ Dim BtnString As String
 End Function
 
 ''' <summary>
-''' Writes the button records and then the parameters. DeCryptButtons runs only after both writes
-''' succeed; on an early exit the array keeps the form CryptButtons left it in.
+''' Writes the button records and then the parameters. DeCryptButtons runs after the writes, also
+''' when one of them fails.
 ''' </summary>
 Public Function UpdateData() As Boolean
 
@@ -165,10 +166,12 @@ Public Function UpdateData() As Boolean
     Call CryptButtons()
     
     If Not UpdateButtons() Then
+        Call DeCryptButtons()
         Exit Function
     End If
 
     If Not g_Parameters.Write Then
+        Call DeCryptButtons()
         Exit Function
     End If
    
@@ -258,10 +261,9 @@ Dim Pos As Integer
             Pos = InStr(TxtStrt, ThisString, "|", vbTextCompare)
             SbStrngLngth = Pos - TxtStrt
             
-            ' Stops at the first empty field, or when no separator remains (Pos = 0 makes the
-            ' length negative). Rows from there on keep their previous contents: "A|B||D|" fills
-            ' rows 0 and 1 only.
-            If SbStrngLngth <= 0 Then Exit Sub
+            ' Stops when no separator remains (Pos = 0 makes the length negative). Rows from there
+            ' on keep their previous contents; an empty field is stored as "".
+            If SbStrngLngth < 0 Then Exit Sub
             
             CBButtonArray(BtnPrmtr, BtnIndx) = Trim(Mid(ThisString, TxtStrt, SbStrngLngth))
             
