@@ -45,8 +45,10 @@ Module RENRAVELCstmztn
         Dim strDLNmbr As String
         Dim strCityMblNmbr As String
         Dim strDrtn As String
+        Dim i As Integer
         ' Option Compare Text makes the bookmark name comparisons below case-insensitive.
-        For Each oWrdBkMrk In oWrdBookmarks
+        For i = oWrdBookmarks.Count To 1 Step -1
+            oWrdBkMrk = oWrdBookmarks(i)
             strBkMrkNm = oWrdBkMrk.Name
             If strBkMrkNm = CNST_PRTCPNT_CD Then
                 ' The participant code goes in as stored, while the two list values are passed

@@ -391,17 +391,25 @@ Namespace Microsoft.Office.Interop.Word
             Return b
         End Function
 
+        Public ReadOnly Property Count As Integer
+            Get
+                m_Lst.RemoveAll(Function(x) x.Range.m_Dead)
+                Return m_Lst.Count
+            End Get
+        End Property
+
         Public Function Exists(ByVal Name As String) As Boolean
             m_Lst.RemoveAll(Function(x) x.Range.m_Dead)
             Return m_Lst.Exists(Function(x) String.Equals(x.Name, Name, StringComparison.OrdinalIgnoreCase))
         End Function
 
         ''' <summary>
-        ''' By name; an unknown one fails as in Word.
+        ''' By number from 1 or by name; an unknown one fails as in Word.
         ''' </summary>
         Default Public ReadOnly Property Item(ByVal Index As Object) As Bookmark
             Get
                 m_Lst.RemoveAll(Function(x) x.Range.m_Dead)
+                If TypeOf Index Is Integer Then Return m_Lst(CInt(Index) - 1)
                 Dim b As Bookmark = m_Lst.Find(Function(x) String.Equals(x.Name, CStr(Index), StringComparison.OrdinalIgnoreCase))
                 If b Is Nothing Then Throw New ArgumentException("The requested member of the collection does not exist.")
                 Return b
