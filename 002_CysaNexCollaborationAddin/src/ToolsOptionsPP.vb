@@ -107,7 +107,7 @@ Partial Public Class ToolsOptionsPP
             strCspNm = .CSPName
             ' The end year is the clock year at load time.
             LblCpyRght.Text = "Copyright (c) 2005 - " & Format(Now, "yyyy") & " RENRAVEL Technologies, Inc."
-            PctrLogo.Image = New System.Drawing.Bitmap(ParametersINI.g_DataFolder & "\" & .RENRAVELLogo)
+            PctrLogo.Image = LoadBitmap(ParametersINI.g_DataFolder & "\" & .RENRAVELLogo)
             ' When the licensee is the vendor itself, the user and computer name are shown
             ' instead.
             If strCspNm = "RENRAVEL Technologies, Inc." Then
@@ -121,9 +121,9 @@ Partial Public Class ToolsOptionsPP
             ' The display logo needs both flags set to "1". Otherwise other licensees get their
             ' own logo, and the vendor gets none.
             If .DsplyLogoLcns = "1" And .UseDsplyLogo = "1" Then
-                PctrAltLogo.Image = New System.Drawing.Bitmap(ParametersINI.g_DataFolder & "\" & ParametersINI.g_Parameters.DsplyLogo)
+                PctrAltLogo.Image = LoadBitmap(ParametersINI.g_DataFolder & "\" & ParametersINI.g_Parameters.DsplyLogo)
             ElseIf strCspNm <> "RENRAVEL Technologies, Inc." Then
-                pctrAltLogo.Image = New System.Drawing.Bitmap(ParametersINI.g_DataFolder & "\" & ParametersINI.g_Parameters.Logo)
+                pctrAltLogo.Image = LoadBitmap(ParametersINI.g_DataFolder & "\" & ParametersINI.g_Parameters.Logo)
             Else
                 pctrAltLogo.Visible = False
             End If
@@ -173,6 +173,25 @@ Partial Public Class ToolsOptionsPP
         IsLoading = False
         m_dirty = False
     End Sub 'BldPg
+
+    ' Copies the image so the file is not held open.
+    Private Shared Function LoadBitmap(ByVal strFlNm As String) As System.Drawing.Bitmap
+        Using bmpFl As New System.Drawing.Bitmap(strFlNm)
+            Return New System.Drawing.Bitmap(bmpFl)
+        End Using
+    End Function
+
+    Private Shared Sub ClearImage(ByVal pctr As System.Windows.Forms.PictureBox)
+        Dim objImg As System.Drawing.Image = pctr.Image
+        pctr.Image = Nothing
+        If objImg IsNot Nothing Then objImg.Dispose()
+    End Sub
+
+    Private Sub ToolsOptionsPP_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.HandleDestroyed
+        If RecreatingHandle Then Return
+        ClearImage(PctrLogo)
+        ClearImage(PctrAltLogo)
+    End Sub
 
     Private Sub cmdPrfrncs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrfrncs.Click
         Dim AddinDirectory As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().GetName().CodeBase) 'default Addin directory
