@@ -269,8 +269,17 @@ Public Class clsProfileCollection
         ' Removing first lets an unchanged name pass addProfile without the duplicate prompt,
         ' and covers renames, since the key is the old name. Both steps skip saving, so the
         ' file is written once below.
+        Dim oOriginalProfile As clsProfile = getProfileByName(strOriginalProfileName)
         deleteProfile(strOriginalProfileName, False)
-        addProfile(oProfile, False)
+        If Not addProfile(oProfile, False) Then
+            ' Cancelled at the overwrite prompt: put the original back and leave the file as is.
+            If Not IsNothing(oOriginalProfile) Then
+                ' The caller may have renamed this same object already.
+                oOriginalProfile.ProfilePrmtrName = strOriginalProfileName
+                m_colProfiles.Add(strOriginalProfileName, oOriginalProfile)
+            End If
+            Return
+        End If
 
         ' Write the file
         WriteProfilesFile()
