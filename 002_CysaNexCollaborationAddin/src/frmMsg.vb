@@ -5,13 +5,13 @@ Option Strict On
 Friend Class frmMsg
     Inherits System.Windows.Forms.Form
 
-    Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         DialogResult = System.Windows.Forms.DialogResult.OK
         NotVisible()
         Hide()
     End Sub
 
-    Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
+    Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         DialogResult = System.Windows.Forms.DialogResult.Cancel
         Close()
     End Sub
