@@ -21,8 +21,9 @@ Partial Class frmStUp
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmStUp))
         Me.grpRmd = New System.Windows.Forms.GroupBox()
+        Me.pnlCnsMsg = New System.Windows.Forms.Panel()
         Me.rdoCnsMsgP = New System.Windows.Forms.RadioButton()
         Me.rdoRmdP = New System.Windows.Forms.RadioButton()
         Me.rdoCnsMsg = New System.Windows.Forms.RadioButton()
@@ -71,9 +72,8 @@ Partial Class frmStUp
         '
         'grpRmd
         '
-        Me.grpRmd.Controls.Add(Me.rdoCnsMsgP)
+        Me.grpRmd.Controls.Add(Me.pnlCnsMsg)
         Me.grpRmd.Controls.Add(Me.rdoRmdP)
-        Me.grpRmd.Controls.Add(Me.rdoCnsMsg)
         Me.grpRmd.Controls.Add(Me.rdoRmd)
         Me.grpRmd.Controls.Add(Me.lblRmdTxt)
         Me.grpRmd.Location = New System.Drawing.Point(294, 192)
@@ -82,10 +82,19 @@ Partial Class frmStUp
         Me.grpRmd.TabIndex = 12
         Me.grpRmd.TabStop = False
         '
+        'pnlCnsMsg
+        '
+        Me.pnlCnsMsg.Controls.Add(Me.rdoCnsMsgP)
+        Me.pnlCnsMsg.Controls.Add(Me.rdoCnsMsg)
+        Me.pnlCnsMsg.Location = New System.Drawing.Point(161, 108)
+        Me.pnlCnsMsg.Name = "pnlCnsMsg"
+        Me.pnlCnsMsg.Size = New System.Drawing.Size(220, 19)
+        Me.pnlCnsMsg.TabIndex = 9
+        '
         'rdoCnsMsgP
         '
         Me.rdoCnsMsgP.AutoSize = True
-        Me.rdoCnsMsgP.Location = New System.Drawing.Point(275, 108)
+        Me.rdoCnsMsgP.Location = New System.Drawing.Point(114, 0)
         Me.rdoCnsMsgP.Name = "rdoCnsMsgP"
         Me.rdoCnsMsgP.Size = New System.Drawing.Size(103, 17)
         Me.rdoCnsMsgP.TabIndex = 12
@@ -110,7 +119,7 @@ Partial Class frmStUp
         '
         Me.rdoCnsMsg.AutoSize = True
         Me.rdoCnsMsg.Checked = True
-        Me.rdoCnsMsg.Location = New System.Drawing.Point(161, 108)
+        Me.rdoCnsMsg.Location = New System.Drawing.Point(0, 0)
         Me.rdoCnsMsg.Name = "rdoCnsMsg"
         Me.rdoCnsMsg.Size = New System.Drawing.Size(62, 17)
         Me.rdoCnsMsg.TabIndex = 9
@@ -537,6 +546,7 @@ Partial Class frmStUp
     Friend WithEvents rdoRmd As System.Windows.Forms.RadioButton
     Friend WithEvents rdoCnsMsgP As System.Windows.Forms.RadioButton
     Friend WithEvents rdoRmdP As System.Windows.Forms.RadioButton
+    Friend WithEvents pnlCnsMsg As System.Windows.Forms.Panel
     Friend WithEvents lblPrvt_Lbl As System.Windows.Forms.Label
     Friend WithEvents lnkPrvt_Lbl As System.Windows.Forms.LinkLabel
     Friend WithEvents pctrPrvt_Lgo As System.Windows.Forms.PictureBox
