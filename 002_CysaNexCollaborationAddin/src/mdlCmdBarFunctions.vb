@@ -185,7 +185,7 @@ L0:     On Error Resume Next
                                    ByVal GrpLbl As String, _
                                    ByVal TlTp As String, _
                                    ByVal ThsItmTyp As OlObjectClass, _
-                                   ByVal Shw As Integer, ByVal oBtn As Microsoft.Office.Core.CommandBarButton, ByVal BtnIndx As Integer)
+                                   ByVal Shw As Integer, ByRef oBtn As Microsoft.Office.Core.CommandBarButton, ByVal BtnIndx As Integer)
 
         If g_CntrlBtn Then
             AddCntrl(MyCmdBr, ThsCntrlNm)
@@ -550,8 +550,8 @@ L1:
 
     ''' <summary>
     ''' Applies g_ShowProfileBtn to the main window bars. For the single shared bar only its popup
-    ''' is toggled; otherwise the three suffixed bars are. Errors are not caught here, so a missing
-    ''' suffixed bar raises to the caller.
+    ''' is toggled; otherwise the three suffixed bars are. A missing suffixed bar is skipped and the
+    ''' remaining bars are still toggled.
     ''' </summary>
     Friend Sub ResetExplrCmdBarBtns()
         Dim MyCmdBr As Microsoft.Office.Core.CommandBar
@@ -574,6 +574,7 @@ L1:
                             MyCntrlBtn.Visible = Not (g_ShowProfileBtn)
                         End If
                     Else
+                        On Error Resume Next
                         oCmdBars.Item(g_OECmdBrNm & "Apt").Visible = Not (g_ShowProfileBtn)
                         oCmdBars.Item(g_OECmdBrNm & "Eml").Visible = Not (g_ShowProfileBtn)
                         oCmdBars.Item(g_OECmdBrNm & "Cstm").Visible = Not (g_ShowProfileBtn)
