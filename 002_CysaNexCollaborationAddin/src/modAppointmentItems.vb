@@ -184,9 +184,9 @@ Module modAppointmentItems
     ''' returned.
     ''' </summary>
     Friend Function GetApntmntIndx(ByVal AptmntItem As Outlook.AppointmentItem) As Integer
-        ' This stays 0 when all fifteen slots are filled. The item is then stored nowhere, yet 0
-        ' is returned and written to it.
-        Dim Ndx As Integer = 0
+        ' This stays -1 when all fifteen slots are filled. The item is then stored nowhere, is not
+        ' tagged, and -1 is returned.
+        Dim Ndx As Integer = -1
 
         ' There is no check for an item that is already held. Passing the same item twice fills
         ' two slots.
@@ -239,7 +239,9 @@ Module modAppointmentItems
 
         ' The slot number is written to the item as text under "RENRAVELItemIndex", so slot 12 is
         ' stored as "12".
-        AddItemProperty("RENRAVELItemIndex", AptmntItem, CStr(Ndx))
+        If Ndx >= 0 Then
+            AddItemProperty("RENRAVELItemIndex", AptmntItem, CStr(Ndx))
+        End If
 
         Return Ndx
     End Function
