@@ -62,7 +62,7 @@ Module modInsrtWrdDcmnt
                     ' Compare the checksums of the doc or docx file as distributed and what's currently in the customization parameter file to verify the docx file has not been modified after installation
                     ' Get the CRC for the docx or doc file
                     strWrdVrsnCrcValue = objCRC32.GetCrc32(strWrdDocNm)
-                    strCrcValue = g_colCRC.getTextString(strTxtButtonTxt & ".docx")
+                    strCrcValue = g_colCRC.getTextString(strTxtButtonTxt & System.IO.Path.GetExtension(strWrdDocNm))
                     If strWrdVrsnCrcValue <> strCrcValue Then
                         ' InsertFileName was already set above, so on a mismatch the caller gets
                         ' False together with a file name.
@@ -111,9 +111,12 @@ Module modInsrtWrdDcmnt
                     ' Every occurrence of the variable name gets a leading "#"; i still points at
                     ' the first one, which is now the inserted "#".
                     strAdrs = Replace(strAdrs, PRMTR_VARIABLE, "#" & PRMTR_VARIABLE, 1, -1, vbTextCompare)
-                    ' Closes the first occurrence after the name plus one character, the single
+                    ' Closes each occurrence after the name plus one character, the single
                     ' digit of names such as PRMTR_VARIABLE & "1", giving "#name1#".
-                    strAdrs = Left(strAdrs, i + PRMTR_VARIABLE.Length + 1) & "#" & Mid(strAdrs, i + PRMTR_VARIABLE.Length + 2)
+                    Do While i > 0
+                        strAdrs = Left(strAdrs, i + PRMTR_VARIABLE.Length + 1) & "#" & Mid(strAdrs, i + PRMTR_VARIABLE.Length + 2)
+                        i = InStr(i + PRMTR_VARIABLE.Length + 3, strAdrs, "#" & PRMTR_VARIABLE, CompareMethod.Text)
+                    Loop
                     strNewLink = RplcVrbls(strAdrs, "Text")
                     oWrdLnk.Address = strNewLink
                 End If
