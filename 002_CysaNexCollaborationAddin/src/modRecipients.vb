@@ -51,15 +51,17 @@ Module modRecipients
 		Dim arrNewRecs() As String
 		arrNewRecs = getNewRecipients(objThisItem, strProfileRecs)
 
-		' Nothing means every profile entry is already present; PriorRecipients then keeps its
-		' earlier value.
+		' Nothing means every profile entry is already present; PriorRecipients is then cleared,
+		' since nothing on the item was added by this run.
 		If arrNewRecs Is Nothing Then
 			'no new recipients to add
+			If strRemoveList <> String.Empty Then AddItemProperty("PriorRecipients", objThisItem, String.Empty)
 		Else
 			Dim i As Integer
 			For i = 0 To CInt(arrNewRecs.Count) - 1
+				If arrNewRecs(i) = String.Empty Then Continue For
 				'after first name, we want to add "; "
-				If i <> 0 Then s.Append("; ")
+				If s.Length <> 0 Then s.Append("; ")
 				'this is a trick to concatenate more efficiently
 				objThisItem.Recipients.Add(arrNewRecs(i))
 				s.Append(arrNewRecs(i))
@@ -144,9 +146,9 @@ Module modRecipients
 			arrCrntRecs = SplitNTrimString(strCrntRecs, ";")
 
 			'load array with profile recipients that are NOT in the recipient line
-			Dim RecUnique = arrProfileRecs.Except(arrCrntRecs)
+			Dim RecUnique = arrProfileRecs.Except(arrCrntRecs, StringComparer.OrdinalIgnoreCase)
 
-			' Except compares case-sensitively and also drops duplicates within the profile list.
+			' Except ignores letter case here and also drops duplicates within the profile list.
 			For Each rec As String In RecUnique
 				AddToStringArray(Of String)(arrNewRecs, rec)
 			Next rec
@@ -154,7 +156,11 @@ Module modRecipients
 			RecUnique = Nothing
 		Else
 			arrNewRecs = arrProfileRecs
+			' RetrieveRecipientSMTPAddresses releases the collection in the other branch.
+			ReleaseComObject(objRecips)
 		End If
+
+		objRecips = Nothing
 
 		Return arrNewRecs
 
