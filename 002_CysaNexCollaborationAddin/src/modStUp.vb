@@ -34,7 +34,9 @@ Friend Module modStUp
         frm = New frmStUp
         s = Replace(s, "#NewLine#", System.Environment.NewLine)
         With frm
-            .imgLgo.Image = Image.FromFile(ParametersINI.g_DataFolder & "\images\ca499x58.bmp")
+            If Not Dir(ParametersINI.g_DataFolder & "\images\ca499x58.bmp") = "" Then
+                .imgLgo.Image = Image.FromFile(ParametersINI.g_DataFolder & "\images\ca499x58.bmp")
+            End If
             .lblInstrctns.Visible = False
             .lblWlcm.Text = s
             .lblWlcm.Visible = True
@@ -317,10 +319,10 @@ Friend Module modStUp
 
         With ths_frmStUp
             AllCntrls = .Panel1.Controls
-            ' Searches only the direct children of Panel1. The message below depends on the
-            ' control count, not on whether the text is empty.
+            ' Searches only the direct children of Panel1. The message below is shown when the
+            ' control is missing or its text is empty.
             Cntrl = AllCntrls.Find("OLUserName", False)
-            If Cntrl.Length = 1 Then
+            If Cntrl.Length = 1 AndAlso Cntrl(0).Text <> "" Then
                 PrflNm = Cntrl(0).Text
                 Rslt = CSPCstmStUpRslt(ths_frmStUp)
                 If Rslt Then
@@ -452,7 +454,11 @@ Friend Module modStUp
             If idx <> 1 Then
                 sb.Append("; ")
             End If
-            sb.Append(pa.GetProperty("http://schemas.microsoft.com/mapi/proptag/0x39FE001E"))
+            Try
+                sb.Append(pa.GetProperty("http://schemas.microsoft.com/mapi/proptag/0x39FE001E"))
+            Catch ex As System.Runtime.InteropServices.COMException
+                sb.Append(rcpnt.Name)
+            End Try
             ' Each COM object is released inside the loop so no recipient references stay held.
             ReleaseComObject(pa) : pa = Nothing
             ReleaseComObject(rcpnt) : rcpnt = Nothing
