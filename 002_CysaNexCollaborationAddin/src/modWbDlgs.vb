@@ -264,11 +264,11 @@ Module modWbDlgs
                 & "'/><SESSION sendreport='" _
                 & strEmlCBVl _
                 & "' reportemail='" _
-                & g_objWD.EmlAdrs _
+                & System.Security.SecurityElement.Escape(g_objWD.EmlAdrs) _
                 & "' reportmemo1='" _
-                & g_objWD.Mm1 _
+                & System.Security.SecurityElement.Escape(g_objWD.Mm1) _
                 & "' reportmemo2='" _
-                & g_objWD.Mm2 _
+                & System.Security.SecurityElement.Escape(g_objWD.Mm2) _
                 & "' access-code='" _
                 & g_objWD.OTPrtcpntCd _
                 & "'/><BRAND name='" _
@@ -278,7 +278,7 @@ Module modWbDlgs
         strUrl = g_objWD.HstNm & "/register/api/main.asp?xml="
         'Use WebBrowser to send data to server and then receive it back again.
         Dim WbBrwsr As System.Net.WebClient = New System.Net.WebClient
-        RspnsStr = WbBrwsr.DownloadString(strUrl & localFilename)
+        RspnsStr = WbBrwsr.DownloadString(strUrl & Uri.EscapeDataString(localFilename))
         If InStr(RspnsStr, "result='OK'", CompareMethod.Text) Then
             DoUpdateAllocatedConference = True
         Else
@@ -376,7 +376,8 @@ Module modWbDlgs
                 RtrnVl = Mid(ThsStr, intStrt)
             End If
         End If
-        FndInStr = RtrnVl
+        ' The reply is XML, so entities such as &amp; are turned back into their characters.
+        FndInStr = System.Net.WebUtility.HtmlDecode(RtrnVl)
     End Function
 #End Region
 #Region "onOptPrtcpntCd_Click: Click Action for the Participant Code choices"
