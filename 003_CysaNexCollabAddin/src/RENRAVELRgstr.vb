@@ -48,7 +48,7 @@ Public Class RENRAVELRgstr
         Catch PrtclEx As ProtocolException
             ' 407 is the HTTP status for Proxy Authentication Required. It is matched in the inner
             ' exception's message text, ignoring case.
-            If InStr(PrtclEx.InnerException.Message, "(407)", CompareMethod.Text) <> 0 Then
+            If PrtclEx.InnerException IsNot Nothing AndAlso InStr(PrtclEx.InnerException.Message, "(407)", CompareMethod.Text) <> 0 Then
                 jcssqlhsvc.Close()
                 RtrnMsg = AuthViaPrxy(RgstrMsg)
             Else
@@ -61,7 +61,7 @@ Public Class RENRAVELRgstr
             RtrnMsg = AuthViaPrxy(RgstrMsg)
         Catch ex2 As Exception
             MsgBox("Exception on Activation: " + ex2.ToString)
-            jcssqlhsvc.Close()
+            jcssqlhsvc.Abort()
         End Try
 
         ' Empty when the call failed or the user cancelled the proxy login.
@@ -96,7 +96,11 @@ Public Class RENRAVELRgstr
             If PrxyFrm.bOK Then
                 Dim ProxyAddress As String = PrxyFrm.txtAddress.Text
                 Dim ProxyDomain As String = PrxyFrm.txtDmn.Text
-                Dim ProxyPort As Int32 = CInt(PrxyFrm.txtPrt.Text)
+                Dim ProxyPort As Int32
+                If Not Int32.TryParse(PrxyFrm.txtPrt.Text, ProxyPort) Then
+                    MsgBox("Proxy Error: port must be a number")
+                    Continue While
+                End If
                 Dim Proxyusername As String = PrxyFrm.UsernameTextBox.Text
                 Dim Proxypassword As String = PrxyFrm.PasswordTextBox.Text
                 Dim MyWebProxy As New System.Net.WebProxy(ProxyAddress, ProxyPort)
@@ -115,14 +119,16 @@ Public Class RENRAVELRgstr
                     If PrxyErr.InnerException IsNot Nothing Then PrxyErr = PrxyErr.InnerException
                     If PrxyErr.InnerException IsNot Nothing Then PrxyErr = PrxyErr.InnerException
                     MsgBox("Proxy Error: " + PrxyErr.Message)
+                    jcssqlhsvc.Abort()
                 End Try
             Else
                 DoLoop = False
             End If
         End While
 
-        ' OK and Cancel only hide the form, so it is closed here.
+        ' OK and Cancel only hide the form, so it is closed and disposed here.
         PrxyFrm.Close()
+        PrxyFrm.Dispose()
         Return RtrnMsg
     End Function
 
