@@ -244,6 +244,15 @@ Public Class CustomizationTests
     End Sub
 
     <Fact>
+    Public Sub RibbonSettingsLeftWithEscapeSaveNothing()
+        Job("cmdCB", Sub(objForm)
+                         CType(objForm, frmCstmzCB).txtCntrlBtnCptn.Text = "Meetings"
+                         objForm.CancelButton.PerformClick()
+                     End Sub)
+        Assert.NotEqual("Meetings", g_Parameters.CntrlBtnCptn)
+    End Sub
+
+    <Fact>
     Public Sub LogoRefusesAMissingFileThenSavesTheLicensedLogoWithItsCrc()
         Dim colShown As List(Of String) = Job("cmdChngLogo", Sub(objForm)
                                                                  With CType(objForm, frmCstmzLogo)

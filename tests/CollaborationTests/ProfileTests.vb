@@ -216,6 +216,7 @@ Public Class ProfileTests
         objMail.Recipients.Add("A <a@example.com>")
         Assert.Equal({"b@example.com"}, getNewRecipients(objMail, "a@example.com; b@example.com"))
         Assert.Null(getNewRecipients(objMail, "a@example.com"))
+        Assert.Null(getNewRecipients(objMail, "A@Example.com"))
     End Sub
 
     <Fact>
@@ -230,7 +231,12 @@ Public Class ProfileTests
         Assert.Equal({"Amy", "Bob"}, colPrfls.getProfileNameList.Cast(Of String))
         Using New FormAnswerer(Sub(objForm) objForm.DialogResult = DialogResult.Cancel)
             Assert.False(colPrfls.addProfile(New clsProfile With {.ProfilePrmtrName = "Amy"}))
+            objPrfl.ProfilePrmtrName = "Amy"
+            colPrfls.updateProfile("Bob", objPrfl)
         End Using
+        ' Renaming onto a used name and cancelling keeps the profile as it was.
+        Assert.Equal({"Amy", "Bob"}, colPrfls.getProfileNameList.Cast(Of String))
+        Assert.Equal("Bob", objPrfl.ProfilePrmtrName)
         colPrfls.deleteProfile("Amy")
         Dim colSaved As New clsProfileCollection
         Assert.Equal({"Bob"}, colSaved.getProfileNameList.Cast(Of String))
