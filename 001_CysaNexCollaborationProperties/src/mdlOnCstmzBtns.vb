@@ -198,17 +198,17 @@ Module mdlOnCstmzBtns
 
                 ' Rows 21 and 20 are loaded into check boxes that stay hidden. ToBtnArray writes
                 ' them back, so the flags survive a save unchanged.
-                .chkEdtCptnTltp.CheckState = NumericOnly(ParametersINI.CBButtonArray(21, g_Btn))
+                .chkEdtCptnTltp.CheckState = NumericOnly(ParametersINI.CBButtonArray(CBBIndxEdtCptnTltp, g_Btn))
 
-                .chkSlctTyp.CheckState = NumericOnly(ParametersINI.CBButtonArray(20, g_Btn))
+                .chkSlctTyp.CheckState = NumericOnly(ParametersINI.CBButtonArray(CBBIndxSlctTyp, g_Btn))
 
                 .cmdAdvncd.Visible = False
                 .chkEdtCptnTltp.Visible = False
                 .chkSlctTyp.Visible = False
                 ' Caption and tooltip can be edited only when row 21 is exactly "1".
-                .txtCptn.Enabled = ParametersINI.CBButtonArray(21, g_Btn) = "1"
-                .txtTltp.Enabled = ParametersINI.CBButtonArray(21, g_Btn) = "1"
-                .frmTyp.Visible = ParametersINI.CBButtonArray(20, g_Btn) = "1"
+                .txtCptn.Enabled = ParametersINI.CBButtonArray(CBBIndxEdtCptnTltp, g_Btn) = "1"
+                .txtTltp.Enabled = ParametersINI.CBButtonArray(CBBIndxEdtCptnTltp, g_Btn) = "1"
+                .frmTyp.Visible = ParametersINI.CBButtonArray(CBBIndxSlctTyp, g_Btn) = "1"
 
                 .grpBtnGrps.Visible = False
                 .rdoCSPDefined.Visible = False
@@ -216,7 +216,7 @@ Module mdlOnCstmzBtns
                 ' Action type codes are 0 text hyperlink, 1 schedule, 2 web dialogs, 3 CSPDefined,
                 ' 4 setup and 5 profile. ToBtnArray writes the same codes back. Any other stored
                 ' value checks no radio button, and saving then leaves row 13 as it was.
-                Select Case NumericOnly(ParametersINI.CBButtonArray(13, g_Btn))
+                Select Case NumericOnly(ParametersINI.CBButtonArray(CBB_INDX_TYP, g_Btn))
 
                     Case 3
                         .rdoCSPDefined.Checked = True
@@ -237,21 +237,21 @@ Module mdlOnCstmzBtns
                         .rdoProfile.Checked = True
                 End Select
 
-                .txtLctn.Text = ParametersINI.CBButtonArray(19, g_Btn)
+                .txtLctn.Text = ParametersINI.CBButtonArray(CBBIndxApntmntLctn, g_Btn)
 
-                .txtSubject.Text = ParametersINI.CBButtonArray(24, g_Btn)
+                .txtSubject.Text = ParametersINI.CBButtonArray(CBB_INDX_SBJCT, g_Btn)
 
                 ' Wide enough for frmTyp placed beside frmAprnc and the text frames below, with the
                 ' text frame's left margin on the right (775 at the designer's font; Mono's font
                 ' scaling widens the frames).
                 ofrmCstmzBtns.Width = ofrmCstmzBtns.Width - ofrmCstmzBtns.ClientSize.Width + .grpTextHyperlink1.Right + .grpTextHyperlink1.Left
 
-                .txtCptn.Text = ParametersINI.CBButtonArray(0, g_Btn)
-                .txtTltp.Text = ParametersINI.CBButtonArray(1, g_Btn)
+                .txtCptn.Text = ParametersINI.CBButtonArray(CBB_INDX_CPTN, g_Btn)
+                .txtTltp.Text = ParametersINI.CBButtonArray(CBB_INDX_TLTP, g_Btn)
 
                 Dim ChkBx As Short
 
-                ChkBx = NumericOnly(ParametersINI.CBButtonArray(12, g_Btn))
+                ChkBx = NumericOnly(ParametersINI.CBButtonArray(CBB_INDX_SHW_BTN, g_Btn))
 
                 ' Unpacks the bit mask written by ToBtnArray. For 5: 5 And 1 = 1, (5 And 2)/2 = 0
                 ' and (5 And 4)/4 = 1.
@@ -263,9 +263,9 @@ Module mdlOnCstmzBtns
                 .chkGrp2.Text = ParametersINI.g_Parameters.Group2Label
                 .chkGrp3.Text = ParametersINI.g_Parameters.Group3Label
 
-                .txtPrtcpntCd.Text = ParametersINI.CBButtonArray(18, g_Btn)
+                .txtPrtcpntCd.Text = ParametersINI.CBButtonArray(CBBIndxPrtcpntCd, g_Btn)
 
-                .txtLctn.Text = ParametersINI.CBButtonArray(19, g_Btn)
+                .txtLctn.Text = ParametersINI.CBButtonArray(CBBIndxApntmntLctn, g_Btn)
 
             End With
 
@@ -297,9 +297,9 @@ Module mdlOnCstmzBtns
             .chkSlctTyp.Visible = False
             .cmdAdvncd.Visible = False
 
-            .txtCptn.Enabled = ParametersINI.CBButtonArray(21, g_Btn) = "1"
-            .txtTltp.Enabled = ParametersINI.CBButtonArray(21, g_Btn) = "1"
-            .frmTyp.Visible = ParametersINI.CBButtonArray(20, g_Btn) = "1"
+            .txtCptn.Enabled = ParametersINI.CBButtonArray(CBBIndxEdtCptnTltp, g_Btn) = "1"
+            .txtTltp.Enabled = ParametersINI.CBButtonArray(CBBIndxEdtCptnTltp, g_Btn) = "1"
+            .frmTyp.Visible = ParametersINI.CBButtonArray(CBBIndxSlctTyp, g_Btn) = "1"
 
             .grpBtnGrps.Visible = True
             .frmAprnc.Visible = True
@@ -313,8 +313,8 @@ Module mdlOnCstmzBtns
                     .grpTextHyperlink1.Visible = True
                     .grpTextHyperlink2.Visible = True
                     .grpSubject.Visible = True
-                    .chkBlwLg0.CheckState = NumericOnly(ParametersINI.CBButtonArray(14, g_Btn))
-                    .chkFnPrnt0.CheckState = NumericOnly(ParametersINI.CBButtonArray(15, g_Btn))
+                    .chkBlwLg0.CheckState = NumericOnly(ParametersINI.CBButtonArray(CBB_INDX_L1_PSTN, g_Btn))
+                    .chkFnPrnt0.CheckState = NumericOnly(ParametersINI.CBButtonArray(CBB_INDX_L1_FNT_SZ, g_Btn))
 
                     Call ToBtnTxtFld(ofrmCstmzBtns, 0, 2, 5, 6, 4, 3)
 
@@ -334,9 +334,9 @@ Module mdlOnCstmzBtns
                     End If
 
 
-                    .chkBlwLg1.CheckState = NumericOnly(ParametersINI.CBButtonArray(16, g_Btn))
+                    .chkBlwLg1.CheckState = NumericOnly(ParametersINI.CBButtonArray(CBB_INDX_L2_PSTN, g_Btn))
 
-                    .chkFnPrnt1.CheckState = NumericOnly(ParametersINI.CBButtonArray(17, g_Btn))
+                    .chkFnPrnt1.CheckState = NumericOnly(ParametersINI.CBButtonArray(CBB_INDX_L2_FNT_SZ, g_Btn))
 
                     Call ToBtnTxtFld(ofrmCstmzBtns, 1, 7, 10, 11, 9, 8)
 
@@ -378,7 +378,7 @@ Module mdlOnCstmzBtns
 
                     .frmSchdlTxt.Top = .grpBtnGrps.Top + .grpBtnGrps.Height + 2
 
-                    .txtSchdlTxt.Text = Replace(ParametersINI.CBButtonArray(2, g_Btn), "#NewLine#", vbCrLf)
+                    .txtSchdlTxt.Text = Replace(ParametersINI.CBButtonArray(CBB_INDX_L1_TXT_BFR, g_Btn), "#NewLine#", vbCrLf)
 
                     .cmdOK.Top = .frmSchdlTxt.Top + .frmSchdlTxt.Height + 2
                     .cmdCancel.Top = .cmdOK.Top
@@ -391,7 +391,7 @@ Module mdlOnCstmzBtns
                     .frmCspBtnID.Visible = True
                     .frmCspBtnID.Top = .grpBtnGrps.Top + .grpBtnGrps.Height + 2
                     .frmCspBtnID.Left = 2
-                    .txtCspBtnID.Text = ParametersINI.CBButtonArray(22, g_Btn)
+                    .txtCspBtnID.Text = ParametersINI.CBButtonArray(CBBIndxCspCstmID, g_Btn)
                     ' Types 3 and 5 place the buttons at a fixed Top of 600 instead of below a
                     ' frame.
                     .cmdOK.Top = 600
@@ -722,36 +722,36 @@ Module mdlOnCstmzBtns
 
             If .rdoCSPDefined.Checked Then
 
-                ParametersINI.CBButtonArray(13, g_Btn) = CStr(3)
+                ParametersINI.CBButtonArray(CBB_INDX_TYP, g_Btn) = CStr(3)
 
             ElseIf .rdoSchedule.Checked Then
 
-                ParametersINI.CBButtonArray(13, g_Btn) = CStr(1)
+                ParametersINI.CBButtonArray(CBB_INDX_TYP, g_Btn) = CStr(1)
 
             ElseIf .rdoSetup.Checked Then
 
-                ParametersINI.CBButtonArray(13, g_Btn) = CStr(4)
+                ParametersINI.CBButtonArray(CBB_INDX_TYP, g_Btn) = CStr(4)
 
             ElseIf .rdoTextHyperlink.Checked Then
 
-                ParametersINI.CBButtonArray(13, g_Btn) = CStr(0)
+                ParametersINI.CBButtonArray(CBB_INDX_TYP, g_Btn) = CStr(0)
 
             ElseIf .rdoWebDialogs.Checked Then
 
-                ParametersINI.CBButtonArray(13, g_Btn) = CStr(2)
+                ParametersINI.CBButtonArray(CBB_INDX_TYP, g_Btn) = CStr(2)
 
             ElseIf .rdoProfile.Checked Then
 
-                ParametersINI.CBButtonArray(13, g_Btn) = CStr(5)
+                ParametersINI.CBButtonArray(CBB_INDX_TYP, g_Btn) = CStr(5)
 
             End If
 
-            ParametersINI.CBButtonArray(19, g_Btn) = Trim(.txtLctn.Text)
+            ParametersINI.CBButtonArray(CBBIndxApntmntLctn, g_Btn) = Trim(.txtLctn.Text)
 
-            ParametersINI.CBButtonArray(24, g_Btn) = Trim(.txtSubject.Text)
+            ParametersINI.CBButtonArray(CBB_INDX_SBJCT, g_Btn) = Trim(.txtSubject.Text)
 
-            ParametersINI.CBButtonArray(0, g_Btn) = Trim(.txtCptn.Text)
-            ParametersINI.CBButtonArray(1, g_Btn) = Trim(.txtTltp.Text)
+            ParametersINI.CBButtonArray(CBB_INDX_CPTN, g_Btn) = Trim(.txtCptn.Text)
+            ParametersINI.CBButtonArray(CBB_INDX_TLTP, g_Btn) = Trim(.txtTltp.Text)
 
             ChBx = 0
 
@@ -761,59 +761,59 @@ Module mdlOnCstmzBtns
                 .chkGrp2.CheckState * 2 Or
                 .chkGrp3.CheckState * 4)
 
-            ParametersINI.CBButtonArray(12, g_Btn) = CStr(ChBx)
+            ParametersINI.CBButtonArray(CBB_INDX_SHW_BTN, g_Btn) = CStr(ChBx)
 
-            ParametersINI.CBButtonArray(18, g_Btn) = Trim(.txtPrtcpntCd.Text)
+            ParametersINI.CBButtonArray(CBBIndxPrtcpntCd, g_Btn) = Trim(.txtPrtcpntCd.Text)
 
-            ParametersINI.CBButtonArray(21, g_Btn) = CStr(.chkEdtCptnTltp.CheckState)
-            ParametersINI.CBButtonArray(20, g_Btn) = CStr(.chkSlctTyp.CheckState)
+            ParametersINI.CBButtonArray(CBBIndxEdtCptnTltp, g_Btn) = CStr(.chkEdtCptnTltp.CheckState)
+            ParametersINI.CBButtonArray(CBBIndxSlctTyp, g_Btn) = CStr(.chkSlctTyp.CheckState)
 
             ' Row 23 is reset to "0" on every save.
-            ParametersINI.CBButtonArray(23, g_Btn) = CStr(0)
+            ParametersINI.CBButtonArray(CBB_INDX_STYLE, g_Btn) = CStr(0)
 
-            sTrig = ParametersINI.CBButtonArray(13, g_Btn)
+            sTrig = ParametersINI.CBButtonArray(CBB_INDX_TYP, g_Btn)
 
             Select Case sTrig
 
                 ' Types 0 and 2 share the two hyperlink text lines and their check boxes.
                 Case 0, 2
 
-                    ParametersINI.CBButtonArray(14, g_Btn) = CStr(.chkBlwLg0.CheckState)
-                    ParametersINI.CBButtonArray(15, g_Btn) = CStr(.chkFnPrnt0.CheckState)
+                    ParametersINI.CBButtonArray(CBB_INDX_L1_PSTN, g_Btn) = CStr(.chkBlwLg0.CheckState)
+                    ParametersINI.CBButtonArray(CBB_INDX_L1_FNT_SZ, g_Btn) = CStr(.chkFnPrnt0.CheckState)
 
                     If Not .txtTHTxt0.SelectionLength = 0 And .chkTHAdUrl0.CheckState = CheckState.Checked Then
-                        ParametersINI.CBButtonArray(2, g_Btn) = Trim(Left(.txtTHTxt0.Text, .txtTHTxt0.SelectionStart))
-                        ParametersINI.CBButtonArray(5, g_Btn) = Trim(Mid(.txtTHTxt0.Text, .txtTHTxt0.SelectionStart + 1, .txtTHTxt0.SelectionLength))
-                        ParametersINI.CBButtonArray(6, g_Btn) = Trim(Mid(.txtTHTxt0.Text, .txtTHTxt0.SelectionStart + .txtTHTxt0.SelectionLength + 1, Len(.txtTHTxt0.Text)))
-                        ParametersINI.CBButtonArray(4, g_Btn) = .txtTHURL0.Text
-                        ParametersINI.CBButtonArray(3, g_Btn) = "1"
+                        ParametersINI.CBButtonArray(CBB_INDX_L1_TXT_BFR, g_Btn) = Trim(Left(.txtTHTxt0.Text, .txtTHTxt0.SelectionStart))
+                        ParametersINI.CBButtonArray(CBB_INDX_L1_TXT_TO_DSPLY, g_Btn) = Trim(Mid(.txtTHTxt0.Text, .txtTHTxt0.SelectionStart + 1, .txtTHTxt0.SelectionLength))
+                        ParametersINI.CBButtonArray(CBB_INDX_L1_TXT_AFTR, g_Btn) = Trim(Mid(.txtTHTxt0.Text, .txtTHTxt0.SelectionStart + .txtTHTxt0.SelectionLength + 1, Len(.txtTHTxt0.Text)))
+                        ParametersINI.CBButtonArray(CBB_INDX_L1_URL_ADRS, g_Btn) = .txtTHURL0.Text
+                        ParametersINI.CBButtonArray(CBB_INDX_L1_DO_URL, g_Btn) = "1"
                     Else
-                        ParametersINI.CBButtonArray(2, g_Btn) = Trim(.txtTHTxt0.Text)
-                        ParametersINI.CBButtonArray(5, g_Btn) = ""
-                        ParametersINI.CBButtonArray(6, g_Btn) = ""
-                        ParametersINI.CBButtonArray(4, g_Btn) = ""
-                        ParametersINI.CBButtonArray(3, g_Btn) = "0"
+                        ParametersINI.CBButtonArray(CBB_INDX_L1_TXT_BFR, g_Btn) = Trim(.txtTHTxt0.Text)
+                        ParametersINI.CBButtonArray(CBB_INDX_L1_TXT_TO_DSPLY, g_Btn) = ""
+                        ParametersINI.CBButtonArray(CBB_INDX_L1_TXT_AFTR, g_Btn) = ""
+                        ParametersINI.CBButtonArray(CBB_INDX_L1_URL_ADRS, g_Btn) = ""
+                        ParametersINI.CBButtonArray(CBB_INDX_L1_DO_URL, g_Btn) = "0"
                     End If
 
-                    ParametersINI.CBButtonArray(16, g_Btn) = CStr(.chkBlwLg1.CheckState)
+                    ParametersINI.CBButtonArray(CBB_INDX_L2_PSTN, g_Btn) = CStr(.chkBlwLg1.CheckState)
 
-                    ParametersINI.CBButtonArray(17, g_Btn) = CStr(.chkFnPrnt1.CheckState)
+                    ParametersINI.CBButtonArray(CBB_INDX_L2_FNT_SZ, g_Btn) = CStr(.chkFnPrnt1.CheckState)
 
                     If Not .txtTHTxt1.SelectionLength = 0 And .chkTHAdUrl1.CheckState = CheckState.Checked Then
-                        ParametersINI.CBButtonArray(7, g_Btn) = Trim(Left(.txtTHTxt1.Text, .txtTHTxt1.SelectionStart))
-                        ParametersINI.CBButtonArray(10, g_Btn) = Trim(Mid(.txtTHTxt1.Text, .txtTHTxt1.SelectionStart + 1, .txtTHTxt1.SelectionLength))
-                        ParametersINI.CBButtonArray(11, g_Btn) = Trim(Mid(.txtTHTxt1.Text, .txtTHTxt1.SelectionStart + .txtTHTxt1.SelectionLength + 1, Len(.txtTHTxt1.Text)))
-                        ParametersINI.CBButtonArray(9, g_Btn) = .txtTHURL1.Text
-                        ParametersINI.CBButtonArray(8, g_Btn) = "1"
+                        ParametersINI.CBButtonArray(CBB_INDX_L2_TXT_BFR, g_Btn) = Trim(Left(.txtTHTxt1.Text, .txtTHTxt1.SelectionStart))
+                        ParametersINI.CBButtonArray(CBB_INDX_L2_TXT_TO_DSPLY, g_Btn) = Trim(Mid(.txtTHTxt1.Text, .txtTHTxt1.SelectionStart + 1, .txtTHTxt1.SelectionLength))
+                        ParametersINI.CBButtonArray(CBB_INDX_L2_TXT_AFTR, g_Btn) = Trim(Mid(.txtTHTxt1.Text, .txtTHTxt1.SelectionStart + .txtTHTxt1.SelectionLength + 1, Len(.txtTHTxt1.Text)))
+                        ParametersINI.CBButtonArray(CBB_INDX_L2_URL_ADRS, g_Btn) = .txtTHURL1.Text
+                        ParametersINI.CBButtonArray(CBB_INDX_L2_DO_URL, g_Btn) = "1"
                     Else
-                        ParametersINI.CBButtonArray(7, g_Btn) = Trim(.txtTHTxt1.Text)
-                        ParametersINI.CBButtonArray(10, g_Btn) = ""
-                        ParametersINI.CBButtonArray(11, g_Btn) = ""
-                        ParametersINI.CBButtonArray(9, g_Btn) = ""
-                        ParametersINI.CBButtonArray(8, g_Btn) = "0"
+                        ParametersINI.CBButtonArray(CBB_INDX_L2_TXT_BFR, g_Btn) = Trim(.txtTHTxt1.Text)
+                        ParametersINI.CBButtonArray(CBB_INDX_L2_TXT_TO_DSPLY, g_Btn) = ""
+                        ParametersINI.CBButtonArray(CBB_INDX_L2_TXT_AFTR, g_Btn) = ""
+                        ParametersINI.CBButtonArray(CBB_INDX_L2_URL_ADRS, g_Btn) = ""
+                        ParametersINI.CBButtonArray(CBB_INDX_L2_DO_URL, g_Btn) = "0"
                     End If
 
-                    ParametersINI.CBButtonArray(22, g_Btn) = ""
+                    ParametersINI.CBButtonArray(CBBIndxCspCstmID, g_Btn) = ""
 
                 ' Scheduling text reuses row 2. Both hyperlink lines and row 22 are cleared, so
                 ' switching a button to this type discards its links.
@@ -830,23 +830,23 @@ Module mdlOnCstmzBtns
 
                     Loop
 
-                    ParametersINI.CBButtonArray(2, g_Btn) = SchdlLocStr
-                    ParametersINI.CBButtonArray(5, g_Btn) = ""
-                    ParametersINI.CBButtonArray(6, g_Btn) = ""
-                    ParametersINI.CBButtonArray(4, g_Btn) = ""
-                    ParametersINI.CBButtonArray(3, g_Btn) = "0"
-                    ParametersINI.CBButtonArray(7, g_Btn) = ""
-                    ParametersINI.CBButtonArray(10, g_Btn) = ""
-                    ParametersINI.CBButtonArray(11, g_Btn) = ""
-                    ParametersINI.CBButtonArray(9, g_Btn) = ""
-                    ParametersINI.CBButtonArray(8, g_Btn) = "0"
-                    ParametersINI.CBButtonArray(22, g_Btn) = ""
+                    ParametersINI.CBButtonArray(CBB_INDX_L1_TXT_BFR, g_Btn) = SchdlLocStr
+                    ParametersINI.CBButtonArray(CBB_INDX_L1_TXT_TO_DSPLY, g_Btn) = ""
+                    ParametersINI.CBButtonArray(CBB_INDX_L1_TXT_AFTR, g_Btn) = ""
+                    ParametersINI.CBButtonArray(CBB_INDX_L1_URL_ADRS, g_Btn) = ""
+                    ParametersINI.CBButtonArray(CBB_INDX_L1_DO_URL, g_Btn) = "0"
+                    ParametersINI.CBButtonArray(CBB_INDX_L2_TXT_BFR, g_Btn) = ""
+                    ParametersINI.CBButtonArray(CBB_INDX_L2_TXT_TO_DSPLY, g_Btn) = ""
+                    ParametersINI.CBButtonArray(CBB_INDX_L2_TXT_AFTR, g_Btn) = ""
+                    ParametersINI.CBButtonArray(CBB_INDX_L2_URL_ADRS, g_Btn) = ""
+                    ParametersINI.CBButtonArray(CBB_INDX_L2_DO_URL, g_Btn) = "0"
+                    ParametersINI.CBButtonArray(CBBIndxCspCstmID, g_Btn) = ""
 
                 ' Only the button ID is written here. Types 3 and 5 leave the text rows as they
                 ' were.
                 Case 3
 
-                    ParametersINI.CBButtonArray(22, g_Btn) = Trim(.txtCspBtnID.Text)
+                    ParametersINI.CBButtonArray(CBBIndxCspCstmID, g_Btn) = Trim(.txtCspBtnID.Text)
 
                 Case 4
 
@@ -908,17 +908,17 @@ Module mdlOnCstmzBtns
         ' Values are stored with #NewLine# in place of line breaks, and the load code turns the
         ' token back into vbCrLf. This runs for every action type, including rows the Select above
         ' left unchanged.
-        ParametersINI.CBButtonArray(2, g_Btn) = Replace(ParametersINI.CBButtonArray(2, g_Btn), vbCrLf, "#NewLine#")
-        ParametersINI.CBButtonArray(5, g_Btn) = Replace(ParametersINI.CBButtonArray(5, g_Btn), vbCrLf, "#NewLine#")
-        ParametersINI.CBButtonArray(6, g_Btn) = Replace(ParametersINI.CBButtonArray(6, g_Btn), vbCrLf, "#NewLine#")
-        ParametersINI.CBButtonArray(4, g_Btn) = Replace(ParametersINI.CBButtonArray(4, g_Btn), vbCrLf, "#NewLine#")
-        ParametersINI.CBButtonArray(3, g_Btn) = Replace(ParametersINI.CBButtonArray(3, g_Btn), vbCrLf, "#NewLine#")
+        ParametersINI.CBButtonArray(CBB_INDX_L1_TXT_BFR, g_Btn) = Replace(ParametersINI.CBButtonArray(CBB_INDX_L1_TXT_BFR, g_Btn), vbCrLf, "#NewLine#")
+        ParametersINI.CBButtonArray(CBB_INDX_L1_TXT_TO_DSPLY, g_Btn) = Replace(ParametersINI.CBButtonArray(CBB_INDX_L1_TXT_TO_DSPLY, g_Btn), vbCrLf, "#NewLine#")
+        ParametersINI.CBButtonArray(CBB_INDX_L1_TXT_AFTR, g_Btn) = Replace(ParametersINI.CBButtonArray(CBB_INDX_L1_TXT_AFTR, g_Btn), vbCrLf, "#NewLine#")
+        ParametersINI.CBButtonArray(CBB_INDX_L1_URL_ADRS, g_Btn) = Replace(ParametersINI.CBButtonArray(CBB_INDX_L1_URL_ADRS, g_Btn), vbCrLf, "#NewLine#")
+        ParametersINI.CBButtonArray(CBB_INDX_L1_DO_URL, g_Btn) = Replace(ParametersINI.CBButtonArray(CBB_INDX_L1_DO_URL, g_Btn), vbCrLf, "#NewLine#")
 
-        ParametersINI.CBButtonArray(7, g_Btn) = Replace(ParametersINI.CBButtonArray(7, g_Btn), vbCrLf, "#NewLine#")
-        ParametersINI.CBButtonArray(10, g_Btn) = Replace(ParametersINI.CBButtonArray(10, g_Btn), vbCrLf, "#NewLine#")
-        ParametersINI.CBButtonArray(11, g_Btn) = Replace(ParametersINI.CBButtonArray(11, g_Btn), vbCrLf, "#NewLine#")
-        ParametersINI.CBButtonArray(9, g_Btn) = Replace(ParametersINI.CBButtonArray(9, g_Btn), vbCrLf, "#NewLine#")
-        ParametersINI.CBButtonArray(8, g_Btn) = Replace(ParametersINI.CBButtonArray(8, g_Btn), vbCrLf, "#NewLine#")
+        ParametersINI.CBButtonArray(CBB_INDX_L2_TXT_BFR, g_Btn) = Replace(ParametersINI.CBButtonArray(CBB_INDX_L2_TXT_BFR, g_Btn), vbCrLf, "#NewLine#")
+        ParametersINI.CBButtonArray(CBB_INDX_L2_TXT_TO_DSPLY, g_Btn) = Replace(ParametersINI.CBButtonArray(CBB_INDX_L2_TXT_TO_DSPLY, g_Btn), vbCrLf, "#NewLine#")
+        ParametersINI.CBButtonArray(CBB_INDX_L2_TXT_AFTR, g_Btn) = Replace(ParametersINI.CBButtonArray(CBB_INDX_L2_TXT_AFTR, g_Btn), vbCrLf, "#NewLine#")
+        ParametersINI.CBButtonArray(CBB_INDX_L2_URL_ADRS, g_Btn) = Replace(ParametersINI.CBButtonArray(CBB_INDX_L2_URL_ADRS, g_Btn), vbCrLf, "#NewLine#")
+        ParametersINI.CBButtonArray(CBB_INDX_L2_DO_URL, g_Btn) = Replace(ParametersINI.CBButtonArray(CBB_INDX_L2_DO_URL, g_Btn), vbCrLf, "#NewLine#")
 
     End Sub
 
