@@ -65,7 +65,7 @@ DoNotIncldMsg:
             If (Trim(OldL1(BtnIndx)) <> "") And (InStr(HoldBdy, OldL1(BtnIndx), CompareMethod.Text) <> 0) Then
                 HoldBdy = Replace(HoldBdy, OldL1(BtnIndx), ThisL1)
             Else
-                If NumericOnly(CBButtonArray(14, BtnIndx)) = 0 Then
+                If NumericOnly(CBButtonArray(CBB_INDX_L1_PSTN, BtnIndx)) = 0 Then
                     ' Insertion point is two characters before the logo text, ahead of its leading
                     ' vbCrLf. Example: logo text at 51 gives 49, so 48 characters are kept, then
                     ' the line and vbCrLf, then the rest from 49.
@@ -82,7 +82,7 @@ DoNotIncldMsg:
             If (Trim(OldL2(BtnIndx)) <> "") And (InStr(HoldBdy, OldL2(BtnIndx), CompareMethod.Text) <> 0) Then
                 HoldBdy = Replace(HoldBdy, OldL2(BtnIndx), ThisL2)
             Else
-                If NumericOnly(CBButtonArray(16, BtnIndx)) = 0 Then
+                If NumericOnly(CBButtonArray(CBB_INDX_L2_PSTN, BtnIndx)) = 0 Then
                     CmpThsTxt = InStr(HoldBdy, AltLogoTxt, CompareMethod.Text) - 2
                     TxtBfrHTMLEnd = Mid(HoldBdy, CmpThsTxt)
                     HoldBdy = Left(HoldBdy, CmpThsTxt - 1) & ThisL2 & vbCrLf & TxtBfrHTMLEnd
@@ -148,23 +148,23 @@ DoNotIncldMsg:
 
         ' Line breaks are removed so marker searches and Left/Mid work on one continuous string.
         HoldBdy = Replace(HoldBdy, vbCrLf, "")
-        If ParametersINI.CBButtonArray(3, BtnIndx) = "1" Then
-            ThsButtonL1 = ParametersINI.CBButtonArray(2, BtnIndx) & " <A href='" & ParametersINI.CBButtonArray(4, BtnIndx) & "'>" &
-                ParametersINI.CBButtonArray(5, BtnIndx) & "</A> " & ParametersINI.CBButtonArray(6, BtnIndx)
+        If ParametersINI.CBButtonArray(CBB_INDX_L1_DO_URL, BtnIndx) = "1" Then
+            ThsButtonL1 = ParametersINI.CBButtonArray(CBB_INDX_L1_TXT_BFR, BtnIndx) & " <A href='" & ParametersINI.CBButtonArray(CBB_INDX_L1_URL_ADRS, BtnIndx) & "'>" &
+                ParametersINI.CBButtonArray(CBB_INDX_L1_TXT_TO_DSPLY, BtnIndx) & "</A> " & ParametersINI.CBButtonArray(CBB_INDX_L1_TXT_AFTR, BtnIndx)
         Else
-            ThsButtonL1 = ParametersINI.CBButtonArray(2, BtnIndx)
+            ThsButtonL1 = ParametersINI.CBButtonArray(CBB_INDX_L1_TXT_BFR, BtnIndx)
         End If
-        If ParametersINI.CBButtonArray(8, BtnIndx) = "1" Then
-            ThsButtonL2 = ParametersINI.CBButtonArray(7, BtnIndx) & " <A href='" & ParametersINI.CBButtonArray(9, BtnIndx) & "'>" &
-                ParametersINI.CBButtonArray(10, BtnIndx) & "</A> " & ParametersINI.CBButtonArray(11, BtnIndx)
+        If ParametersINI.CBButtonArray(CBB_INDX_L2_DO_URL, BtnIndx) = "1" Then
+            ThsButtonL2 = ParametersINI.CBButtonArray(CBB_INDX_L2_TXT_BFR, BtnIndx) & " <A href='" & ParametersINI.CBButtonArray(CBB_INDX_L2_URL_ADRS, BtnIndx) & "'>" &
+                ParametersINI.CBButtonArray(CBB_INDX_L2_TXT_TO_DSPLY, BtnIndx) & "</A> " & ParametersINI.CBButtonArray(CBB_INDX_L2_TXT_AFTR, BtnIndx)
         Else
-            ThsButtonL2 = ParametersINI.CBButtonArray(7, BtnIndx)
+            ThsButtonL2 = ParametersINI.CBButtonArray(CBB_INDX_L2_TXT_BFR, BtnIndx)
         End If
 
         ThsButtonL1 = RplcVrbls(ThsButtonL1, "HTML")
         ThsButtonL2 = RplcVrbls(ThsButtonL2, "HTML")
-        If NumericOnly(CBButtonArray(15, BtnIndx)) = 1 Then ThsButtonL1 = "<FONT SIZE=1 FACE='Times New Roman'>" & ThsButtonL1 & "</FONT>"
-        If NumericOnly(CBButtonArray(17, BtnIndx)) = 1 Then ThsButtonL2 = "<FONT SIZE=1 FACE='Times New Roman'>" & ThsButtonL2 & "</FONT>"
+        If NumericOnly(CBButtonArray(CBB_INDX_L1_FNT_SZ, BtnIndx)) = 1 Then ThsButtonL1 = "<FONT SIZE=1 FACE='Times New Roman'>" & ThsButtonL1 & "</FONT>"
+        If NumericOnly(CBButtonArray(CBB_INDX_L2_FNT_SZ, BtnIndx)) = 1 Then ThsButtonL2 = "<FONT SIZE=1 FACE='Times New Roman'>" & ThsButtonL2 & "</FONT>"
 
         ' Inserted only once per body. The body must contain </BODY>; otherwise InStr returns 0
         ' and Left receives -1.
@@ -208,13 +208,13 @@ DoNotIncldMsg:
             If ThsButtonL1 <> "" Then
                 ' The HOLD=BELOW anchor exists only if the message block added it; without it,
                 ' this Replace changes nothing.
-                If NumericOnly(CBButtonArray(14, BtnIndx)) = 0 Then Bth = "<!--==HOLD=ABOVE==-->" Else Bth = "<!--==HOLD=BELOW==-->"
+                If NumericOnly(CBButtonArray(CBB_INDX_L1_PSTN, BtnIndx)) = 0 Then Bth = "<!--==HOLD=ABOVE==-->" Else Bth = "<!--==HOLD=BELOW==-->"
                 ' The anchor is written back after the new line, so lines added later stack above
                 ' it.
                 HoldBdy = Replace(HoldBdy, Bth, vbCrLf & ThsButtonL1 & vbCrLf & "<!--==BTN" & BtnIndx & "==--><BR>" & Bth)
             End If
             If ThsButtonL2 <> "" Then
-                If NumericOnly(CBButtonArray(16, BtnIndx)) = 0 Then Bth = "<!--==HOLD=ABOVE==-->" Else Bth = "<!--==HOLD=BELOW==-->"
+                If NumericOnly(CBButtonArray(CBB_INDX_L2_PSTN, BtnIndx)) = 0 Then Bth = "<!--==HOLD=ABOVE==-->" Else Bth = "<!--==HOLD=BELOW==-->"
                 HoldBdy = Replace(HoldBdy, Bth, vbCrLf & ThsButtonL2 & vbCrLf & "<!--==BTN" & BtnIndx & "==--><BR>" & Bth)
             End If
             If ThsBtnTyp = 1 Then g_HdrL1 = ThsButtonL1

@@ -219,7 +219,7 @@ L0:     On Error Resume Next
             ' Column 12 of CBButtonArray is the show-class bit mask, column 13 the button type,
             ' column 0 the caption and column 1 the tooltip; a mask of zero means the button is
             ' never shown.
-            If CInt(CBButtonArray(12, i)) > 0 Then
+            If CInt(CBButtonArray(CBB_INDX_SHW_BTN, i)) > 0 Then
                 MyCmdBtn = AddBtnExpl(i, MyCmdBr, ThsCntrlNm, ItmCls, , , 4, 1)
                 SetBtn(i, MyCmdBtn, ItmCls)
             End If
@@ -303,22 +303,22 @@ L0:     On Error Resume Next
         Dim i As Integer
 
         For i = 0 To g_Max_Btn_Indx
-            If CInt(CBButtonArray(12, i)) > 0 Then
+            If CInt(CBButtonArray(CBB_INDX_SHW_BTN, i)) > 0 Then
                 Select Case i
                     Case 0
-                        oBtn0 = AddBtn(CmdBrs, ThisCmdBrNm, CBButtonArray(0, i), i, CBButtonArray(1, i), NumericOnly(CBButtonArray(13, i)), MlItmIndx, WrdHndl, NumericOnly(CBButtonArray(12, i)), ItmCls)
+                        oBtn0 = AddBtn(CmdBrs, ThisCmdBrNm, CBButtonArray(CBB_INDX_CPTN, i), i, CBButtonArray(CBB_INDX_TLTP, i), NumericOnly(CBButtonArray(CBB_INDX_TYP, i)), MlItmIndx, WrdHndl, NumericOnly(CBButtonArray(CBB_INDX_SHW_BTN, i)), ItmCls)
                     Case 1
-                        oBtn1 = AddBtn(CmdBrs, ThisCmdBrNm, CBButtonArray(0, i), i, CBButtonArray(1, i), NumericOnly(CBButtonArray(13, i)), MlItmIndx, WrdHndl, NumericOnly(CBButtonArray(12, i)), ItmCls)
+                        oBtn1 = AddBtn(CmdBrs, ThisCmdBrNm, CBButtonArray(CBB_INDX_CPTN, i), i, CBButtonArray(CBB_INDX_TLTP, i), NumericOnly(CBButtonArray(CBB_INDX_TYP, i)), MlItmIndx, WrdHndl, NumericOnly(CBButtonArray(CBB_INDX_SHW_BTN, i)), ItmCls)
                     Case 2
-                        oBtn2 = AddBtn(CmdBrs, ThisCmdBrNm, CBButtonArray(0, i), i, CBButtonArray(1, i), NumericOnly(CBButtonArray(13, i)), MlItmIndx, WrdHndl, NumericOnly(CBButtonArray(12, i)), ItmCls)
+                        oBtn2 = AddBtn(CmdBrs, ThisCmdBrNm, CBButtonArray(CBB_INDX_CPTN, i), i, CBButtonArray(CBB_INDX_TLTP, i), NumericOnly(CBButtonArray(CBB_INDX_TYP, i)), MlItmIndx, WrdHndl, NumericOnly(CBButtonArray(CBB_INDX_SHW_BTN, i)), ItmCls)
                     Case 3
-                        oBtn3 = AddBtn(CmdBrs, ThisCmdBrNm, CBButtonArray(0, i), i, CBButtonArray(1, i), NumericOnly(CBButtonArray(13, i)), MlItmIndx, WrdHndl, NumericOnly(CBButtonArray(12, i)), ItmCls)
+                        oBtn3 = AddBtn(CmdBrs, ThisCmdBrNm, CBButtonArray(CBB_INDX_CPTN, i), i, CBButtonArray(CBB_INDX_TLTP, i), NumericOnly(CBButtonArray(CBB_INDX_TYP, i)), MlItmIndx, WrdHndl, NumericOnly(CBButtonArray(CBB_INDX_SHW_BTN, i)), ItmCls)
                     Case 4
-                        oBtn4 = AddBtn(CmdBrs, ThisCmdBrNm, CBButtonArray(0, i), i, CBButtonArray(1, i), NumericOnly(CBButtonArray(13, i)), MlItmIndx, WrdHndl, NumericOnly(CBButtonArray(12, i)), ItmCls)
+                        oBtn4 = AddBtn(CmdBrs, ThisCmdBrNm, CBButtonArray(CBB_INDX_CPTN, i), i, CBButtonArray(CBB_INDX_TLTP, i), NumericOnly(CBButtonArray(CBB_INDX_TYP, i)), MlItmIndx, WrdHndl, NumericOnly(CBButtonArray(CBB_INDX_SHW_BTN, i)), ItmCls)
                     Case 5
-                        oBtn5 = AddBtn(CmdBrs, ThisCmdBrNm, CBButtonArray(0, i), i, CBButtonArray(1, i), NumericOnly(CBButtonArray(13, i)), MlItmIndx, WrdHndl, NumericOnly(CBButtonArray(12, i)), ItmCls)
+                        oBtn5 = AddBtn(CmdBrs, ThisCmdBrNm, CBButtonArray(CBB_INDX_CPTN, i), i, CBButtonArray(CBB_INDX_TLTP, i), NumericOnly(CBButtonArray(CBB_INDX_TYP, i)), MlItmIndx, WrdHndl, NumericOnly(CBButtonArray(CBB_INDX_SHW_BTN, i)), ItmCls)
                     Case 6
-                        oBtn6 = AddBtn(CmdBrs, ThisCmdBrNm, CBButtonArray(0, i), i, CBButtonArray(1, i), NumericOnly(CBButtonArray(13, i)), MlItmIndx, WrdHndl, NumericOnly(CBButtonArray(12, i)), ItmCls)
+                        oBtn6 = AddBtn(CmdBrs, ThisCmdBrNm, CBButtonArray(CBB_INDX_CPTN, i), i, CBButtonArray(CBB_INDX_TLTP, i), NumericOnly(CBButtonArray(CBB_INDX_TYP, i)), MlItmIndx, WrdHndl, NumericOnly(CBButtonArray(CBB_INDX_SHW_BTN, i)), ItmCls)
                 End Select
             End If
         Next i
@@ -375,10 +375,10 @@ L0:     On Error Resume Next
 
         Dim MyBtn As Microsoft.Office.Core.CommandBarButton = Nothing
         If BtnIndx <= g_Max_Btn_Indx Then
-            Cptn = CBButtonArray(0, BtnIndx)
-            TlTp = CBButtonArray(1, BtnIndx)
-            MyBtnTyp = NumericOnly(CBButtonArray(13, BtnIndx))
-            ShwBtnCls = NumericOnly(CBButtonArray(12, BtnIndx))
+            Cptn = CBButtonArray(CBB_INDX_CPTN, BtnIndx)
+            TlTp = CBButtonArray(CBB_INDX_TLTP, BtnIndx)
+            MyBtnTyp = NumericOnly(CBButtonArray(CBB_INDX_TYP, BtnIndx))
+            ShwBtnCls = NumericOnly(CBButtonArray(CBB_INDX_SHW_BTN, BtnIndx))
         End If
         Dim MyItmNm As String = ""
         Select Case MyItmCls

@@ -159,7 +159,7 @@ Module modButtons
 
         ' Or evaluates both comparisons, so CInt converts the entry twice. An entry that is not
         ' numeric makes CInt raise an error before any item is created.
-        If CInt(CBButtonArray(13, BtnNmbr)) = 4 Or CInt(CBButtonArray(13, BtnNmbr)) = 3 Then Return 0
+        If CInt(CBButtonArray(CBB_INDX_TYP, BtnNmbr)) = 4 Or CInt(CBButtonArray(CBB_INDX_TYP, BtnNmbr)) = 3 Then Return 0
         oMailItem = m_oApp.CreateItem(Outlook.OlItemType.olMailItem)
         oMailItem.Display()
         InstanceID = RbnHndlr.getMailInstanceID(oMailItem)
@@ -231,7 +231,7 @@ Module modButtons
         Dim oAppointmentItem As Outlook.AppointmentItem
         Dim InstanceID As Integer
 
-        If CInt(CBButtonArray(13, BtnNmbr)) = 4 Or CInt(CBButtonArray(13, BtnNmbr)) = 3 Then Return 0
+        If CInt(CBButtonArray(CBB_INDX_TYP, BtnNmbr)) = 4 Or CInt(CBButtonArray(CBB_INDX_TYP, BtnNmbr)) = 3 Then Return 0
         oAppointmentItem = m_oApp.CreateItem(Outlook.OlItemType.olAppointmentItem)
         oAppointmentItem.Display()
         InstanceID = RbnHndlr.getAppointmentInstanceID(oAppointmentItem)

@@ -593,27 +593,27 @@ readCstmLogo_exit:
         For cstmbtnndx = 0 To g_Max_Btn_Indx
 
             ' Empty Buttons
-            If CBButtonArray(13, cstmbtnndx) = 2 Then
-                CBButtonArray(14, cstmbtnndx) = "0" ' Line1Figure
-                CBButtonArray(15, cstmbtnndx) = "0" ' Line1Font
-                CBButtonArray(16, cstmbtnndx) = "0" ' Line2Figure
-                CBButtonArray(17, cstmbtnndx) = "0" ' Line2Font
+            If CBButtonArray(CBB_INDX_TYP, cstmbtnndx) = 2 Then
+                CBButtonArray(CBB_INDX_L1_PSTN, cstmbtnndx) = "0" ' Line1Figure
+                CBButtonArray(CBB_INDX_L1_FNT_SZ, cstmbtnndx) = "0" ' Line1Font
+                CBButtonArray(CBB_INDX_L2_PSTN, cstmbtnndx) = "0" ' Line2Figure
+                CBButtonArray(CBB_INDX_L2_FNT_SZ, cstmbtnndx) = "0" ' Line2Font
             End If
             ' Separators or undefined buttons
-            If CBButtonArray(13, cstmbtnndx) = 1 Then
-                CBButtonArray(3, cstmbtnndx) = "0" 'Line1Hyperlnk
-                CBButtonArray(4, cstmbtnndx) = "" 'Line1URL
-                CBButtonArray(5, cstmbtnndx) = "" 'Line1DsplyTxt
-                CBButtonArray(6, cstmbtnndx) = "" 'Line1TxtAftr
-                CBButtonArray(14, cstmbtnndx) = "0" ' Line1Figure
-                CBButtonArray(15, cstmbtnndx) = "0" ' Line1Font
-                CBButtonArray(7, cstmbtnndx) = "" 'Line2TxtBfr
-                CBButtonArray(8, cstmbtnndx) = "0" 'Line2Hyperlnk
-                CBButtonArray(9, cstmbtnndx) = "" 'Line2URL
-                CBButtonArray(10, cstmbtnndx) = "" 'Line2DsplyTxt
-                CBButtonArray(11, cstmbtnndx) = "" 'Line2TxtAftr
-                CBButtonArray(16, cstmbtnndx) = "0" ' Line2Figure
-                CBButtonArray(17, cstmbtnndx) = "0" ' Line2Font
+            If CBButtonArray(CBB_INDX_TYP, cstmbtnndx) = 1 Then
+                CBButtonArray(CBB_INDX_L1_DO_URL, cstmbtnndx) = "0" 'Line1Hyperlnk
+                CBButtonArray(CBB_INDX_L1_URL_ADRS, cstmbtnndx) = "" 'Line1URL
+                CBButtonArray(CBB_INDX_L1_TXT_TO_DSPLY, cstmbtnndx) = "" 'Line1DsplyTxt
+                CBButtonArray(CBB_INDX_L1_TXT_AFTR, cstmbtnndx) = "" 'Line1TxtAftr
+                CBButtonArray(CBB_INDX_L1_PSTN, cstmbtnndx) = "0" ' Line1Figure
+                CBButtonArray(CBB_INDX_L1_FNT_SZ, cstmbtnndx) = "0" ' Line1Font
+                CBButtonArray(CBB_INDX_L2_TXT_BFR, cstmbtnndx) = "" 'Line2TxtBfr
+                CBButtonArray(CBB_INDX_L2_DO_URL, cstmbtnndx) = "0" 'Line2Hyperlnk
+                CBButtonArray(CBB_INDX_L2_URL_ADRS, cstmbtnndx) = "" 'Line2URL
+                CBButtonArray(CBB_INDX_L2_TXT_TO_DSPLY, cstmbtnndx) = "" 'Line2DsplyTxt
+                CBButtonArray(CBB_INDX_L2_TXT_AFTR, cstmbtnndx) = "" 'Line2TxtAftr
+                CBButtonArray(CBB_INDX_L2_PSTN, cstmbtnndx) = "0" ' Line2Figure
+                CBButtonArray(CBB_INDX_L2_FNT_SZ, cstmbtnndx) = "0" ' Line2Font
             End If
         Next
 

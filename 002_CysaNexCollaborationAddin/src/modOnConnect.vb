@@ -247,8 +247,8 @@ Friend Module modOnConnect
             End If
             ' show button only if it is turned on and if it can show in this context
 
-            If NumericOnly(ParametersINI.CBButtonArray(12, BtnIndx)) > 0 Then
-                Select Case ParametersINI.CBButtonArray(13, BtnIndx)
+            If NumericOnly(ParametersINI.CBButtonArray(CBB_INDX_SHW_BTN, BtnIndx)) > 0 Then
+                Select Case ParametersINI.CBButtonArray(CBB_INDX_TYP, BtnIndx)
                     Case CStr(5)
                         If g_ShowProfileBtn Then
                             OnShowButton = True
@@ -323,7 +323,7 @@ Friend Module modOnConnect
 
             ' Context code 4 opens the admin setup form only while the profile button flag is set;
             ' otherwise the click falls through to normal handling.
-            If CInt(ParametersINI.CBButtonArray(13, CInt(Btn.Tag))) = 4 Then
+            If CInt(ParametersINI.CBButtonArray(CBB_INDX_TYP, CInt(Btn.Tag))) = 4 Then
                 If g_ShowProfileBtn Then
                     Dim setupForm As New frmAdminSetup()
                     setupForm.ShowDialog()

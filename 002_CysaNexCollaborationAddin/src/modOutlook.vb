@@ -331,9 +331,9 @@ Module modOutlook
                 ' A button joins the group when its column-12 mask contains the bit in Msk. For
                 ' example, a mask of 6 puts it in groups 2 and 3 but not group 1. Buttons of type
                 ' 1 are never placed in group 2, and type 5 buttons become dropdowns.
-                If (Msk And CInt(ParametersINI.CBButtonArray(12, ndx))) = Msk Then
-                    If Not (Msk = 2 AndAlso CInt(ParametersINI.CBButtonArray(13, ndx)) = 1) Then
-                        If CInt(ParametersINI.CBButtonArray(13, ndx)) = 5 Then
+                If (Msk And CInt(ParametersINI.CBButtonArray(CBB_INDX_SHW_BTN, ndx))) = Msk Then
+                    If Not (Msk = 2 AndAlso CInt(ParametersINI.CBButtonArray(CBB_INDX_TYP, ndx)) = 1) Then
+                        If CInt(ParametersINI.CBButtonArray(CBB_INDX_TYP, ndx)) = 5 Then
                             strBtns &= CrtProfileBtn(ndx, BtnId)
                         Else
                             strBtns &= CrtStndrdBtn(ndx, BtnId)
@@ -365,8 +365,8 @@ Module modOutlook
         Dim strBtn As String = ""
 
         If ParametersINI.g_Parameters.UseINI = "1" Then
-            BtnLbl = ParametersINI.CBButtonArray(0, i)
-            BtnTltpTxt = ParametersINI.CBButtonArray(1, i)
+            BtnLbl = ParametersINI.CBButtonArray(CBB_INDX_CPTN, i)
+            BtnTltpTxt = ParametersINI.CBButtonArray(CBB_INDX_TLTP, i)
         Else
             BtnLbl = g_colUITextValues.getTextString("strButton" & i & "Label")
             BtnTltpTxt = g_colUITextValues.getTextString("strButton" & i & "ToolTip")
@@ -392,8 +392,8 @@ Module modOutlook
         Dim BtnTltpTxt As String
 
         If ParametersINI.g_Parameters.UseINI = "1" Then
-            BtnLbl = ParametersINI.CBButtonArray(0, i)
-            BtnTltpTxt = ParametersINI.CBButtonArray(1, i)
+            BtnLbl = ParametersINI.CBButtonArray(CBB_INDX_CPTN, i)
+            BtnTltpTxt = ParametersINI.CBButtonArray(CBB_INDX_TLTP, i)
         Else
             BtnLbl = g_colUITextValues.getTextString("strButton" & i & "Label")
             BtnTltpTxt = g_colUITextValues.getTextString("strButton" & i & "ToolTip")
@@ -459,7 +459,7 @@ Module modOutlook
 		Static LastStrddLctn As String = ""
 		Static LastWDLctn As String = ""
 
-		lngBtnType = ParametersINI.CBButtonArray(13, BtnIndx)
+		lngBtnType = ParametersINI.CBButtonArray(CBB_INDX_TYP, BtnIndx)
 
 		If lngBtnType = 3 Then
 			HndlCstmBtnClick(BtnIndx, InstncID)
@@ -508,7 +508,7 @@ Module modOutlook
 
 			strCSPName = ParametersINI.g_Parameters.CSPName
 
-			strMlSvItem = ParametersINI.CBButtonArray(24, BtnIndx)
+			strMlSvItem = ParametersINI.CBButtonArray(CBB_INDX_SBJCT, BtnIndx)
 
 			strLogoHndl = g_DataFolder & "\" & strLogoHndl
 
@@ -542,16 +542,16 @@ Module modOutlook
 				ParametersINI.g_Parameters.Write()
 
 			End If
-			strLnNm1 = ParametersINI.CBButtonArray(2, BtnIndx)
-			If ParametersINI.CBButtonArray(3, BtnIndx) = "1" Then
-				strLnNm1 = strLnNm1 & " " & ParametersINI.CBButtonArray(4, BtnIndx) & " " & ParametersINI.CBButtonArray(6, BtnIndx)
+			strLnNm1 = ParametersINI.CBButtonArray(CBB_INDX_L1_TXT_BFR, BtnIndx)
+			If ParametersINI.CBButtonArray(CBB_INDX_L1_DO_URL, BtnIndx) = "1" Then
+				strLnNm1 = strLnNm1 & " " & ParametersINI.CBButtonArray(CBB_INDX_L1_URL_ADRS, BtnIndx) & " " & ParametersINI.CBButtonArray(CBB_INDX_L1_TXT_AFTR, BtnIndx)
 			End If
 
-			strLnNm2 = ParametersINI.CBButtonArray(7, BtnIndx)
-			If ParametersINI.CBButtonArray(8, BtnIndx) = "1" Then
-				strLnNm2 = strLnNm2 & " " & ParametersINI.CBButtonArray(9, BtnIndx) & " " & ParametersINI.CBButtonArray(11, BtnIndx)
+			strLnNm2 = ParametersINI.CBButtonArray(CBB_INDX_L2_TXT_BFR, BtnIndx)
+			If ParametersINI.CBButtonArray(CBB_INDX_L2_DO_URL, BtnIndx) = "1" Then
+				strLnNm2 = strLnNm2 & " " & ParametersINI.CBButtonArray(CBB_INDX_L2_URL_ADRS, BtnIndx) & " " & ParametersINI.CBButtonArray(CBB_INDX_L2_TXT_AFTR, BtnIndx)
 			End If
-			MySecondItem = ParametersINI.CBButtonArray(19, BtnIndx)
+			MySecondItem = ParametersINI.CBButtonArray(CBBIndxApntmntLctn, BtnIndx)
 
 			If TypeOf m_oApp.ActiveInspector.CurrentItem Is Outlook.AppointmentItem Then
 				MyAppointmentItem = DirectCast(m_oApp.ActiveInspector.CurrentItem, Outlook.AppointmentItem)
@@ -562,7 +562,7 @@ Module modOutlook
 				End If
 
 
-				lngBtnType = ParametersINI.CBButtonArray(13, BtnIndx)
+				lngBtnType = ParametersINI.CBButtonArray(CBB_INDX_TYP, BtnIndx)
 
 				If lngBtnType = 2 Then
 					DoWD(InstncID, Nothing, blnWrd, BtnIndx)
@@ -648,7 +648,7 @@ Module modOutlook
 			ElseIf TypeOf m_oApp.ActiveInspector.CurrentItem Is Outlook.MailItem Then
 				MyMailItem = DirectCast(m_oApp.ActiveInspector.CurrentItem, Outlook.MailItem)
 				bdyIndx = MyMailItem.BodyFormat
-				lngBtnType = ParametersINI.CBButtonArray(13, BtnIndx)
+				lngBtnType = ParametersINI.CBButtonArray(CBB_INDX_TYP, BtnIndx)
 
 				' Type 1 opens scheduling through DoSchdl, and its location replaces the column-19
 				' text. Type 2 runs DoWD.
@@ -1029,10 +1029,10 @@ L0:
 
 
         If LineNumber = "L1" Then
-            AddBtnTxtToWrdBody(MyBodyFormat, ParametersINI.CBButtonArray(3, BtnIndx), ParametersINI.CBButtonArray(2, BtnIndx), ParametersINI.CBButtonArray(4, BtnIndx), ParametersINI.CBButtonArray(5, BtnIndx), ParametersINI.CBButtonArray(6, BtnIndx), MyWordDoc, ParametersINI.CBButtonArray(15, BtnIndx), strLnTxt)
+            AddBtnTxtToWrdBody(MyBodyFormat, ParametersINI.CBButtonArray(CBB_INDX_L1_DO_URL, BtnIndx), ParametersINI.CBButtonArray(CBB_INDX_L1_TXT_BFR, BtnIndx), ParametersINI.CBButtonArray(CBB_INDX_L1_URL_ADRS, BtnIndx), ParametersINI.CBButtonArray(CBB_INDX_L1_TXT_TO_DSPLY, BtnIndx), ParametersINI.CBButtonArray(CBB_INDX_L1_TXT_AFTR, BtnIndx), MyWordDoc, ParametersINI.CBButtonArray(CBB_INDX_L1_FNT_SZ, BtnIndx), strLnTxt)
 
         Else
-            AddBtnTxtToWrdBody(MyBodyFormat, ParametersINI.CBButtonArray(8, BtnIndx), ParametersINI.CBButtonArray(7, BtnIndx), ParametersINI.CBButtonArray(9, BtnIndx), ParametersINI.CBButtonArray(10, BtnIndx), ParametersINI.CBButtonArray(11, BtnIndx), MyWordDoc, ParametersINI.CBButtonArray(17, BtnIndx), strLnTxt)
+            AddBtnTxtToWrdBody(MyBodyFormat, ParametersINI.CBButtonArray(CBB_INDX_L2_DO_URL, BtnIndx), ParametersINI.CBButtonArray(CBB_INDX_L2_TXT_BFR, BtnIndx), ParametersINI.CBButtonArray(CBB_INDX_L2_URL_ADRS, BtnIndx), ParametersINI.CBButtonArray(CBB_INDX_L2_TXT_TO_DSPLY, BtnIndx), ParametersINI.CBButtonArray(CBB_INDX_L2_TXT_AFTR, BtnIndx), MyWordDoc, ParametersINI.CBButtonArray(CBB_INDX_L2_FNT_SZ, BtnIndx), strLnTxt)
         End If
 
 
@@ -1266,7 +1266,7 @@ L0:
 		For Indx = 0 To g_Max_Btn_Indx
 
 			' Any shared bit counts here, whereas GetBtns requires every bit of its mask.
-			If (BtnGrp And NumericOnly(ParametersINI.CBButtonArray(12, Indx))) > 0 Then
+			If (BtnGrp And NumericOnly(ParametersINI.CBButtonArray(CBB_INDX_SHW_BTN, Indx))) > 0 Then
 
 				blnAnyBtnInGroup = True
 
@@ -1286,7 +1286,7 @@ L0:
 		CreateInspector = True
 
 		' Types 3 and 4 act without an item, so no new inspector is opened for them.
-		If CInt(ParametersINI.CBButtonArray(13, Btn.Tag)) = 4 Or CInt(ParametersINI.CBButtonArray(13, Btn.Tag)) = 3 Then
+		If CInt(ParametersINI.CBButtonArray(CBB_INDX_TYP, Btn.Tag)) = 4 Or CInt(ParametersINI.CBButtonArray(CBB_INDX_TYP, Btn.Tag)) = 3 Then
 			CreateInspector = False
 		ElseIf Btn.Id.Contains("Eml") Then
 			objNwItm = m_oApp.CreateItem(Outlook.OlItemType.olMailItem)

@@ -217,13 +217,13 @@ Module modSchdl
 					' Only buttons of type 0 or 2 have their HYPERLINK field text replaced by the
 					' bare address.
 					For i = 0 To g_Max_Btn_Indx
-						If CInt(CBButtonArray(13, i)) = 0 Or
-						  CInt(CBButtonArray(13, i)) = 2 Then
-							If CBButtonArray(4, i) <> "" Then
+						If CInt(CBButtonArray(CBB_INDX_TYP, i)) = 0 Or
+						  CInt(CBButtonArray(CBB_INDX_TYP, i)) = 2 Then
+							If CBButtonArray(CBB_INDX_L1_URL_ADRS, i) <> "" Then
 								FllLnVrbls("L1", i, URLAdrs, TxtBfr, TxtAftr, TxtTDsply)
 								strMlBdy = Replace(strMlBdy, "HYPERLINK " & Chr(34) & URLAdrs & Chr(34) & TxtAftr, URLAdrs, 1, -1, vbTextCompare)
 							End If
-							If CBButtonArray(9, i) <> "" Then
+							If CBButtonArray(CBB_INDX_L2_URL_ADRS, i) <> "" Then
 								FllLnVrbls("L2", i, URLAdrs, TxtBfr, TxtAftr, TxtTDsply)
 								strMlBdy = Replace(strMlBdy, "HYPERLINK " & Chr(34) & URLAdrs & Chr(34) & TxtAftr, URLAdrs, 1, -1, vbTextCompare)
 							End If
@@ -282,22 +282,22 @@ Module modSchdl
 
 		Select Case Line
 			Case "L1"
-				URLAdrs = CBButtonArray(4, Indx)
+				URLAdrs = CBButtonArray(CBB_INDX_L1_URL_ADRS, Indx)
 				URLAdrs = RplcVrbls(URLAdrs, "Text")
-				TxtBfr = CBButtonArray(2, Indx)
+				TxtBfr = CBButtonArray(CBB_INDX_L1_TXT_BFR, Indx)
 				TxtBfr = RplcVrbls(TxtBfr, "Text")
-				TxtAftr = CBButtonArray(6, Indx)
+				TxtAftr = CBButtonArray(CBB_INDX_L1_TXT_AFTR, Indx)
 				TxtAftr = RplcVrbls(TxtAftr, "Text")
-				TxtTDsply = CBButtonArray(5, Indx)
+				TxtTDsply = CBButtonArray(CBB_INDX_L1_TXT_TO_DSPLY, Indx)
 				TxtTDsply = RplcVrbls(TxtTDsply, "Text")
 			Case "L2"
-				URLAdrs = CBButtonArray(9, Indx)
+				URLAdrs = CBButtonArray(CBB_INDX_L2_URL_ADRS, Indx)
 				URLAdrs = RplcVrbls(URLAdrs, "Text")
-				TxtBfr = CBButtonArray(7, Indx)
+				TxtBfr = CBButtonArray(CBB_INDX_L2_TXT_BFR, Indx)
 				TxtBfr = RplcVrbls(TxtBfr, "Text")
-				TxtAftr = CBButtonArray(11, Indx)
+				TxtAftr = CBButtonArray(CBB_INDX_L2_TXT_AFTR, Indx)
 				TxtAftr = RplcVrbls(TxtAftr, "Text")
-				TxtTDsply = CBButtonArray(10, Indx)
+				TxtTDsply = CBButtonArray(CBB_INDX_L2_TXT_TO_DSPLY, Indx)
 				TxtTDsply = RplcVrbls(TxtTDsply, "Text")
 		End Select
 
@@ -315,7 +315,7 @@ Module modSchdl
 			g_objSchdl = New clsSchdl
 
 			With g_objSchdl
-				.Lctn = (CBButtonArray(19, BtnIndx))
+				.Lctn = (CBButtonArray(CBBIndxApntmntLctn, BtnIndx))
 				.BtnInstncId = BtnInstncId
 				.BtnIndx = BtnIndx
 			End With

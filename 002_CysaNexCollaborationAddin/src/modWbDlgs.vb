@@ -53,7 +53,7 @@ Module modWbDlgs
             g_objWD = New clsWD
             ' The permanent code always comes from row 18 of this button's column in
             ' CBButtonArray.
-            g_objWD.PrmntPrtcpntCd = ParametersINI.CBButtonArray(18, BtnIndx)
+            g_objWD.PrmntPrtcpntCd = ParametersINI.CBButtonArray(CBBIndxPrtcpntCd, BtnIndx)
             g_objWD.PrtcpntCdindx = 0 'presets to permanent participant code
             g_objWD.BtnInstncId = BtnInstncId
             g_objWD.FrmNw = True 'assume new until proven otherwise
