@@ -722,27 +722,27 @@ Module mdlOnCstmzBtns
 
             If .rdoCSPDefined.Checked Then
 
-                ParametersINI.CBButtonArray(CBB_INDX_TYP, g_Btn) = CStr(3)
+                ParametersINI.CBButtonArray(CBB_INDX_TYP, g_Btn) = "3"
 
             ElseIf .rdoSchedule.Checked Then
 
-                ParametersINI.CBButtonArray(CBB_INDX_TYP, g_Btn) = CStr(1)
+                ParametersINI.CBButtonArray(CBB_INDX_TYP, g_Btn) = "1"
 
             ElseIf .rdoSetup.Checked Then
 
-                ParametersINI.CBButtonArray(CBB_INDX_TYP, g_Btn) = CStr(4)
+                ParametersINI.CBButtonArray(CBB_INDX_TYP, g_Btn) = "4"
 
             ElseIf .rdoTextHyperlink.Checked Then
 
-                ParametersINI.CBButtonArray(CBB_INDX_TYP, g_Btn) = CStr(0)
+                ParametersINI.CBButtonArray(CBB_INDX_TYP, g_Btn) = "0"
 
             ElseIf .rdoWebDialogs.Checked Then
 
-                ParametersINI.CBButtonArray(CBB_INDX_TYP, g_Btn) = CStr(2)
+                ParametersINI.CBButtonArray(CBB_INDX_TYP, g_Btn) = "2"
 
             ElseIf .rdoProfile.Checked Then
 
-                ParametersINI.CBButtonArray(CBB_INDX_TYP, g_Btn) = CStr(5)
+                ParametersINI.CBButtonArray(CBB_INDX_TYP, g_Btn) = "5"
 
             End If
 
@@ -769,7 +769,7 @@ Module mdlOnCstmzBtns
             ParametersINI.CBButtonArray(CBBIndxSlctTyp, g_Btn) = CStr(.chkSlctTyp.CheckState)
 
             ' Row 23 is reset to "0" on every save.
-            ParametersINI.CBButtonArray(CBB_INDX_STYLE, g_Btn) = CStr(0)
+            ParametersINI.CBButtonArray(CBB_INDX_STYLE, g_Btn) = "0"
 
             sTrig = ParametersINI.CBButtonArray(CBB_INDX_TYP, g_Btn)
 

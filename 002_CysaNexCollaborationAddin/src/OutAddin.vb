@@ -305,12 +305,10 @@ L1:
 
     Friend Shared Function OSVersion() As Integer
         Dim fvi As FileVersionInfo = FileVersionInfo.GetVersionInfo("c:\windows\system32\kernel32.dll")
-        Dim strVer As String
         Dim OSVer As Integer
 
         ' Only the major part of kernel32.dll's file version is used, so "6.1.7601" gives 6.
-        strVer = CStr(fvi.FileMajorPart)
-        OSVer = CInt(strVer)
+        OSVer = fvi.FileMajorPart
 
         Return OSVer
 

@@ -50,7 +50,7 @@ Module mdlCmdBarFunctions
                         .Caption = g_Parameters.CntrlBtnCptn
                         .TooltipText = g_Parameters.CntrlBtnTltp
                         ' The action is wired only when no window handle is given.
-                        If ThsHndl = CLng(0) Then
+                        If ThsHndl = 0 Then
                             .OnAction = "!<" & m_olProgId & ">"
                         End If
                     End With
@@ -112,7 +112,7 @@ Module mdlCmdBarFunctions
                         AddCstmBrExpl(MyCmdBr, _
                                       "RENRAVELCollabCntrlEml", _
                                       .Group1Label, _
-                                      "These buttons open an Email", OlObjectClass.olMail, CInt(1), oBtn100, 100)
+                                      "These buttons open an Email", OlObjectClass.olMail, 1, oBtn100, 100)
                     End If
 
                     If blnAnyBtnInGroup(2) Then
@@ -122,7 +122,7 @@ Module mdlCmdBarFunctions
                         AddCstmBrExpl(MyCmdBr, _
                                       "RENRAVELCollabCntrlApt", _
                                       .Group2Label, _
-                                      "These buttons open an Appointment", OlObjectClass.olAppointment, CInt(2), oBtn101, 101)
+                                      "These buttons open an Appointment", OlObjectClass.olAppointment, 2, oBtn101, 101)
                     End If
 
                     If blnAnyBtnInGroup(4) Then
@@ -132,7 +132,7 @@ Module mdlCmdBarFunctions
                         AddCstmBrExpl(MyCmdBr, _
                                       "RENRAVELCollabCntrlCstm", _
                                       .Group3Label, _
-                                      "", OlObjectClass.olExplorer, CInt(4), oBtn102, 102)
+                                      "", OlObjectClass.olExplorer, 4, oBtn102, 102)
                     End If
                 Else    ' if there already exists a Add-In bar, use the existing one to make sure that legacy Add-In is also handled
                     ' CalendarHome and InboxHome must be numeric text; CInt raises otherwise and
@@ -142,7 +142,7 @@ Module mdlCmdBarFunctions
                             AddCstmBrExpl(MyCmdBr, _
                                           "RENRAVELCollabCntrl", _
                                           .Group1Label, _
-                                          "These buttons open an Email", OlObjectClass.olMail, CInt(1), oBtn100, 100)
+                                          "These buttons open an Email", OlObjectClass.olMail, 1, oBtn100, 100)
                         End If
                     End If
 
@@ -151,7 +151,7 @@ Module mdlCmdBarFunctions
                             AddCstmBrExpl(MyCmdBr, _
                                           "RENRAVELCollabCntrl", _
                                           .Group2Label, _
-                                          "These buttons open an Appointment", OlObjectClass.olAppointment, CInt(2), oBtn101, 101)
+                                          "These buttons open an Appointment", OlObjectClass.olAppointment, 2, oBtn101, 101)
                         End If
                     End If
 
@@ -160,7 +160,7 @@ Module mdlCmdBarFunctions
                             AddCstmBrExpl(MyCmdBr, _
                                           "RENRAVELCollabCntrl", _
                                           .Group3Label, _
-                                          "", OlObjectClass.olExplorer, CInt(4), oBtn102, 102)
+                                          "", OlObjectClass.olExplorer, 4, oBtn102, 102)
                         End If
                     End If
                 End If
@@ -526,13 +526,13 @@ L0:
         End If
 
         ' Type 1 buttons are recorded in row 0 and type 2 buttons in row 1 for this item window.
-        If WrdHndl = CLng(0) And ThsBtnTyp = 1 Then
+        If WrdHndl = 0 And ThsBtnTyp = 1 Then
             g_WndwIndx(0, MlItmIndx) = MyBtn.InstanceId
-        ElseIf WrdHndl = CLng(0) And ThsBtnTyp = 2 Then
+        ElseIf WrdHndl = 0 And ThsBtnTyp = 2 Then
             g_WndwIndx(1, MlItmIndx) = MyBtn.InstanceId
         End If
 
-        If WrdHndl = CLng(0) Then
+        If WrdHndl = 0 Then
             g_BtnInstncMlItm(BtnIndx, MlItmIndx) = MyBtn.InstanceId
         Else
             ' For a Word mail window the handle is stored in slot 5 in place of a button id.

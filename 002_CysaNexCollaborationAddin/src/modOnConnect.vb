@@ -249,12 +249,12 @@ Friend Module modOnConnect
 
             If NumericOnly(ParametersINI.CBButtonArray(CBB_INDX_SHW_BTN, BtnIndx)) > 0 Then
                 Select Case ParametersINI.CBButtonArray(CBB_INDX_TYP, BtnIndx)
-                    Case CStr(5)
+                    Case "5"
                         If g_ShowProfileBtn Then
                             OnShowButton = True
                         End If
 
-                    Case CStr(1)
+                    Case "1"
                         If control.Id.Contains("Eml") Then
                             OnShowButton = True
                         End If

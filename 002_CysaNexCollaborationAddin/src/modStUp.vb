@@ -222,7 +222,7 @@ Friend Module modStUp
             Loop Until idx > 1
             '------------------------------------------------------------------------------------------------------------------------------------
             ' Show or hide Profile Option check box
-            If g_OLVrsn >= 12 AndAlso ParametersINI.g_Parameters.ShwPrflOptnChkBx = CStr(1) AndAlso Not g_ShowProfileBtn Then
+            If g_OLVrsn >= 12 AndAlso ParametersINI.g_Parameters.ShwPrflOptnChkBx = "1" AndAlso Not g_ShowProfileBtn Then
                 Dim chkBx As CheckBox
                 chkBx = New CheckBox
                 chkBx.Name = "chkProfileOption"
