@@ -4,7 +4,7 @@ Imports CysaNex.CollabAddin
 Imports CysaNex.AddInUtils
 Imports Microsoft.Office.Interop
 Imports Microsoft.Office.Interop.Outlook
-Imports OMine = Microsoft.Office.Interop.Outlook
+Imports Outlook = Microsoft.Office.Interop.Outlook
 
 ''' <summary>
 ''' Hooks left for a conference service provider to fill in. Their default return values decide
@@ -13,12 +13,12 @@ Imports OMine = Microsoft.Office.Interop.Outlook
 Module modCSPCstmztn
     Private Const modCSPCstmztn_marker As String = "^*|modCSPCstmztn.vb,$Revision: 23 $,$Date: 12/20/15 12:57a $|"
 
-    Public Sub ApntmntStrt(ByVal ThsAppntmnt As OMine.AppointmentItem, _
-          ByVal ThsInspctr As OMine.Inspector)
+    Public Sub ApntmntStrt(ByVal ThsAppntmnt As Outlook.AppointmentItem, _
+          ByVal ThsInspctr As Outlook.Inspector)
 
     End Sub
 
-    Public Sub EmlStrt(ByVal ThsEMl As OMine.MailItem)
+    Public Sub EmlStrt(ByVal ThsEMl As Outlook.MailItem)
 
     End Sub
 
