@@ -11,7 +11,7 @@ Friend Class frmSchdl
 
     End Sub
 
-    Private Sub ckRmdr_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbRmdr.LostFocus
+    Private Sub cmbRmdr_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbRmdr.LostFocus
         ' Only a bare number gets the unit, so "15" becomes "15 minutes" and text that already has
         ' it is left alone.
         If IsNumeric(cmbRmdr.Text) Then cmbRmdr.Text = Trim(cmbRmdr.Text) & " minutes"

@@ -181,7 +181,7 @@ Module modAppointmentItems
     ''' <summary>
     ''' Stores the item in the lowest empty slot and returns that slot number, from 0 to 14. For
     ''' example, if slots 0 and 1 are filled and slot 2 is free, the item goes into slot 2 and 2 is
-    ''' returned.
+    ''' returned; -1 when all slots are filled.
     ''' </summary>
     Friend Function GetApntmntIndx(ByVal AptmntItem As Outlook.AppointmentItem) As Integer
         ' This stays -1 when all fifteen slots are filled. The item is then stored nowhere, is not
