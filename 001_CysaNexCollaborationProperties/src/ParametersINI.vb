@@ -89,7 +89,7 @@ Friend Module ParametersINI
       ' Each row has a "|" after every field, 25 separators in all. A row of only the
       ' separators, an all-empty button, is not written and leaves the existing INI entry untouched.
       If Len(ThisString) > UBound(CBButtonArray) + 1 Then
-        If WritePrivateProfileString("Customizations", "Button " & Entry, ThisString, g_IniFileName) = 0 Then
+        If Not SaveSettingStr("Customizations", "Button " & Entry, ThisString, g_IniFileName) Then
           Return False
         End If
       End If
@@ -256,13 +256,15 @@ EndFunction:
     Return GetSettingStr
 
   End Function
-  Public Sub SaveSettingStr(ByVal Section As String, ByVal KeyName As String, ByVal Setting As String, ByVal ThisINIFile As String)
+  Public Function SaveSettingStr(ByVal Section As String, ByVal KeyName As String, ByVal Setting As String, ByVal ThisINIFile As String) As Boolean
     Dim lngRet As Integer
 
     ' NOTE: The Write() method provides a better way to write an entire section or ini file.
     lngRet = WritePrivateProfileString(Section, KeyName, Setting, ThisINIFile)
 
-  End Sub
+    Return lngRet <> 0
+
+  End Function
   ''' <summary>
   ''' Adds each parameter from StrtPrmtr through g_MxmPrmtr to g_Parameters with its default value,
   ''' in number order. The body always runs at least once. A number with no Case adds the previous

@@ -143,7 +143,7 @@ Dim BtnString As String
         ' A record of only the 25 separators, an all-empty button, is not written, so the entry
         ' already in the file stays.
         If Len(BtnString) > UBound(CBButtonArray) + 1 Then
-            If WritePrivateProfileString("Customizations", "Button " & CStr(BtnIndx), BtnString, g_IniFileName) = 0 Then
+            If Not SaveSettingStr("Customizations", "Button " & CStr(BtnIndx), BtnString, g_IniFileName) Then
                 Exit Function
             End If
         End If
@@ -159,25 +159,13 @@ End Function
 ''' </summary>
 Public Function UpdateData() As Boolean
 
-    UpdateData = False
-
     ' The records are built from the array as CryptButtons leaves it, so this must run before
     ' UpdateButtons.
     Call CryptButtons()
     
-    If Not UpdateButtons() Then
-        Call DeCryptButtons()
-        Exit Function
-    End If
-
-    If Not g_Parameters.Write Then
-        Call DeCryptButtons()
-        Exit Function
-    End If
+    UpdateData = UpdateButtons() AndAlso g_Parameters.Write
    
     Call DeCryptButtons()
-
-    UpdateData = True
 
 End Function
 
@@ -353,20 +341,22 @@ Public Function GetSettingStr(Section As String, _
   
 End Function
 
-Public Sub SaveSettingStr(Section As String, _
+Public Function SaveSettingStr(Section As String, _
                           KeyName As String, _
                           Setting As String, _
-                          ThisINIFile As String)
+                          ThisINIFile As String) As Boolean
    
     Dim ApiResult As Integer
   
-    ' The API result is ignored, so a failed write is not reported to the caller.
+    ' The API returns 0 when the write fails; that is passed on as False.
     ApiResult = WritePrivateProfileString(Section, _
                                           KeyName, _
                                           Setting, _
                                           ThisINIFile)
 
-End Sub
+    Return ApiResult <> 0
+
+End Function
 
 ''' <summary>
 ''' Adds the default for every parameter number from StrtPrmtr through g_MxmPrmtr, in order.
