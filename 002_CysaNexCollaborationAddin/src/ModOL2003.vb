@@ -98,25 +98,27 @@ DoNotIncldMsg:
             g_HTMLBdy2 = ThisL2 & vbCrLf
         End If
 
+        ' A remembered line that is still the single-space seed was never written to a body, so
+        ' there is nothing to swap or remove for it.
         If (g_LineChanges <> 1) Then
             If (ThsBtnTyp = 1) Then
                 If (g_LineChanges = 2) Then
-                    HoldBdy = Replace(HoldBdy, g_Line1Bdy, ThisL1 & vbCrLf)
+                    If Trim(g_Line1Bdy) <> "" Then HoldBdy = Replace(HoldBdy, g_Line1Bdy, ThisL1 & vbCrLf)
                     g_Line1Bdy = ThisL1 & vbCrLf
                 Else
-                    HoldBdy = Replace(HoldBdy, g_Line1Bdy, "")
+                    If Trim(g_Line1Bdy) <> "" Then HoldBdy = Replace(HoldBdy, g_Line1Bdy, "")
                     g_Line1Bdy = ""
                 End If
             End If
             If (ThsBtnTyp = 2) Then
                 If (g_LineChanges = 2) Then
-                    HoldBdy = Replace(HoldBdy, g_HTMLBdy1, ThisL1 & vbCrLf)
-                    HoldBdy = Replace(HoldBdy, g_HTMLBdy2, ThisL2 & vbCrLf)
+                    If Trim(g_HTMLBdy1) <> "" Then HoldBdy = Replace(HoldBdy, g_HTMLBdy1, ThisL1 & vbCrLf)
+                    If Trim(g_HTMLBdy2) <> "" Then HoldBdy = Replace(HoldBdy, g_HTMLBdy2, ThisL2 & vbCrLf)
                     g_HTMLBdy1 = ThisL1 & vbCrLf
                     g_HTMLBdy2 = ThisL2 & vbCrLf
                 Else
-                    HoldBdy = Replace(HoldBdy, g_HTMLBdy1, "")
-                    HoldBdy = Replace(HoldBdy, g_HTMLBdy2, "")
+                    If Trim(g_HTMLBdy1) <> "" Then HoldBdy = Replace(HoldBdy, g_HTMLBdy1, "")
+                    If Trim(g_HTMLBdy2) <> "" Then HoldBdy = Replace(HoldBdy, g_HTMLBdy2, "")
                     g_HTMLBdy1 = ""
                     g_HTMLBdy2 = ""
                 End If
@@ -199,6 +201,9 @@ DoNotIncldMsg:
             HoldBdy = Left(HoldBdy, CmpThsLine - 1)
             If (g_Parameters.CSPName = "RENRAVEL Technologies, Inc.") And (g_Parameters.PrvtLbl = "1") Then
                 HoldBdy = HoldBdy & vbCrLf & "<BR CLEAR=LEFT><!--==HOLD=BELOW==-->" & TxtBfrHTMLEnd
+            Else
+                HoldBdy = HoldBdy & vbCrLf & "<BR CLEAR=LEFT><!--==START=MESSAGE==--> <A href='" & ThisMsgLnk & "'><IMG alt='" & ThisAltMsgTxt &
+                    "' src='" & ThisMessage & "' border=0></A><!--==END=MESSAGE==-->" & vbCrLf & "<BR><!--==HOLD=BELOW==-->" & TxtBfrHTMLEnd
             End If
         End If
 
@@ -262,7 +267,8 @@ DoNotIncldMsg:
         End If
 
         ' ThisMailItem must be supplied despite being optional. The logo file is attached again on
-        ' every call.
+        ' every call; with no logo there is nothing to attach.
+        If ThisLogo = "" Then GoTo NoLogo
         ThsMailAttchmnts = ThisMailItem.Attachments
         ThsAttchmnt = ThsMailAttchmnts.Add(ThisLogo)
         ThsAttchmnt = Nothing
@@ -288,6 +294,7 @@ DoNotIncldMsg:
         propertyAccessor = Nothing
         ThsAttchmnt = Nothing
         ClsThsMlItm = Nothing
+NoLogo:
 
         ' Saved for the type 0 replacement on the next call with this index.
         g_OldFndTxt(BtnIndx) = ThsButtonL1

@@ -510,7 +510,8 @@ Module modOutlook
 
 			strMlSvItem = ParametersINI.CBButtonArray(CBB_INDX_SBJCT, BtnIndx)
 
-			strLogoHndl = g_DataFolder & "\" & strLogoHndl
+			' No logo configured leaves the handle empty, which the body editors skip.
+			If strLogoHndl <> "" Then strLogoHndl = g_DataFolder & "\" & strLogoHndl
 
 			Dim strURL As String = ""
 			Dim inspectorCaption As String = ""
@@ -965,7 +966,7 @@ Module modOutlook
         If g_objSchdl IsNot Nothing Then
             ' Scheduling and dial-in state is dropped only when it belongs to this item, matched
             ' through the RENRAVELItemIndex property.
-            If Not ThisMailItem.UserProperties("RENRAVELItemIndex").Value Is Nothing Then
+            If ThisMailItem.UserProperties("RENRAVELItemIndex") IsNot Nothing Then
                 If g_objSchdl.BtnInstncId = CInt(ThisMailItem.UserProperties("RENRAVELItemIndex").Value) Then
                     g_objSchdl = Nothing
                 End If
@@ -1232,6 +1233,7 @@ L0:
 		If g_WaitForAppFolder Then
 			strAppFolder = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\Collaboration Addin"
 			strAppPath = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetName.CodeBase)
+			strAppPath = Replace(Replace(strAppPath, "file:\", "", Compare:=CompareMethod.Text), "file:", "", Compare:=CompareMethod.Text)
 			My.Computer.FileSystem.WriteAllText(strAppPath & "\Addin.txt", vbCrLf & Date.Now.ToString("yyyy-MM-dd HH:mm:ss") & ": Collaboration Addin Folder not Available", False)
 
 		Else

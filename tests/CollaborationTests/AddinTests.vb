@@ -48,6 +48,13 @@ Public Class AddinTests
             Assert.Contains("Dial-in: 555-0100, participant code 246810", objMail.HTMLBody)
             Assert.Contains("href='https://www.example.com/dial-in'", objMail.HTMLBody)
         End Using
+        ' No logo set up (Logo and its CRC empty): the lines still go in, and nothing is attached.
+        Using objSession As New AddinSession(blnWord:=False, objBeforeLoad:=Prm("Logo", "", "LogoCRC", ""))
+            Dim objMail As Outlook.MailItem = objSession.NewItem(Outlook.OlItemType.olMailItem)
+            objSession.Click(MAIL, "EmlHmGrp1Btn0Std")
+            Assert.Contains("Dial-in: 555-0100, participant code 246810", objMail.HTMLBody)
+            Assert.Equal(0, objMail.Attachments.Count)
+        End Using
     End Sub
 
     <Fact>

@@ -79,6 +79,25 @@ Public Class CommandBarTests
             Assert.False(objMl.RaiseSend())
             Assert.Contains("Invitation.ics", objMl.Attachments.Cast(Of Outlook.Attachment).Select(Function(a) a.DisplayName))
             objMl.RaiseClose()
+
+            ' Added and removed in the plain body, added again through the HTML body, then changed
+            ' in the plain body: no remembered line is there, and the text's words stay.
+            g_Parameters.strRgstrDAA = "1"
+            objMl = s.NewItem(Outlook.OlItemType.olMailItem)
+            objMl.BodyFormat = Outlook.OlBodyFormat.olFormatPlain
+            objMl.Body = "Hello there"
+            Press(objMl.GetInspector.CommandBars, "JCSCBB1")
+            Using New FormAnswerer(Schedule(Sub(f) f.cmdRmv.PerformClick()))
+                Press(objMl.GetInspector.CommandBars, "JCSCBB1")
+            End Using
+            objMl.BodyFormat = Outlook.OlBodyFormat.olFormatHTML
+            Press(objMl.GetInspector.CommandBars, "JCSCBB1")
+            objMl.BodyFormat = Outlook.OlBodyFormat.olFormatPlain
+            Using New FormAnswerer(Schedule(Sub(f) f.txtLctn.Text = "Room 9"))
+                Press(objMl.GetInspector.CommandBars, "JCSCBB1")
+            End Using
+            Assert.StartsWith("Hello there", objMl.Body)
+            objMl.RaiseClose()
         End Using
     End Sub
 
