@@ -178,7 +178,9 @@ Friend Class clsParameters
     ''' call and refreshes the cached field, so it reflects Read and UpdateParameter. It throws
     ''' KeyNotFoundException when the key is absent. The string literal is what links the property
     ''' to the stored entry: renaming the property alone keeps existing files working, but changing
-    ''' the literal does not.
+    ''' the literal does not. A setter writes the entry when IsNewParameterValue finds the value new;
+    ''' the licence settings' setters (Key, TrialDate, strRegistered and the like) compare with their
+    ''' cached field as below.
     ''' </summary>
     Public Property Key() As String
         Get
@@ -205,7 +207,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strLogo <> Value) Then
+            If IsNewParameterValue("Logo", Value) Then
                 m_strLogo = Value
                 m_colParameters("Logo") = Value
             End If
@@ -219,7 +221,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strMessage <> Value) Then
+            If IsNewParameterValue("Message", Value) Then
                 m_strMessage = Value
                 m_colParameters("Message") = Value
             End If
@@ -233,7 +235,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCSPWebSite <> Value) Then
+            If IsNewParameterValue("CSPWebSite", Value) Then
                 m_strCSPWebSite = Value
                 Me.m_colParameters("CSPWebSite") = Value
             End If
@@ -247,7 +249,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strAltLogoTxt <> Value) Then
+            If IsNewParameterValue("AltLogoTxt", Value) Then
                 m_strAltLogoTxt = Value
                 Me.m_colParameters("AltLogoTxt") = Value
             End If
@@ -261,7 +263,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strAltMsgTxt <> Value) Then
+            If IsNewParameterValue("AltMsgTxt", Value) Then
                 m_strAltMsgTxt = Value
                 Me.m_colParameters("AltMsgTxt") = Value
             End If
@@ -275,7 +277,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strWECmdBrNm <> Value) Then
+            If IsNewParameterValue("WECmdBrNm", Value) Then
                 m_strWECmdBrNm = Value
                 Me.m_colParameters("WECmdBrNm") = Value
             End If
@@ -289,7 +291,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strSeparatorTxt <> Value) Then
+            If IsNewParameterValue("SeparatorTxt", Value) Then
                 m_strSeparatorTxt = Value
                 Me.m_colParameters("SeparatorTxt") = Value
             End If
@@ -303,7 +305,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strEditAccess <> Value) Then
+            If IsNewParameterValue("EditAccess", Value) Then
                 m_strEditAccess = Value
                 Me.m_colParameters("EditAccess") = Value
             End If
@@ -317,7 +319,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCSPName <> Value) Then
+            If IsNewParameterValue("CSPName", Value) Then
                 m_strCSPName = Value
                 Me.m_colParameters("CSPName") = Value
             End If
@@ -331,7 +333,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strRENRAVELLogo <> Value) Then
+            If IsNewParameterValue("RENRAVELLogo", Value) Then
                 m_strRENRAVELLogo = Value
                 Me.m_colParameters("RENRAVELLogo") = Value
             End If
@@ -359,7 +361,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strLogoCRC <> Value) Then
+            If IsNewParameterValue("LogoCRC", Value) Then
                 m_strLogoCRC = Value
                 m_colParameters("LogoCRC") = Value
             End If
@@ -387,7 +389,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strRENRAVELLogoCRC <> Value) Then
+            If IsNewParameterValue("RENRAVELLogoCRC", Value) Then
                 m_strRENRAVELLogoCRC = Value
                 Me.m_colParameters("RENRAVELLogoCRC") = Value
             End If
@@ -401,7 +403,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strMessageLink <> Value) Then
+            If IsNewParameterValue("MessageLink", Value) Then
                 m_strMessageLink = Value
                 m_colParameters("MessageLink") = Value
             End If
@@ -415,7 +417,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strVersion <> Value) Then
+            If IsNewParameterValue("Version", Value) Then
                 m_strVersion = Value
                 m_colParameters("Version") = Value
             End If
@@ -443,7 +445,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strOECmdBrNm <> Value) Then
+            If IsNewParameterValue("OECmdBrNm", Value) Then
                 m_strOECmdBrNm = Value
                 m_colParameters("OECmdBrNm") = Value
             End If
@@ -457,7 +459,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCntrlBtn <> Value) Then
+            If IsNewParameterValue("CntrlBtn", Value) Then
                 m_strCntrlBtn = Value
                 Me.m_colParameters("CntrlBtn") = Value
             End If
@@ -471,7 +473,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCntrlBtnCptn <> Value) Then
+            If IsNewParameterValue("CntrlBtnCptn", Value) Then
                 m_strCntrlBtnCptn = Value
                 m_colParameters("CntrlBtnCptn") = Value
             End If
@@ -485,7 +487,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCntrlBtnTltp <> Value) Then
+            If IsNewParameterValue("CntrlBtnTltp", Value) Then
                 m_strCntrlBtnTltp = Value
                 Me.m_colParameters("CntrlBtnTltp") = Value
             End If
@@ -499,7 +501,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strDsplyLogo <> Value) Then
+            If IsNewParameterValue("DsplyLogo", Value) Then
                 m_strDsplyLogo = Value
                 Me.m_colParameters("DsplyLogo") = Value
             End If
@@ -513,7 +515,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strDsplyLogoCRC <> Value) Then
+            If IsNewParameterValue("DsplyLogoCRC", Value) Then
                 m_strDsplyLogoCRC = Value
                 Me.m_colParameters("DsplyLogoCRC") = Value
             End If
@@ -527,7 +529,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strUseDsplyLogo <> Value) Then
+            If IsNewParameterValue("UseDsplyLogo", Value) Then
                 m_strUseDsplyLogo = Value
                 Me.m_colParameters("UseDsplyLogo") = Value
             End If
@@ -541,7 +543,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strDsplyLnk <> Value) Then
+            If IsNewParameterValue("DsplyLnk", Value) Then
                 m_strDsplyLnk = Value
                 Me.m_colParameters("DsplyLnk") = Value
             End If
@@ -555,7 +557,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strDsplyTxt <> Value) Then
+            If IsNewParameterValue("DsplyTxt", Value) Then
                 m_strDsplyTxt = Value
                 Me.m_colParameters("DsplyTxt") = Value
             End If
@@ -569,7 +571,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCstmztnFlNm <> Value) Then
+            If IsNewParameterValue("CstmztnFlNm", Value) Then
                 m_strCstmztnFlNm = Value
                 Me.m_colParameters("CstmztnFlNm") = Value
             End If
@@ -583,7 +585,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strRmndrVlu <> Value) Then
+            If IsNewParameterValue("RmndrVlu", Value) Then
                 m_strRmndrVlu = Value
                 Me.m_colParameters("RmndrVlu") = Value
             End If
@@ -597,7 +599,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strRmndrTm <> Value) Then
+            If IsNewParameterValue("RmndrTm", Value) Then
                 m_strRmndrTm = Value
                 Me.m_colParameters("RmndrTm") = Value
             End If
@@ -611,7 +613,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strAdTClndr <> Value) Then
+            If IsNewParameterValue("AdTClndr", Value) Then
                 m_strAdTClndr = Value
                 Me.m_colParameters("AdTClndr") = Value
             End If
@@ -625,7 +627,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strBrndNm <> Value) Then
+            If IsNewParameterValue("BrndNm", Value) Then
                 m_strBrndNm = Value
                 Me.m_colParameters("BrndNm") = Value
             End If
@@ -639,7 +641,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strSrvcPrvdr <> Value) Then
+            If IsNewParameterValue("SrvcPrvdr", Value) Then
                 m_strSrvcPrvdr = Value
                 Me.m_colParameters("SrvcPrvdr") = Value
             End If
@@ -653,7 +655,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strHstNm <> Value) Then
+            If IsNewParameterValue("HstNm", Value) Then
                 m_strHstNm = Value
                 Me.m_colParameters("HstNm") = Value
             End If
@@ -667,7 +669,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strEmlChkVlu <> Value) Then
+            If IsNewParameterValue("EmlChkVlu", Value) Then
                 m_strEmlChkVlu = Value
                 Me.m_colParameters("EmlChkVlu") = Value
             End If
@@ -681,7 +683,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strEmlAdrs <> Value) Then
+            If IsNewParameterValue("EmlAdrs", Value) Then
                 m_strEmlAdrs = Value
                 Me.m_colParameters("EmlAdrs") = Value
             End If
@@ -709,7 +711,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strPrPdSprt <> Value) Then
+            If IsNewParameterValue("PrPdSprt", Value) Then
                 m_strPrPdSprt = Value
                 Me.m_colParameters("PrPdSprt") = Value
             End If
@@ -723,7 +725,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCstmTbLbl <> Value) Then
+            If IsNewParameterValue("CstmTbLbl", Value) Then
                 m_strCstmTbLbl = Value
                 Me.m_colParameters("CstmTbLbl") = Value
             End If
@@ -737,7 +739,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCstmGrpLbl <> Value) Then
+            If IsNewParameterValue("CstmGrpLbl", Value) Then
                 m_strCstmGrpLbl = Value
                 Me.m_colParameters("CstmGrpLbl") = Value
             End If
@@ -751,7 +753,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strOptnCptn <> Value) Then
+            If IsNewParameterValue("OptnCptn", Value) Then
                 m_strOptnCptn = Value
                 Me.m_colParameters("OptnCptn") = Value
             End If
@@ -765,7 +767,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strWbSrvcURL <> Value) Then
+            If IsNewParameterValue("WbSrvcURL", Value) Then
                 m_strWbSrvcURL = Value
                 Me.m_colParameters("WbSrvcURL") = Value
             End If
@@ -779,7 +781,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strShwWlcm <> Value) Then
+            If IsNewParameterValue("ShwWlcm", Value) Then
                 m_strShwWlcm = Value
                 Me.m_colParameters("ShwWlcm") = Value
             End If
@@ -793,7 +795,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strLngge <> Value) Then
+            If IsNewParameterValue("Lngge", Value) Then
                 m_strLngge = Value
                 Me.m_colParameters("Lngge") = Value
             End If
@@ -807,7 +809,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCstmPrmtr1 <> Value) Then
+            If IsNewParameterValue("CstmPrmtr1", Value) Then
                 m_strCstmPrmtr1 = Value
                 Me.m_colParameters("CstmPrmtr1") = Value
             End If
@@ -821,7 +823,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCstmPrmtr2 <> Value) Then
+            If IsNewParameterValue("CstmPrmtr2", Value) Then
                 m_strCstmPrmtr2 = Value
                 Me.m_colParameters("CstmPrmtr2") = Value
             End If
@@ -835,7 +837,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCstmPrmtr3 <> Value) Then
+            If IsNewParameterValue("CstmPrmtr3", Value) Then
                 m_strCstmPrmtr3 = Value
                 Me.m_colParameters("CstmPrmtr3") = Value
             End If
@@ -849,7 +851,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCstmPrmtr4 <> Value) Then
+            If IsNewParameterValue("CstmPrmtr4", Value) Then
                 m_strCstmPrmtr4 = Value
                 Me.m_colParameters("CstmPrmtr4") = Value
             End If
@@ -868,7 +870,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCSPPRMTR0 <> Value) Then
+            If IsNewParameterValue("CSPPRMTR0", Value) Then
                 m_strCSPPRMTR0 = Value
                 Me.m_colParameters("CSPPRMTR0") = Value
             End If
@@ -882,7 +884,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCSPPRMTR1 <> Value) Then
+            If IsNewParameterValue("CSPPRMTR1", Value) Then
                 m_strCSPPRMTR1 = Value
                 Me.m_colParameters("CSPPRMTR1") = Value
             End If
@@ -896,7 +898,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCSPPRMTR2 <> Value) Then
+            If IsNewParameterValue("CSPPRMTR2", Value) Then
                 m_strCSPPRMTR2 = Value
                 Me.m_colParameters("CSPPRMTR2") = Value
             End If
@@ -910,7 +912,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCSPPRMTR3 <> Value) Then
+            If IsNewParameterValue("CSPPRMTR3", Value) Then
                 m_strCSPPRMTR3 = Value
                 Me.m_colParameters("CSPPRMTR3") = Value
             End If
@@ -924,7 +926,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCSPPRMTR4 <> Value) Then
+            If IsNewParameterValue("CSPPRMTR4", Value) Then
                 m_strCSPPRMTR4 = Value
                 Me.m_colParameters("CSPPRMTR4") = Value
             End If
@@ -938,7 +940,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCSPPRMTR5 <> Value) Then
+            If IsNewParameterValue("CSPPRMTR5", Value) Then
                 m_strCSPPRMTR5 = Value
                 Me.m_colParameters("CSPPRMTR5") = Value
             End If
@@ -952,7 +954,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCSPPRMTR6 <> Value) Then
+            If IsNewParameterValue("CSPPRMTR6", Value) Then
                 m_strCSPPRMTR6 = Value
                 Me.m_colParameters("CSPPRMTR6") = Value
             End If
@@ -966,7 +968,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCSPPRMTR7 <> Value) Then
+            If IsNewParameterValue("CSPPRMTR7", Value) Then
                 m_strCSPPRMTR7 = Value
                 Me.m_colParameters("CSPPRMTR7") = Value
             End If
@@ -980,7 +982,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCSPPRMTR8 <> Value) Then
+            If IsNewParameterValue("CSPPRMTR8", Value) Then
                 m_strCSPPRMTR8 = Value
                 Me.m_colParameters("CSPPRMTR8") = Value
             End If
@@ -994,7 +996,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCSPPRMTR9 <> Value) Then
+            If IsNewParameterValue("CSPPRMTR9", Value) Then
                 m_strCSPPRMTR9 = Value
                 Me.m_colParameters("CSPPRMTR9") = Value
             End If
@@ -1008,7 +1010,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCSPPRMTRLBL0 <> Value) Then
+            If IsNewParameterValue("CSPPRMTRLBL0", Value) Then
                 m_strCSPPRMTRLBL0 = Value
                 Me.m_colParameters("CSPPRMTRLBL0") = Value
             End If
@@ -1022,7 +1024,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCSPPRMTRLBL1 <> Value) Then
+            If IsNewParameterValue("CSPPRMTRLBL1", Value) Then
                 m_strCSPPRMTRLBL1 = Value
                 Me.m_colParameters("CSPPRMTRLBL1") = Value
             End If
@@ -1036,7 +1038,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCSPPRMTRLBL2 <> Value) Then
+            If IsNewParameterValue("CSPPRMTRLBL2", Value) Then
                 m_strCSPPRMTRLBL2 = Value
                 Me.m_colParameters("CSPPRMTRLBL2") = Value
             End If
@@ -1050,7 +1052,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCSPPRMTRLBL3 <> Value) Then
+            If IsNewParameterValue("CSPPRMTRLBL3", Value) Then
                 m_strCSPPRMTRLBL3 = Value
                 Me.m_colParameters("CSPPRMTRLBL3") = Value
             End If
@@ -1064,7 +1066,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCSPPRMTRLBL4 <> Value) Then
+            If IsNewParameterValue("CSPPRMTRLBL4", Value) Then
                 m_strCSPPRMTRLBL4 = Value
                 Me.m_colParameters("CSPPRMTRLBL4") = Value
             End If
@@ -1078,7 +1080,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCSPPRMTRLBL5 <> Value) Then
+            If IsNewParameterValue("CSPPRMTRLBL5", Value) Then
                 m_strCSPPRMTRLBL5 = Value
                 Me.m_colParameters("CSPPRMTRLBL5") = Value
             End If
@@ -1092,7 +1094,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCSPPRMTRLBL6 <> Value) Then
+            If IsNewParameterValue("CSPPRMTRLBL6", Value) Then
                 m_strCSPPRMTRLBL6 = Value
                 Me.m_colParameters("CSPPRMTRLBL6") = Value
             End If
@@ -1106,7 +1108,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCSPPRMTRLBL7 <> Value) Then
+            If IsNewParameterValue("CSPPRMTRLBL7", Value) Then
                 m_strCSPPRMTRLBL7 = Value
                 Me.m_colParameters("CSPPRMTRLBL7") = Value
             End If
@@ -1120,7 +1122,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCSPPRMTRLBL8 <> Value) Then
+            If IsNewParameterValue("CSPPRMTRLBL8", Value) Then
                 m_strCSPPRMTRLBL8 = Value
                 Me.m_colParameters("CSPPRMTRLBL8") = Value
             End If
@@ -1134,7 +1136,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCSPPRMTRLBL9 <> Value) Then
+            If IsNewParameterValue("CSPPRMTRLBL9", Value) Then
                 m_strCSPPRMTRLBL9 = Value
                 Me.m_colParameters("CSPPRMTRLBL9") = Value
             End If
@@ -1148,7 +1150,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCSPLST0 <> Value) Then
+            If IsNewParameterValue("CSPLST0", Value) Then
                 m_strCSPLST0 = Value
                 Me.m_colParameters("CSPLST0") = Value
             End If
@@ -1162,7 +1164,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCSPLST1 <> Value) Then
+            If IsNewParameterValue("CSPLST1", Value) Then
                 m_strCSPLST1 = Value
                 Me.m_colParameters("CSPLST1") = Value
             End If
@@ -1176,7 +1178,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCSPLSTLBL0 <> Value) Then
+            If IsNewParameterValue("CSPLSTLBL0", Value) Then
                 m_strCSPLSTLBL0 = Value
                 Me.m_colParameters("CSPLSTLBL0") = Value
             End If
@@ -1190,7 +1192,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCSPLSTLBL1 <> Value) Then
+            If IsNewParameterValue("CSPLSTLBL1", Value) Then
                 m_strCSPLSTLBL1 = Value
                 Me.m_colParameters("CSPLSTLBL1") = Value
             End If
@@ -1204,7 +1206,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strFrmIcn <> Value) Then
+            If IsNewParameterValue("FrmIcn", Value) Then
                 m_strFrmIcn = Value
                 Me.m_colParameters("FrmIcn") = Value
             End If
@@ -1218,7 +1220,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strWlcmTxt <> Value) Then
+            If IsNewParameterValue("WlcmTxt", Value) Then
                 m_strWlcmTxt = Value
                 Me.m_colParameters("WlcmTxt") = Value
             End If
@@ -1232,7 +1234,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strBnr <> Value) Then
+            If IsNewParameterValue("Bnr", Value) Then
                 m_strBnr = Value
                 Me.m_colParameters("Bnr") = Value
             End If
@@ -1246,7 +1248,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCSPStUpInstrctns <> Value) Then
+            If IsNewParameterValue("CSPStUpInstrctns", Value) Then
                 m_strCSPStUpInstrctns = Value
                 Me.m_colParameters("CSPStUpInstrctns") = Value
             End If
@@ -1260,7 +1262,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCSPStUpFrmTtl <> Value) Then
+            If IsNewParameterValue("CSPStUpFrmTtl", Value) Then
                 m_strCSPStUpFrmTtl = Value
                 Me.m_colParameters("CSPStUpFrmTtl") = Value
             End If
@@ -1274,7 +1276,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strRnOnc <> Value) Then
+            If IsNewParameterValue("RnOnc", Value) Then
                 m_strRnOnc = Value
                 Me.m_colParameters("RnOnc") = Value
             End If
@@ -1288,7 +1290,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strRnStUp <> Value) Then
+            If IsNewParameterValue("RnStUp", Value) Then
                 m_strRnStUp = Value
                 Me.m_colParameters("RnStUp") = Value
             End If
@@ -1302,7 +1304,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strPrxy <> Value) Then
+            If IsNewParameterValue("Prxy", Value) Then
                 m_strPrxy = Value
                 Me.m_colParameters("Prxy") = Value
             End If
@@ -1316,7 +1318,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strPrxyDmn <> Value) Then
+            If IsNewParameterValue("PrxyDmn", Value) Then
                 m_strPrxyDmn = Value
                 Me.m_colParameters("PrxyDmn") = Value
             End If
@@ -1330,7 +1332,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strPrxyPrt <> Value) Then
+            If IsNewParameterValue("PrxyPrt", Value) Then
                 m_strPrxyPrt = Value
                 Me.m_colParameters("PrxyPrt") = Value
             End If
@@ -1344,7 +1346,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strPrxySrvrNm <> Value) Then
+            If IsNewParameterValue("PrxySrvrNm", Value) Then
                 m_strPrxySrvrNm = Value
                 Me.m_colParameters("PrxySrvrNm") = Value
             End If
@@ -1385,7 +1387,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strRgstrtnPg <> Value) Then
+            If IsNewParameterValue("RgstrtnPg", Value) Then
                 m_strRgstrtnPg = Value
                 Me.m_colParameters("RgstrtnPg") = Value
             End If
@@ -1399,7 +1401,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strStUpDAA <> Value) Then
+            If IsNewParameterValue("StUpDAA", Value) Then
                 m_strStUpDAA = Value
                 Me.m_colParameters("StUpDAA") = Value
             End If
@@ -1413,7 +1415,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strPrxyUid <> Value) Then
+            If IsNewParameterValue("PrxyUid", Value) Then
                 m_strPrxyUid = Value
                 Me.m_colParameters("PrxyUid") = Value
             End If
@@ -1441,7 +1443,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strRbnExplr <> Value) Then
+            If IsNewParameterValue("RbnExplr", Value) Then
                 m_strRbnExplr = Value
                 Me.m_colParameters("RbnExplr") = Value
             End If
@@ -1455,7 +1457,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCBExplr <> Value) Then
+            If IsNewParameterValue("CBExplr", Value) Then
                 m_strCBExplr = Value
                 m_colParameters("CBExplr") = Value
             End If
@@ -1482,7 +1484,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strIniVrsn <> Value) Then
+            If IsNewParameterValue("IniVrsn", Value) Then
                 m_strIniVrsn = Value
                 Me.m_colParameters("IniVrsn") = Value
             End If
@@ -1495,7 +1497,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strInsert <> Value) Then
+            If IsNewParameterValue("Insert", Value) Then
                 m_strInsert = Value
                 Me.m_colParameters("Insert") = Value
             End If
@@ -1508,7 +1510,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strShwPrflBtn <> Value) Then
+            If IsNewParameterValue("ShwPrflBtn", Value) Then
                 m_strShwPrflBtn = Value
                 Me.m_colParameters("ShwPrflBtn") = Value
             End If
@@ -1521,7 +1523,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strPrflOptnChkBxLbl <> Value) Then
+            If IsNewParameterValue("PrflOptnChkBxLbl", Value) Then
                 m_strPrflOptnChkBxLbl = Value
                 Me.m_colParameters("PrflOptnChkBxLbl") = Value
             End If
@@ -1534,7 +1536,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strShwPrflOptnChkBx <> Value) Then
+            If IsNewParameterValue("ShwPrflOptnChkBx", Value) Then
                 m_strShwPrflOptnChkBx = Value
                 Me.m_colParameters("ShwPrflOptnChkBx") = Value
             End If
@@ -1547,7 +1549,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strPrflNmLbl <> Value) Then
+            If IsNewParameterValue("PrflNmLbl", Value) Then
                 m_strPrflNmLbl = Value
                 Me.m_colParameters("PrflNmLbl") = Value
             End If
@@ -1564,7 +1566,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strPrflmVlu <> Value) Then
+            If IsNewParameterValue("PrflNmVlu", Value) Then
                 m_strPrflmVlu = Value
                 Me.m_colParameters("PrflNmVlu") = Value
             End If
@@ -1578,7 +1580,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strEmailHome <> Value) Then
+            If IsNewParameterValue("EmailHome", Value) Then
                 m_strEmailHome = Value
                 Me.m_colParameters("EmailHome") = Value
             End If
@@ -1592,7 +1594,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strEmailCustom <> Value) Then
+            If IsNewParameterValue("EmailCustom", Value) Then
                 m_strEmailCustom = Value
                 Me.m_colParameters("EmailCustom") = Value
             End If
@@ -1606,7 +1608,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strAppointmentHome <> Value) Then
+            If IsNewParameterValue("AppointmentHome", Value) Then
                 m_strAppointmentHome = Value
                 Me.m_colParameters("AppointmentHome") = Value
             End If
@@ -1620,7 +1622,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strAppointmentCustom <> Value) Then
+            If IsNewParameterValue("AppointmentCustom", Value) Then
                 m_strAppointmentCustom = Value
                 Me.m_colParameters("AppointmentCustom") = Value
             End If
@@ -1634,7 +1636,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strInboxHome <> Value) Then
+            If IsNewParameterValue("InboxHome", Value) Then
                 m_strInboxHome = Value
                 Me.m_colParameters("InboxHome") = Value
             End If
@@ -1648,7 +1650,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCalendarHome <> Value) Then
+            If IsNewParameterValue("CalendarHome", Value) Then
                 m_strCalendarHome = Value
                 Me.m_colParameters("CalendarHome") = Value
             End If
@@ -1662,7 +1664,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strExplorerCustom <> Value) Then
+            If IsNewParameterValue("ExplorerCustom", Value) Then
                 m_strExplorerCustom = Value
                 Me.m_colParameters("ExplorerCustom") = Value
             End If
@@ -1676,7 +1678,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strGroup1Label <> Value) Then
+            If IsNewParameterValue("Group1Label", Value) Then
                 m_strGroup1Label = Value
                 Me.m_colParameters("Group1Label") = Value
             End If
@@ -1690,7 +1692,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strGroup2Label <> Value) Then
+            If IsNewParameterValue("Group2Label", Value) Then
                 m_strGroup2Label = Value
                 Me.m_colParameters("Group2Label") = Value
             End If
@@ -1704,7 +1706,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strGroup3Label <> Value) Then
+            If IsNewParameterValue("Group3Label", Value) Then
                 m_strGroup3Label = Value
                 Me.m_colParameters("Group3Label") = Value
             End If
@@ -1718,7 +1720,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strInboxOpenEmail <> Value) Then
+            If IsNewParameterValue("InboxOpenEmail", Value) Then
                 m_strInboxOpenEmail = Value
                 Me.m_colParameters("InboxOpenEmail") = Value
             End If
@@ -1732,7 +1734,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCalendarOpenEmail <> Value) Then
+            If IsNewParameterValue("CalendarOpenEmail", Value) Then
                 m_strCalendarOpenEmail = Value
                 Me.m_colParameters("CalendarOpenEmail") = Value
             End If
@@ -1746,7 +1748,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strPrflBtnRadio <> Value) Then
+            If IsNewParameterValue("PrflBtnRadio", Value) Then
                 m_strPrflBtnRadio = Value
                 Me.m_colParameters("PrflBtnRadio") = Value
             End If
@@ -1760,7 +1762,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strUseCookies <> Value) Then
+            If IsNewParameterValue("UseCookies", Value) Then
                 m_strUseCookies = Value
                 Me.m_colParameters("UseCookies") = Value
             End If
@@ -1774,7 +1776,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strExplorerCustomOpenEmail <> Value) Then
+            If IsNewParameterValue("ExplorerCustomOpenEmail", Value) Then
                 m_strExplorerCustomOpenEmail = Value
                 Me.m_colParameters("ExplorerCustomOpenEmail") = Value
             End If
@@ -1788,7 +1790,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strStUpDAAText <> Value) Then
+            If IsNewParameterValue("StUpDAAText", Value) Then
                 m_strStUpDAAText = Value
                 Me.m_colParameters("StUpDAAText") = Value
             End If
@@ -1802,7 +1804,7 @@ Friend Class clsParameters
         End Get
 
         Set(ByVal Value As String)
-            If (m_strCancelText <> Value) Then
+            If IsNewParameterValue("CancelText", Value) Then
                 m_strCancelText = Value
                 Me.m_colParameters("CancelText") = Value
             End If
@@ -1815,7 +1817,7 @@ Friend Class clsParameters
             Return m_strCheckForCustomLogo
         End Get
         Set(value As String)
-            If (m_strCheckForCustomLogo <> value) Then
+            If IsNewParameterValue("CheckForCustomLogo", value) Then
                 m_strCheckForCustomLogo = value
                 Me.m_colParameters("CheckForCustomLogo") = value
             End If
@@ -1828,7 +1830,7 @@ Friend Class clsParameters
             Return m_strSubject
         End Get
         Set(value As String)
-            If (m_strSubject <> value) Then
+            If IsNewParameterValue("Subject", value) Then
                 m_strSubject = value
                 Me.m_colParameters("Subject") = value
             End If
@@ -1841,7 +1843,7 @@ Friend Class clsParameters
             Return m_strCCAPIToken
         End Get
         Set(value As String)
-            If (m_strCCAPIToken <> value) Then
+            If IsNewParameterValue("CCAPIToken", value) Then
                 m_strCCAPIToken = value
                 Me.m_colParameters("CCAPIToken") = value
             End If
@@ -1854,7 +1856,7 @@ Friend Class clsParameters
             Return m_strCCAPIConfCode
         End Get
         Set(value As String)
-            If (m_strCCAPIConfCode <> value) Then
+            If IsNewParameterValue("CCAPIConfCode", value) Then
                 m_strCCAPIConfCode = value
                 Me.m_colParameters("CCAPIConfCode") = value
             End If
@@ -1893,7 +1895,7 @@ Friend Class clsParameters
             Return m_strCountryPrmtr
         End Get
         Set(value As String)
-            If (m_strCountryPrmtr <> value) Then
+            If IsNewParameterValue("CountryPrmtr", value) Then
                 m_strCountryPrmtr = value
                 Me.m_colParameters("CountryPrmtr") = value
             End If
@@ -1906,7 +1908,7 @@ Friend Class clsParameters
             Return m_strPrtcpntCodePrmtr
         End Get
         Set(value As String)
-            If (m_strPrtcpntCodePrmtr <> value) Then
+            If IsNewParameterValue("PrtcpntCodePrmtr", value) Then
                 m_strPrtcpntCodePrmtr = value
                 Me.m_colParameters("PrtcpntCodePrmtr") = value
             End If
@@ -1919,7 +1921,7 @@ Friend Class clsParameters
             Return m_strPrflBtnLbl
         End Get
         Set(value As String)
-            If (m_strPrflBtnLbl <> value) Then
+            If IsNewParameterValue("PrflBtnLbl", value) Then
                 m_strPrflBtnLbl = value
                 Me.m_colParameters("PrflBtnLbl") = value
             End If
@@ -1932,7 +1934,7 @@ Friend Class clsParameters
             Return m_strPrflBtnTlTp
         End Get
         Set(value As String)
-            If (m_strPrflBtnTlTp <> value) Then
+            If IsNewParameterValue("PrflBtnTlTp", value) Then
                 m_strPrflBtnTlTp = value
                 Me.m_colParameters("PrflBtnTlTp") = value
             End If
@@ -1945,7 +1947,7 @@ Friend Class clsParameters
             Return m_strUserGuideURL
         End Get
         Set(value As String)
-            If (m_strUserGuideURL <> value) Then
+            If IsNewParameterValue("UserGuideURL", value) Then
                 m_strUserGuideURL = value
                 Me.m_colParameters("UserGuideURL") = value
             End If
@@ -1962,7 +1964,7 @@ Friend Class clsParameters
             Return m_strHdrFontSz
         End Get
         Set(value As String)
-            If (m_strHdrFontSz <> value) Then
+            If IsNewParameterValue("HdrFontSz", value) Then
                 m_strHdrFontSz = value
                 Me.m_colParameters("HdrFontSz") = value
             End If
@@ -1975,7 +1977,7 @@ Friend Class clsParameters
             Return m_strHdrBold
         End Get
         Set(value As String)
-            If (m_strHdrBold <> value) Then
+            If IsNewParameterValue("HdrBold", value) Then
                 m_strHdrBold = value
                 Me.m_colParameters("HdrBold") = value
             End If
@@ -1988,7 +1990,7 @@ Friend Class clsParameters
             Return m_strUI_Text_Language
         End Get
         Set(value As String)
-            If (m_strUI_Text_Language <> value) Then
+            If IsNewParameterValue("UI_Text_Language", value) Then
                 m_strUI_Text_Language = value
                 Me.m_colParameters("UI_Text_Language") = value
             End If
@@ -2005,7 +2007,7 @@ Friend Class clsParameters
             Return m_strDanskdaDKButton0
         End Get
         Set(value As String)
-            If (m_strDanskdaDKButton0 <> value) Then
+            If IsNewParameterValue("DanskdaDKButton0", value) Then
                 m_strDanskdaDKButton0 = value
                 Me.m_colParameters("DanskdaDKButton0") = value
             End If
@@ -2018,7 +2020,7 @@ Friend Class clsParameters
             Return m_strDanskdaDKButton1
         End Get
         Set(value As String)
-            If (m_strDanskdaDKButton1 <> value) Then
+            If IsNewParameterValue("DanskdaDKButton1", value) Then
                 m_strDanskdaDKButton1 = value
                 Me.m_colParameters("DanskdaDKButton1") = value
             End If
@@ -2031,7 +2033,7 @@ Friend Class clsParameters
             Return m_strDanskdaDKButton2
         End Get
         Set(value As String)
-            If (m_strDanskdaDKButton2 <> value) Then
+            If IsNewParameterValue("DanskdaDKButton2", value) Then
                 m_strDanskdaDKButton2 = value
                 Me.m_colParameters("DanskdaDKButton2") = value
             End If
@@ -2044,7 +2046,7 @@ Friend Class clsParameters
             Return m_strDanskdaDKButton3
         End Get
         Set(value As String)
-            If (m_strDanskdaDKButton3 <> value) Then
+            If IsNewParameterValue("DanskdaDKButton3", value) Then
                 m_strDanskdaDKButton3 = value
                 Me.m_colParameters("DanskdaDKButton3") = value
             End If
@@ -2057,7 +2059,7 @@ Friend Class clsParameters
             Return m_strDeutschdeDEButton0
         End Get
         Set(value As String)
-            If (m_strDeutschdeDEButton0 <> value) Then
+            If IsNewParameterValue("DeutschdeDEButton0", value) Then
                 m_strDeutschdeDEButton0 = value
                 Me.m_colParameters("DeutschdeDEButton0") = value
             End If
@@ -2070,7 +2072,7 @@ Friend Class clsParameters
             Return m_strDeutschdeDEButton1
         End Get
         Set(value As String)
-            If (m_strDeutschdeDEButton1 <> value) Then
+            If IsNewParameterValue("DeutschdeDEButton1", value) Then
                 m_strDeutschdeDEButton1 = value
                 Me.m_colParameters("DeutschdeDEButton1") = value
             End If
@@ -2083,7 +2085,7 @@ Friend Class clsParameters
             Return m_strDeutschdeDEButton2
         End Get
         Set(value As String)
-            If (m_strDeutschdeDEButton2 <> value) Then
+            If IsNewParameterValue("DeutschdeDEButton2", value) Then
                 m_strDeutschdeDEButton2 = value
                 Me.m_colParameters("DeutschdeDEButton2") = value
             End If
@@ -2096,7 +2098,7 @@ Friend Class clsParameters
             Return m_strDeutschdeDEButton3
         End Get
         Set(value As String)
-            If (m_strDeutschdeDEButton3 <> value) Then
+            If IsNewParameterValue("DeutschdeDEButton3", value) Then
                 m_strDeutschdeDEButton3 = value
                 Me.m_colParameters("DeutschdeDEButton3") = value
             End If
@@ -2109,7 +2111,7 @@ Friend Class clsParameters
             Return m_strEnglishenGBButton0
         End Get
         Set(value As String)
-            If (m_strEnglishenGBButton0 <> value) Then
+            If IsNewParameterValue("EnglishenGBButton0", value) Then
                 m_strEnglishenGBButton0 = value
                 Me.m_colParameters("EnglishenGBButton0") = value
             End If
@@ -2122,7 +2124,7 @@ Friend Class clsParameters
             Return m_strEnglishenGBButton1
         End Get
         Set(value As String)
-            If (m_strEnglishenGBButton1 <> value) Then
+            If IsNewParameterValue("EnglishenGBButton1", value) Then
                 m_strEnglishenGBButton1 = value
                 Me.m_colParameters("EnglishenGBButton1") = value
             End If
@@ -2135,7 +2137,7 @@ Friend Class clsParameters
             Return m_strEnglishenGBButton2
         End Get
         Set(value As String)
-            If (m_strEnglishenGBButton2 <> value) Then
+            If IsNewParameterValue("EnglishenGBButton2", value) Then
                 m_strEnglishenGBButton2 = value
                 Me.m_colParameters("EnglishenGBButton2") = value
             End If
@@ -2148,7 +2150,7 @@ Friend Class clsParameters
             Return m_strEnglishenGBButton3
         End Get
         Set(value As String)
-            If (m_strEnglishenGBButton3 <> value) Then
+            If IsNewParameterValue("EnglishenGBButton3", value) Then
                 m_strEnglishenGBButton3 = value
                 Me.m_colParameters("EnglishenGBButton3") = value
             End If
@@ -2161,7 +2163,7 @@ Friend Class clsParameters
             Return m_strNorsknbNOButton0
         End Get
         Set(value As String)
-            If (m_strNorsknbNOButton0 <> value) Then
+            If IsNewParameterValue("NorsknbNOButton0", value) Then
                 m_strNorsknbNOButton0 = value
                 Me.m_colParameters("NorsknbNOButton0") = value
             End If
@@ -2174,7 +2176,7 @@ Friend Class clsParameters
             Return m_strNorsknbNOButton1
         End Get
         Set(value As String)
-            If (m_strNorsknbNOButton1 <> value) Then
+            If IsNewParameterValue("NorsknbNOButton1", value) Then
                 m_strNorsknbNOButton1 = value
                 Me.m_colParameters("NorsknbNOButton1") = value
             End If
@@ -2187,7 +2189,7 @@ Friend Class clsParameters
             Return m_strNorsknbNOButton2
         End Get
         Set(value As String)
-            If (m_strNorsknbNOButton2 <> value) Then
+            If IsNewParameterValue("NorsknbNOButton2", value) Then
                 m_strNorsknbNOButton2 = value
                 Me.m_colParameters("NorsknbNOButton2") = value
             End If
@@ -2200,7 +2202,7 @@ Friend Class clsParameters
             Return m_strNorsknbNOButton3
         End Get
         Set(value As String)
-            If (m_strNorsknbNOButton3 <> value) Then
+            If IsNewParameterValue("NorsknbNOButton3", value) Then
                 m_strNorsknbNOButton3 = value
                 Me.m_colParameters("NorsknbNOButton3") = value
             End If
@@ -2213,7 +2215,7 @@ Friend Class clsParameters
             Return m_strSvenskasvSEButton0
         End Get
         Set(value As String)
-            If (m_strSvenskasvSEButton0 <> value) Then
+            If IsNewParameterValue("SvenskasvSEButton0", value) Then
                 m_strSvenskasvSEButton0 = value
                 Me.m_colParameters("SvenskasvSEButton0") = value
             End If
@@ -2226,7 +2228,7 @@ Friend Class clsParameters
             Return m_strSvenskasvSEButton1
         End Get
         Set(value As String)
-            If (m_strSvenskasvSEButton1 <> value) Then
+            If IsNewParameterValue("SvenskasvSEButton1", value) Then
                 m_strSvenskasvSEButton1 = value
                 Me.m_colParameters("SvenskasvSEButton1") = value
             End If
@@ -2239,7 +2241,7 @@ Friend Class clsParameters
             Return m_strSvenskasvSEButton2
         End Get
         Set(value As String)
-            If (m_strSvenskasvSEButton2 <> value) Then
+            If IsNewParameterValue("SvenskasvSEButton2", value) Then
                 m_strSvenskasvSEButton2 = value
                 Me.m_colParameters("SvenskasvSEButton2") = value
             End If
@@ -2252,7 +2254,7 @@ Friend Class clsParameters
             Return m_strSvenskasvSEButton3
         End Get
         Set(value As String)
-            If (m_strSvenskasvSEButton3 <> value) Then
+            If IsNewParameterValue("SvenskasvSEButton3", value) Then
                 m_strSvenskasvSEButton3 = value
                 Me.m_colParameters("SvenskasvSEButton3") = value
             End If
@@ -2265,7 +2267,7 @@ Friend Class clsParameters
             Return m_strUseINI
         End Get
         Set(value As String)
-            If (m_strUseINI <> value) Then
+            If IsNewParameterValue("UseINI", value) Then
                 m_strUseINI = value
                 Me.m_colParameters("UseINI") = value
             End If
@@ -2282,7 +2284,7 @@ Friend Class clsParameters
             Return m_strstrfrmStUpTtl
         End Get
         Set(value As String)
-            If (m_strstrfrmStUpTtl <> value) Then
+            If IsNewParameterValue("strfrmStUpTtl", value) Then
                 m_strstrfrmStUpTtl = value
                 Me.m_colParameters("strfrmStUpTtl") = value
             End If
@@ -2501,12 +2503,20 @@ Friend Class clsParameters
 
     ''' <summary>
     ''' Adds the key if it is absent and overwrites it otherwise, so duplicates never throw here.
-    ''' Only the dictionary changes. The cached fields behind the properties are left as they were,
-    ''' and the property setters compare against those fields.
+    ''' Only the dictionary changes. The cached fields behind the properties are left as they were;
+    ''' the property setters compare against the dictionary.
     ''' </summary>
     Friend Sub UpdateParameter(ByVal PrmtrNm As String, ByVal PrmtrVlu As String)
         m_colParameters(PrmtrNm) = PrmtrVlu
     End Sub
+
+    ''' <summary>
+    ''' The setters' test: True when the dictionary has no entry for strKey or holds another value
+    ''' there. VB treats Nothing and "" as equal.
+    ''' </summary>
+    Private Function IsNewParameterValue(ByVal strKey As String, ByVal strValue As String) As Boolean
+        Return Not m_colParameters.ContainsKey(strKey) OrElse m_colParameters(strKey) <> strValue
+    End Function
 
     ''' <summary>
     ''' Throws ArgumentException when the key already exists, compared ignoring case, and

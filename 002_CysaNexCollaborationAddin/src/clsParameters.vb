@@ -186,7 +186,8 @@ Friend Class clsParameters
     ''' Pattern shared by every public property below. Get reads through the dictionary indexer,
     ''' which throws KeyNotFoundException when the key is absent, and refreshes the cached field as
     ''' a side effect. Set writes through the indexer, which adds the key when missing and replaces
-    ''' the value otherwise.
+    ''' the value otherwise, when IsNewParameterValue finds the value new; the licence settings'
+    ''' setters (Key, TrialDate, strRegistered and the like) compare with their cached field as below.
     ''' </summary>
     Public Property Key As String
         Get
@@ -212,7 +213,7 @@ Friend Class clsParameters
             Return m_strLogo
         End Get
         Set(ByVal value As String)
-            If Not m_strLogo = value Then
+            If IsNewParameterValue("Logo", value) Then
                 m_strLogo = value
                 m_colParameters.Item("Logo") = value
             End If
@@ -225,7 +226,7 @@ Friend Class clsParameters
             Return m_strMessage
         End Get
         Set(ByVal value As String)
-            If Not m_strMessage = value Then
+            If IsNewParameterValue("Message", value) Then
                 m_strMessage = value
                 m_colParameters.Item("Message") = value
             End If
@@ -238,7 +239,7 @@ Friend Class clsParameters
             Return m_strCSPWebSite
         End Get
         Set(ByVal value As String)
-            If Not m_strCSPWebSite = value Then
+            If IsNewParameterValue("CSPWebSite", value) Then
                 m_strCSPWebSite = value
                 m_colParameters.Item("CSPWebSite") = value
             End If
@@ -251,7 +252,7 @@ Friend Class clsParameters
             Return m_strAltLogoTxt
         End Get
         Set(ByVal value As String)
-            If Not m_strAltLogoTxt = value Then
+            If IsNewParameterValue("AltLogoTxt", value) Then
                 m_strAltLogoTxt = value
                 m_colParameters.Item("AltLogoTxt") = value
             End If
@@ -264,7 +265,7 @@ Friend Class clsParameters
             Return m_strAltMsgTxt
         End Get
         Set(ByVal value As String)
-            If Not m_strAltMsgTxt = value Then
+            If IsNewParameterValue("AltMsgTxt", value) Then
                 m_strAltMsgTxt = value
                 m_colParameters.Item("AltMsgTxt") = value
             End If
@@ -277,7 +278,7 @@ Friend Class clsParameters
             Return m_strWECmdBrNm
         End Get
         Set(ByVal value As String)
-            If Not m_strWECmdBrNm = value Then
+            If IsNewParameterValue("WECmdBrNm", value) Then
                 m_strWECmdBrNm = value
                 m_colParameters.Item("WECmdBrNm") = value
             End If
@@ -290,7 +291,7 @@ Friend Class clsParameters
             Return m_strSeparatorTxt
         End Get
         Set(ByVal value As String)
-            If Not m_strSeparatorTxt = value Then
+            If IsNewParameterValue("SeparatorTxt", value) Then
                 m_strSeparatorTxt = value
                 m_colParameters.Item("SeparatorTxt") = value
             End If
@@ -303,7 +304,7 @@ Friend Class clsParameters
             Return m_strEditAccess
         End Get
         Set(ByVal value As String)
-            If Not m_strEditAccess = value Then
+            If IsNewParameterValue("EditAccess", value) Then
                 m_strEditAccess = value
                 m_colParameters.Item("EditAccess") = value
             End If
@@ -316,7 +317,7 @@ Friend Class clsParameters
             Return m_strCSPName
         End Get
         Set(ByVal value As String)
-            If Not m_strCSPName = value Then
+            If IsNewParameterValue("CSPName", value) Then
                 m_strCSPName = value
                 m_colParameters.Item("CSPName") = value
             End If
@@ -329,7 +330,7 @@ Friend Class clsParameters
             Return m_strRENRAVELLogo
         End Get
         Set(ByVal value As String)
-            If Not m_strRENRAVELLogo = value Then
+            If IsNewParameterValue("RENRAVELLogo", value) Then
                 m_strRENRAVELLogo = value
                 m_colParameters.Item("RENRAVELLogo") = value
             End If
@@ -355,7 +356,7 @@ Friend Class clsParameters
             Return m_strLogoCRC
         End Get
         Set(ByVal value As String)
-            If Not m_strLogoCRC = value Then
+            If IsNewParameterValue("LogoCRC", value) Then
                 m_strLogoCRC = value
                 m_colParameters.Item("LogoCRC") = value
             End If
@@ -381,7 +382,7 @@ Friend Class clsParameters
             Return m_strRENRAVELLogoCRC
         End Get
         Set(ByVal value As String)
-            If Not m_strRENRAVELLogoCRC = value Then
+            If IsNewParameterValue("RENRAVELLogoCRC", value) Then
                 m_strRENRAVELLogoCRC = value
                 m_colParameters.Item("RENRAVELLogoCRC") = value
             End If
@@ -394,7 +395,7 @@ Friend Class clsParameters
             Return m_strMessageLink
         End Get
         Set(ByVal value As String)
-            If Not m_strMessageLink = value Then
+            If IsNewParameterValue("MessageLink", value) Then
                 m_strMessageLink = value
                 m_colParameters.Item("MessageLink") = value
             End If
@@ -407,7 +408,7 @@ Friend Class clsParameters
             Return m_strVersion
         End Get
         Set(ByVal value As String)
-            If Not m_strVersion = value Then
+            If IsNewParameterValue("Version", value) Then
                 m_strVersion = value
                 m_colParameters.Item("Version") = value
             End If
@@ -433,7 +434,7 @@ Friend Class clsParameters
             Return m_strOECmdBrNm
         End Get
         Set(ByVal value As String)
-            If Not m_strOECmdBrNm = value Then
+            If IsNewParameterValue("OECmdBrNm", value) Then
                 m_strOECmdBrNm = value
                 m_colParameters.Item("OECmdBrNm") = value
             End If
@@ -446,7 +447,7 @@ Friend Class clsParameters
             Return m_strCntrlBtn
         End Get
         Set(ByVal value As String)
-            If Not m_strCntrlBtn = value Then
+            If IsNewParameterValue("CntrlBtn", value) Then
                 m_strCntrlBtn = value
                 m_colParameters.Item("CntrlBtn") = value
             End If
@@ -459,7 +460,7 @@ Friend Class clsParameters
             Return m_strCntrlBtnCptn
         End Get
         Set(ByVal value As String)
-            If Not m_strCntrlBtnCptn = value Then
+            If IsNewParameterValue("CntrlBtnCptn", value) Then
                 m_strCntrlBtnCptn = value
                 m_colParameters.Item("CntrlBtnCptn") = value
             End If
@@ -472,7 +473,7 @@ Friend Class clsParameters
             Return m_strCntrlBtnTltp
         End Get
         Set(ByVal value As String)
-            If Not m_strCntrlBtnTltp = value Then
+            If IsNewParameterValue("CntrlBtnTltp", value) Then
                 m_strCntrlBtnTltp = value
                 m_colParameters.Item("CntrlBtnTltp") = value
             End If
@@ -485,7 +486,7 @@ Friend Class clsParameters
             Return m_strDsplyLogo
         End Get
         Set(ByVal value As String)
-            If Not m_strDsplyLogo = value Then
+            If IsNewParameterValue("DsplyLogo", value) Then
                 m_strDsplyLogo = value
                 m_colParameters.Item("DsplyLogo") = value
             End If
@@ -498,7 +499,7 @@ Friend Class clsParameters
             Return m_strDsplyLogoCRC
         End Get
         Set(ByVal value As String)
-            If Not m_strDsplyLogoCRC = value Then
+            If IsNewParameterValue("DsplyLogoCRC", value) Then
                 m_strDsplyLogoCRC = value
                 m_colParameters.Item("DsplyLogoCRC") = value
             End If
@@ -511,7 +512,7 @@ Friend Class clsParameters
             Return m_strUseDsplyLogo
         End Get
         Set(ByVal value As String)
-            If Not m_strUseDsplyLogo = value Then
+            If IsNewParameterValue("UseDsplyLogo", value) Then
                 m_strUseDsplyLogo = value
                 m_colParameters.Item("UseDsplyLogo") = value
             End If
@@ -524,7 +525,7 @@ Friend Class clsParameters
             Return m_strDsplyLnk
         End Get
         Set(ByVal value As String)
-            If Not m_strDsplyLnk = value Then
+            If IsNewParameterValue("DsplyLnk", value) Then
                 m_strDsplyLnk = value
                 m_colParameters.Item("DsplyLnk") = value
             End If
@@ -537,7 +538,7 @@ Friend Class clsParameters
             Return m_strDsplyTxt
         End Get
         Set(ByVal value As String)
-            If Not m_strDsplyTxt = value Then
+            If IsNewParameterValue("DsplyTxt", value) Then
                 m_strDsplyTxt = value
                 m_colParameters.Item("DsplyTxt") = value
             End If
@@ -550,7 +551,7 @@ Friend Class clsParameters
             Return m_strCstmztnFlNm
         End Get
         Set(ByVal value As String)
-            If Not m_strCstmztnFlNm = value Then
+            If IsNewParameterValue("CstmztnFlNm", value) Then
                 m_strCstmztnFlNm = value
                 m_colParameters.Item("CstmztnFlNm") = value
             End If
@@ -563,7 +564,7 @@ Friend Class clsParameters
             Return m_strRmndrVlu
         End Get
         Set(ByVal value As String)
-            If Not m_strRmndrVlu = value Then
+            If IsNewParameterValue("RmndrVlu", value) Then
                 m_strRmndrVlu = value
                 m_colParameters.Item("RmndrVlu") = value
             End If
@@ -576,7 +577,7 @@ Friend Class clsParameters
             Return m_strRmndrTm
         End Get
         Set(ByVal value As String)
-            If Not m_strRmndrTm = value Then
+            If IsNewParameterValue("RmndrTm", value) Then
                 m_strRmndrTm = value
                 m_colParameters.Item("RmndrTm") = value
             End If
@@ -589,7 +590,7 @@ Friend Class clsParameters
             Return m_strAdTClndr
         End Get
         Set(ByVal value As String)
-            If Not m_strAdTClndr = value Then
+            If IsNewParameterValue("AdTClndr", value) Then
                 m_strAdTClndr = value
                 m_colParameters.Item("AdTClndr") = value
             End If
@@ -602,7 +603,7 @@ Friend Class clsParameters
             Return m_strBrndNm
         End Get
         Set(ByVal value As String)
-            If Not m_strBrndNm = value Then
+            If IsNewParameterValue("BrndNm", value) Then
                 m_strBrndNm = value
                 m_colParameters.Item("BrndNm") = value
             End If
@@ -615,7 +616,7 @@ Friend Class clsParameters
             Return m_strSrvcPrvdr
         End Get
         Set(ByVal value As String)
-            If Not m_strSrvcPrvdr = value Then
+            If IsNewParameterValue("SrvcPrvdr", value) Then
                 m_strSrvcPrvdr = value
                 m_colParameters.Item("SrvcPrvdr") = value
             End If
@@ -628,7 +629,7 @@ Friend Class clsParameters
             Return m_strHstNm
         End Get
         Set(ByVal value As String)
-            If Not m_strHstNm = value Then
+            If IsNewParameterValue("HstNm", value) Then
                 m_strHstNm = value
                 m_colParameters.Item("HstNm") = value
             End If
@@ -641,7 +642,7 @@ Friend Class clsParameters
             Return m_strEmlChkVlu
         End Get
         Set(ByVal value As String)
-            If Not m_strEmlChkVlu = value Then
+            If IsNewParameterValue("EmlChkVlu", value) Then
                 m_strEmlChkVlu = value
                 m_colParameters.Item("EmlChkVlu") = value
             End If
@@ -654,7 +655,7 @@ Friend Class clsParameters
             Return m_strEmlAdrs
         End Get
         Set(ByVal value As String)
-            If Not m_strEmlAdrs = value Then
+            If IsNewParameterValue("EmlAdrs", value) Then
                 m_strEmlAdrs = value
                 m_colParameters.Item("EmlAdrs") = value
             End If
@@ -680,7 +681,7 @@ Friend Class clsParameters
             Return m_strPrPdSprt
         End Get
         Set(ByVal value As String)
-            If Not m_strPrPdSprt = value Then
+            If IsNewParameterValue("PrPdSprt", value) Then
                 m_strPrPdSprt = value
                 m_colParameters.Item("PrPdSprt") = value
             End If
@@ -693,7 +694,7 @@ Friend Class clsParameters
             Return m_strCstmTbLbl
         End Get
         Set(ByVal value As String)
-            If Not m_strCstmTbLbl = value Then
+            If IsNewParameterValue("CstmTbLbl", value) Then
                 m_strCstmTbLbl = value
                 m_colParameters.Item("CstmTbLbl") = value
             End If
@@ -706,7 +707,7 @@ Friend Class clsParameters
             Return m_strCstmGrpLbl
         End Get
         Set(ByVal value As String)
-            If Not m_strCstmGrpLbl = value Then
+            If IsNewParameterValue("CstmGrpLbl", value) Then
                 m_strCstmGrpLbl = value
                 m_colParameters.Item("CstmGrpLbl") = value
             End If
@@ -719,7 +720,7 @@ Friend Class clsParameters
             Return m_strOptnCptn
         End Get
         Set(ByVal value As String)
-            If Not m_strOptnCptn = value Then
+            If IsNewParameterValue("OptnCptn", value) Then
                 m_strOptnCptn = value
                 m_colParameters.Item("OptnCptn") = value
             End If
@@ -732,7 +733,7 @@ Friend Class clsParameters
             Return m_strWbSrvcURL
         End Get
         Set(ByVal value As String)
-            If Not m_strWbSrvcURL = value Then
+            If IsNewParameterValue("WbSrvcURL", value) Then
                 m_strWbSrvcURL = value
                 m_colParameters.Item("WbSrvcURL") = value
             End If
@@ -745,7 +746,7 @@ Friend Class clsParameters
             Return m_strShwWlcm
         End Get
         Set(ByVal value As String)
-            If Not m_strShwWlcm = value Then
+            If IsNewParameterValue("ShwWlcm", value) Then
                 m_strShwWlcm = value
                 m_colParameters.Item("ShwWlcm") = value
             End If
@@ -758,7 +759,7 @@ Friend Class clsParameters
             Return m_strLngge
         End Get
         Set(ByVal value As String)
-            If Not m_strLngge = value Then
+            If IsNewParameterValue("Lngge", value) Then
                 m_strLngge = value
                 m_colParameters.Item("Lngge") = value
             End If
@@ -771,7 +772,7 @@ Friend Class clsParameters
             Return m_strCstmPrmtr1
         End Get
         Set(ByVal value As String)
-            If Not m_strCstmPrmtr1 = value Then
+            If IsNewParameterValue("CstmPrmtr1", value) Then
                 m_strCstmPrmtr1 = value
                 m_colParameters.Item("CstmPrmtr1") = value
             End If
@@ -784,7 +785,7 @@ Friend Class clsParameters
             Return m_strCstmPrmtr2
         End Get
         Set(ByVal value As String)
-            If Not m_strCstmPrmtr2 = value Then
+            If IsNewParameterValue("CstmPrmtr2", value) Then
                 m_strCstmPrmtr2 = value
                 m_colParameters.Item("CstmPrmtr2") = value
             End If
@@ -797,7 +798,7 @@ Friend Class clsParameters
             Return m_strCstmPrmtr3
         End Get
         Set(ByVal value As String)
-            If Not m_strCstmPrmtr3 = value Then
+            If IsNewParameterValue("CstmPrmtr3", value) Then
                 m_strCstmPrmtr3 = value
                 m_colParameters.Item("CstmPrmtr3") = value
             End If
@@ -810,7 +811,7 @@ Friend Class clsParameters
             Return m_strCstmPrmtr4
         End Get
         Set(ByVal value As String)
-            If Not m_strCstmPrmtr4 = value Then
+            If IsNewParameterValue("CstmPrmtr4", value) Then
                 m_strCstmPrmtr4 = value
                 m_colParameters.Item("CstmPrmtr4") = value
             End If
@@ -823,7 +824,7 @@ Friend Class clsParameters
             Return m_strCSPPRMTR0
         End Get
         Set(ByVal value As String)
-            If Not m_strCSPPRMTR0 = value Then
+            If IsNewParameterValue("CSPPRMTR0", value) Then
                 m_strCSPPRMTR0 = value
                 m_colParameters.Item("CSPPRMTR0") = value
             End If
@@ -836,7 +837,7 @@ Friend Class clsParameters
             Return m_strCSPPRMTR1
         End Get
         Set(ByVal value As String)
-            If Not m_strCSPPRMTR1 = value Then
+            If IsNewParameterValue("CSPPRMTR1", value) Then
                 m_strCSPPRMTR1 = value
                 m_colParameters.Item("CSPPRMTR1") = value
             End If
@@ -849,7 +850,7 @@ Friend Class clsParameters
             Return m_strCSPPRMTR2
         End Get
         Set(ByVal value As String)
-            If Not m_strCSPPRMTR2 = value Then
+            If IsNewParameterValue("CSPPRMTR2", value) Then
                 m_strCSPPRMTR2 = value
                 m_colParameters.Item("CSPPRMTR2") = value
             End If
@@ -862,7 +863,7 @@ Friend Class clsParameters
             Return m_strCSPPRMTR3
         End Get
         Set(ByVal value As String)
-            If Not m_strCSPPRMTR3 = value Then
+            If IsNewParameterValue("CSPPRMTR3", value) Then
                 m_strCSPPRMTR3 = value
                 m_colParameters.Item("CSPPRMTR3") = value
             End If
@@ -875,7 +876,7 @@ Friend Class clsParameters
             Return m_strCSPPRMTR4
         End Get
         Set(ByVal value As String)
-            If Not m_strCSPPRMTR4 = value Then
+            If IsNewParameterValue("CSPPRMTR4", value) Then
                 m_strCSPPRMTR4 = value
                 m_colParameters.Item("CSPPRMTR4") = value
             End If
@@ -888,7 +889,7 @@ Friend Class clsParameters
             Return m_strCSPPRMTR5
         End Get
         Set(ByVal value As String)
-            If Not m_strCSPPRMTR5 = value Then
+            If IsNewParameterValue("CSPPRMTR5", value) Then
                 m_strCSPPRMTR5 = value
                 m_colParameters.Item("CSPPRMTR5") = value
             End If
@@ -901,7 +902,7 @@ Friend Class clsParameters
             Return m_strCSPPRMTR6
         End Get
         Set(ByVal value As String)
-            If Not m_strCSPPRMTR6 = value Then
+            If IsNewParameterValue("CSPPRMTR6", value) Then
                 m_strCSPPRMTR6 = value
                 m_colParameters.Item("CSPPRMTR6") = value
             End If
@@ -914,7 +915,7 @@ Friend Class clsParameters
             Return m_strCSPPRMTR7
         End Get
         Set(ByVal value As String)
-            If Not m_strCSPPRMTR7 = value Then
+            If IsNewParameterValue("CSPPRMTR7", value) Then
                 m_strCSPPRMTR7 = value
                 m_colParameters.Item("CSPPRMTR7") = value
             End If
@@ -927,7 +928,7 @@ Friend Class clsParameters
             Return m_strCSPPRMTR8
         End Get
         Set(ByVal value As String)
-            If Not m_strCSPPRMTR8 = value Then
+            If IsNewParameterValue("CSPPRMTR8", value) Then
                 m_strCSPPRMTR8 = value
                 m_colParameters.Item("CSPPRMTR8") = value
             End If
@@ -940,7 +941,7 @@ Friend Class clsParameters
             Return m_strCSPPRMTR9
         End Get
         Set(ByVal value As String)
-            If Not m_strCSPPRMTR9 = value Then
+            If IsNewParameterValue("CSPPRMTR9", value) Then
                 m_strCSPPRMTR9 = value
                 m_colParameters.Item("CSPPRMTR9") = value
             End If
@@ -953,7 +954,7 @@ Friend Class clsParameters
             Return m_strCSPPRMTRLBL0
         End Get
         Set(ByVal value As String)
-            If Not m_strCSPPRMTRLBL0 = value Then
+            If IsNewParameterValue("CSPPRMTRLBL0", value) Then
                 m_strCSPPRMTRLBL0 = value
                 m_colParameters.Item("CSPPRMTRLBL0") = value
             End If
@@ -966,7 +967,7 @@ Friend Class clsParameters
             Return m_strCSPPRMTRLBL1
         End Get
         Set(ByVal value As String)
-            If Not m_strCSPPRMTRLBL1 = value Then
+            If IsNewParameterValue("CSPPRMTRLBL1", value) Then
                 m_strCSPPRMTRLBL1 = value
                 m_colParameters.Item("CSPPRMTRLBL1") = value
             End If
@@ -979,7 +980,7 @@ Friend Class clsParameters
             Return m_strCSPPRMTRLBL2
         End Get
         Set(ByVal value As String)
-            If Not m_strCSPPRMTRLBL2 = value Then
+            If IsNewParameterValue("CSPPRMTRLBL2", value) Then
                 m_strCSPPRMTRLBL2 = value
                 m_colParameters.Item("CSPPRMTRLBL2") = value
             End If
@@ -992,7 +993,7 @@ Friend Class clsParameters
             Return m_strCSPPRMTRLBL3
         End Get
         Set(ByVal value As String)
-            If Not m_strCSPPRMTRLBL3 = value Then
+            If IsNewParameterValue("CSPPRMTRLBL3", value) Then
                 m_strCSPPRMTRLBL3 = value
                 m_colParameters.Item("CSPPRMTRLBL3") = value
             End If
@@ -1005,7 +1006,7 @@ Friend Class clsParameters
             Return m_strCSPPRMTRLBL4
         End Get
         Set(ByVal value As String)
-            If Not m_strCSPPRMTRLBL4 = value Then
+            If IsNewParameterValue("CSPPRMTRLBL4", value) Then
                 m_strCSPPRMTRLBL4 = value
                 m_colParameters.Item("CSPPRMTRLBL4") = value
             End If
@@ -1018,7 +1019,7 @@ Friend Class clsParameters
             Return m_strCSPPRMTRLBL5
         End Get
         Set(ByVal value As String)
-            If Not m_strCSPPRMTRLBL5 = value Then
+            If IsNewParameterValue("CSPPRMTRLBL5", value) Then
                 m_strCSPPRMTRLBL5 = value
                 m_colParameters.Item("CSPPRMTRLBL5") = value
             End If
@@ -1031,7 +1032,7 @@ Friend Class clsParameters
             Return m_strCSPPRMTRLBL6
         End Get
         Set(ByVal value As String)
-            If Not m_strCSPPRMTRLBL6 = value Then
+            If IsNewParameterValue("CSPPRMTRLBL6", value) Then
                 m_strCSPPRMTRLBL6 = value
                 m_colParameters.Item("CSPPRMTRLBL6") = value
             End If
@@ -1044,7 +1045,7 @@ Friend Class clsParameters
             Return m_strCSPPRMTRLBL7
         End Get
         Set(ByVal value As String)
-            If Not m_strCSPPRMTRLBL7 = value Then
+            If IsNewParameterValue("CSPPRMTRLBL7", value) Then
                 m_strCSPPRMTRLBL7 = value
                 m_colParameters.Item("CSPPRMTRLBL7") = value
             End If
@@ -1057,7 +1058,7 @@ Friend Class clsParameters
             Return m_strCSPPRMTRLBL8
         End Get
         Set(ByVal value As String)
-            If Not m_strCSPPRMTRLBL8 = value Then
+            If IsNewParameterValue("CSPPRMTRLBL8", value) Then
                 m_strCSPPRMTRLBL8 = value
                 m_colParameters.Item("CSPPRMTRLBL8") = value
             End If
@@ -1070,7 +1071,7 @@ Friend Class clsParameters
             Return m_strCSPPRMTRLBL9
         End Get
         Set(ByVal value As String)
-            If Not m_strCSPPRMTRLBL9 = value Then
+            If IsNewParameterValue("CSPPRMTRLBL9", value) Then
                 m_strCSPPRMTRLBL9 = value
                 m_colParameters.Item("CSPPRMTRLBL9") = value
             End If
@@ -1083,7 +1084,7 @@ Friend Class clsParameters
             Return m_strCSPLST0
         End Get
         Set(ByVal value As String)
-            If Not m_strCSPLST0 = value Then
+            If IsNewParameterValue("CSPLST0", value) Then
                 m_strCSPLST0 = value
                 m_colParameters.Item("CSPLST0") = value
             End If
@@ -1096,7 +1097,7 @@ Friend Class clsParameters
             Return m_strCSPLST1
         End Get
         Set(ByVal value As String)
-            If Not m_strCSPLST1 = value Then
+            If IsNewParameterValue("CSPLST1", value) Then
                 m_strCSPLST1 = value
                 m_colParameters.Item("CSPLST1") = value
             End If
@@ -1109,7 +1110,7 @@ Friend Class clsParameters
             Return m_strCSPLSTLBL0
         End Get
         Set(ByVal value As String)
-            If Not m_strCSPLSTLBL0 = value Then
+            If IsNewParameterValue("CSPLSTLBL0", value) Then
                 m_strCSPLSTLBL0 = value
                 m_colParameters.Item("CSPLSTLBL0") = value
             End If
@@ -1122,7 +1123,7 @@ Friend Class clsParameters
             Return m_strCSPLSTLBL1
         End Get
         Set(ByVal value As String)
-            If Not m_strCSPLSTLBL1 = value Then
+            If IsNewParameterValue("CSPLSTLBL1", value) Then
                 m_strCSPLSTLBL1 = value
                 m_colParameters.Item("CSPLSTLBL1") = value
             End If
@@ -1135,7 +1136,7 @@ Friend Class clsParameters
             Return m_strFrmIcn
         End Get
         Set(ByVal value As String)
-            If Not m_strFrmIcn = value Then
+            If IsNewParameterValue("FrmIcn", value) Then
                 m_strFrmIcn = value
                 m_colParameters.Item("FrmIcn") = value
             End If
@@ -1148,7 +1149,7 @@ Friend Class clsParameters
             Return m_strWlcmTxt
         End Get
         Set(ByVal value As String)
-            If Not m_strWlcmTxt = value Then
+            If IsNewParameterValue("WlcmTxt", value) Then
                 m_strWlcmTxt = value
                 m_colParameters.Item("WlcmTxt") = value
             End If
@@ -1161,7 +1162,7 @@ Friend Class clsParameters
             Return m_strBnr
         End Get
         Set(ByVal value As String)
-            If Not m_strBnr = value Then
+            If IsNewParameterValue("Bnr", value) Then
                 m_strBnr = value
                 m_colParameters.Item("Bnr") = value
             End If
@@ -1174,7 +1175,7 @@ Friend Class clsParameters
             Return m_strCSPStUpInstrctns
         End Get
         Set(ByVal value As String)
-            If Not m_strCSPStUpInstrctns = value Then
+            If IsNewParameterValue("CSPStUpInstrctns", value) Then
                 m_strCSPStUpInstrctns = value
                 m_colParameters.Item("CSPStUpInstrctns") = value
             End If
@@ -1187,7 +1188,7 @@ Friend Class clsParameters
             Return m_strCSPStUpFrmTtl
         End Get
         Set(ByVal value As String)
-            If Not m_strCSPStUpFrmTtl = value Then
+            If IsNewParameterValue("CSPStUpFrmTtl", value) Then
                 m_strCSPStUpFrmTtl = value
                 m_colParameters.Item("CSPStUpFrmTtl") = value
             End If
@@ -1200,7 +1201,7 @@ Friend Class clsParameters
             Return m_strRanOnce
         End Get
         Set(ByVal value As String)
-            If Not m_strRanOnce = value Then
+            If IsNewParameterValue("RanOnce", value) Then
                 m_strRanOnce = value
                 m_colParameters.Item("RanOnce") = value
             End If
@@ -1213,7 +1214,7 @@ Friend Class clsParameters
             Return m_strRnStUp
         End Get
         Set(ByVal value As String)
-            If Not m_strRnStUp = value Then
+            If IsNewParameterValue("RnStUp", value) Then
                 m_strRnStUp = value
                 m_colParameters.Item("RnStUp") = value
             End If
@@ -1226,7 +1227,7 @@ Friend Class clsParameters
             Return m_strPrxy
         End Get
         Set(ByVal value As String)
-            If Not m_strPrxy = value Then
+            If IsNewParameterValue("Prxy", value) Then
                 m_strPrxy = value
                 m_colParameters.Item("Prxy") = value
             End If
@@ -1239,7 +1240,7 @@ Friend Class clsParameters
             Return m_strPrxyDmn
         End Get
         Set(ByVal value As String)
-            If Not m_strPrxyDmn = value Then
+            If IsNewParameterValue("PrxyDmn", value) Then
                 m_strPrxyDmn = value
                 m_colParameters.Item("PrxyDmn") = value
             End If
@@ -1252,7 +1253,7 @@ Friend Class clsParameters
             Return m_strPrxyPrt
         End Get
         Set(ByVal value As String)
-            If Not m_strPrxyPrt = value Then
+            If IsNewParameterValue("PrxyPrt", value) Then
                 m_strPrxyPrt = value
                 m_colParameters.Item("PrxyPrt") = value
             End If
@@ -1265,7 +1266,7 @@ Friend Class clsParameters
             Return m_strPrxySrvrNm
         End Get
         Set(ByVal value As String)
-            If Not m_strPrxySrvrNm = value Then
+            If IsNewParameterValue("PrxySrvrNm", value) Then
                 m_strPrxySrvrNm = value
                 m_colParameters.Item("PrxySrvrNm") = value
             End If
@@ -1304,7 +1305,7 @@ Friend Class clsParameters
             Return m_strRgstrtnPg
         End Get
         Set(ByVal value As String)
-            If Not m_strRgstrtnPg = value Then
+            If IsNewParameterValue("RgstrtnPg", value) Then
                 m_strRgstrtnPg = value
                 m_colParameters.Item("RgstrtnPg") = value
             End If
@@ -1317,7 +1318,7 @@ Friend Class clsParameters
             Return m_strStUpDAA
         End Get
         Set(ByVal value As String)
-            If Not m_strStUpDAA = value Then
+            If IsNewParameterValue("StUpDAA", value) Then
                 m_strStUpDAA = value
                 m_colParameters.Item("StUpDAA") = value
             End If
@@ -1330,7 +1331,7 @@ Friend Class clsParameters
             Return m_strPrxyUid
         End Get
         Set(ByVal value As String)
-            If Not m_strPrxyUid = value Then
+            If IsNewParameterValue("PrxyUid", value) Then
                 m_strPrxyUid = value
                 m_colParameters.Item("PrxyUid") = value
             End If
@@ -1356,7 +1357,7 @@ Friend Class clsParameters
             Return m_strRbnExplr
         End Get
         Set(ByVal value As String)
-            If Not m_strRbnExplr = value Then
+            If IsNewParameterValue("RbnExplr", value) Then
                 m_strRbnExplr = value
                 m_colParameters.Item("RbnExplr") = value
             End If
@@ -1370,7 +1371,7 @@ Friend Class clsParameters
             Return m_strCBExplr
         End Get
         Set(ByVal value As String)
-            If Not m_strCBExplr = value Then
+            If IsNewParameterValue("CBExplr", value) Then
                 m_strCBExplr = value
                 m_colParameters.Item("CBExplr") = value
             End If
@@ -1397,7 +1398,7 @@ Friend Class clsParameters
             Return m_strIniVrsn
         End Get
         Set(ByVal value As String)
-            If Not m_strIniVrsn = value Then
+            If IsNewParameterValue("IniVrsn", value) Then
                 m_strIniVrsn = value
                 m_colParameters.Item("IniVrsn") = value
             End If
@@ -1410,7 +1411,7 @@ Friend Class clsParameters
             Return m_strInsert
         End Get
         Set(ByVal value As String)
-            If Not m_strInsert = value Then
+            If IsNewParameterValue("Insert", value) Then
                 m_strInsert = value
                 m_colParameters.Item("Insert") = value
             End If
@@ -1423,7 +1424,7 @@ Friend Class clsParameters
             Return m_strShwPrflBtn
         End Get
         Set(ByVal value As String)
-            If Not m_strShwPrflBtn = value Then
+            If IsNewParameterValue("ShwPrflBtn", value) Then
                 m_strShwPrflBtn = value
                 m_colParameters.Item("ShwPrflBtn") = value
             End If
@@ -1436,7 +1437,7 @@ Friend Class clsParameters
             Return m_strPrflOptnChkBxLbl
         End Get
         Set(ByVal value As String)
-            If Not m_strPrflOptnChkBxLbl = value Then
+            If IsNewParameterValue("PrflOptnChkBxLbl", value) Then
                 m_strPrflOptnChkBxLbl = value
                 m_colParameters.Item("PrflOptnChkBxLbl") = value
             End If
@@ -1449,7 +1450,7 @@ Friend Class clsParameters
             Return m_strShwPrflOptnChkBx
         End Get
         Set(ByVal value As String)
-            If Not m_strShwPrflOptnChkBx = value Then
+            If IsNewParameterValue("ShwPrflOptnChkBx", value) Then
                 m_strShwPrflOptnChkBx = value
                 m_colParameters.Item("ShwPrflOptnChkBx") = value
             End If
@@ -1462,7 +1463,7 @@ Friend Class clsParameters
             Return m_strPrflNmLbl
         End Get
         Set(ByVal value As String)
-            If Not m_strPrflNmLbl = value Then
+            If IsNewParameterValue("PrflNmLbl", value) Then
                 m_strPrflNmLbl = value
                 m_colParameters.Item("PrflNmLbl") = value
             End If
@@ -1479,7 +1480,7 @@ Friend Class clsParameters
             Return m_strPrflmVlu
         End Get
         Set(ByVal value As String)
-            If Not m_strPrflmVlu = value Then
+            If IsNewParameterValue("PrflNmVlu", value) Then
                 m_strPrflmVlu = value
                 m_colParameters.Item("PrflNmVlu") = value
             End If
@@ -1492,7 +1493,7 @@ Friend Class clsParameters
             Return m_strEmailHome
         End Get
         Set(ByVal value As String)
-            If Not m_strEmailHome = value Then
+            If IsNewParameterValue("EmailHome", value) Then
                 m_strEmailHome = value
                 m_colParameters.Item("EmailHome") = value
             End If
@@ -1505,7 +1506,7 @@ Friend Class clsParameters
             Return m_strEmailCustom
         End Get
         Set(ByVal value As String)
-            If Not m_strEmailCustom = value Then
+            If IsNewParameterValue("EmailCustom", value) Then
                 m_strEmailCustom = value
                 m_colParameters.Item("EmailCustom") = value
             End If
@@ -1519,7 +1520,7 @@ Friend Class clsParameters
             Return m_strAppointmentHome
         End Get
         Set(ByVal value As String)
-            If Not m_strAppointmentHome = value Then
+            If IsNewParameterValue("AppointmentHome", value) Then
                 m_strAppointmentHome = value
                 m_colParameters.Item("AppointmentHome") = value
             End If
@@ -1532,7 +1533,7 @@ Friend Class clsParameters
             Return m_strAppointmentCustom
         End Get
         Set(ByVal value As String)
-            If Not m_strAppointmentCustom = value Then
+            If IsNewParameterValue("AppointmentCustom", value) Then
                 m_strAppointmentCustom = value
                 m_colParameters.Item("AppointmentCustom") = value
             End If
@@ -1546,7 +1547,7 @@ Friend Class clsParameters
             Return m_strInboxHome
         End Get
         Set(ByVal value As String)
-            If Not m_strInboxHome = value Then
+            If IsNewParameterValue("InboxHome", value) Then
                 m_strInboxHome = value
                 m_colParameters.Item("InboxHome") = value
             End If
@@ -1559,7 +1560,7 @@ Friend Class clsParameters
             Return m_strCalendarHome
         End Get
         Set(ByVal value As String)
-            If Not m_strCalendarHome = value Then
+            If IsNewParameterValue("CalendarHome", value) Then
                 m_strCalendarHome = value
                 m_colParameters.Item("CalendarHome") = value
             End If
@@ -1572,7 +1573,7 @@ Friend Class clsParameters
             Return m_strExplorerCustom
         End Get
         Set(ByVal value As String)
-            If Not m_strExplorerCustom = value Then
+            If IsNewParameterValue("ExplorerCustom", value) Then
                 m_strExplorerCustom = value
                 m_colParameters.Item("ExplorerCustom") = value
             End If
@@ -1586,7 +1587,7 @@ Friend Class clsParameters
             Return m_strGroup1Label
         End Get
         Set(ByVal value As String)
-            If Not m_strGroup1Label = value Then
+            If IsNewParameterValue("Group1Label", value) Then
                 m_strGroup1Label = value
                 m_colParameters.Item("Group1Label") = value
             End If
@@ -1600,7 +1601,7 @@ Friend Class clsParameters
             Return m_strGroup2Label
         End Get
         Set(ByVal value As String)
-            If Not m_strGroup2Label = value Then
+            If IsNewParameterValue("Group2Label", value) Then
                 m_strGroup2Label = value
                 m_colParameters.Item("Group2Label") = value
             End If
@@ -1614,7 +1615,7 @@ Friend Class clsParameters
             Return m_strGroup3Label
         End Get
         Set(ByVal value As String)
-            If Not m_strGroup3Label = value Then
+            If IsNewParameterValue("Group3Label", value) Then
                 m_strGroup3Label = value
                 m_colParameters.Item("Group3Label") = value
             End If
@@ -1628,7 +1629,7 @@ Friend Class clsParameters
             Return m_strInboxOpenEmail
         End Get
         Set(ByVal value As String)
-            If Not m_strInboxOpenEmail = value Then
+            If IsNewParameterValue("InboxOpenEmail", value) Then
                 m_strInboxOpenEmail = value
                 m_colParameters.Item("InboxOpenEmail") = value
             End If
@@ -1641,7 +1642,7 @@ Friend Class clsParameters
             Return m_strCalendarOpenEmail
         End Get
         Set(ByVal value As String)
-            If Not m_strCalendarOpenEmail = value Then
+            If IsNewParameterValue("CalendarOpenEmail", value) Then
                 m_strCalendarOpenEmail = value
                 m_colParameters.Item("CalendarOpenEmail") = value
             End If
@@ -1654,7 +1655,7 @@ Friend Class clsParameters
             Return m_strPrflBtnRadio
         End Get
         Set(ByVal value As String)
-            If Not m_strPrflBtnRadio = value Then
+            If IsNewParameterValue("PrflBtnRadio", value) Then
                 m_strPrflBtnRadio = value
                 m_colParameters.Item("PrflBtnRadio") = value
             End If
@@ -1668,7 +1669,7 @@ Friend Class clsParameters
             Return m_strUseCookies
         End Get
         Set(ByVal value As String)
-            If Not m_strUseCookies = value Then
+            If IsNewParameterValue("UseCookies", value) Then
                 m_strUseCookies = value
                 m_colParameters.Item("UseCookies") = value
             End If
@@ -1680,7 +1681,7 @@ Friend Class clsParameters
             Return m_strExplorerCustomOpenEmail
         End Get
         Set(ByVal value As String)
-            If Not m_strExplorerCustomOpenEmail = value Then
+            If IsNewParameterValue("ExplorerCustomOpenEmail", value) Then
                 m_strExplorerCustomOpenEmail = value
                 m_colParameters.Item("ExplorerCustomOpenEmail") = value
             End If
@@ -1692,7 +1693,7 @@ Friend Class clsParameters
             Return m_strStUpDAAText
         End Get
         Set(ByVal value As String)
-            If Not m_strStUpDAAText = value Then
+            If IsNewParameterValue("StUpDAAText", value) Then
                 m_strStUpDAAText = value
                 m_colParameters.Item("StUpDAAText") = value
             End If
@@ -1704,7 +1705,7 @@ Friend Class clsParameters
             Return m_strCancelText
         End Get
         Set(ByVal value As String)
-            If Not m_strCancelText = value Then
+            If IsNewParameterValue("CancelText", value) Then
                 m_strCancelText = value
                 m_colParameters.Item("CancelText") = value
             End If
@@ -1716,7 +1717,7 @@ Friend Class clsParameters
             Return m_strCheckForCustomLogo
         End Get
         Set(ByVal value As String)
-            If Not m_strCheckForCustomLogo = value Then
+            If IsNewParameterValue("CheckForCustomLogo", value) Then
                 m_strCheckForCustomLogo = value
                 m_colParameters.Item("CheckForCustomLogo") = value
             End If
@@ -1728,7 +1729,7 @@ Friend Class clsParameters
             Return m_strSubject
         End Get
         Set(ByVal value As String)
-            If Not m_strSubject = value Then
+            If IsNewParameterValue("Subject", value) Then
                 m_strSubject = value
                 m_colParameters.Item("Subject") = value
             End If
@@ -1740,7 +1741,7 @@ Friend Class clsParameters
             Return m_strCCAPIToken
         End Get
         Set(ByVal value As String)
-            If Not m_strCCAPIToken = value Then
+            If IsNewParameterValue("CCAPIToken", value) Then
                 m_strCCAPIToken = value
                 m_colParameters.Item("CCAPIToken") = value
             End If
@@ -1752,7 +1753,7 @@ Friend Class clsParameters
             Return m_strCCAPIConfCode
         End Get
         Set(ByVal value As String)
-            If Not m_strCCAPIConfCode = value Then
+            If IsNewParameterValue("CCAPIConfCode", value) Then
                 m_strCCAPIConfCode = value
                 m_colParameters.Item("CCAPIConfCode") = value
             End If
@@ -1789,7 +1790,7 @@ Friend Class clsParameters
             Return m_strCountryPrmtr
         End Get
         Set(ByVal value As String)
-            If Not m_strCountryPrmtr = value Then
+            If IsNewParameterValue("CountryPrmtr", value) Then
                 m_strCountryPrmtr = value
                 m_colParameters.Item("CountryPrmtr") = value
             End If
@@ -1802,7 +1803,7 @@ Friend Class clsParameters
             Return m_strPrtcpntCodePrmtr
         End Get
         Set(ByVal value As String)
-            If Not m_strPrtcpntCodePrmtr = value Then
+            If IsNewParameterValue("PrtcpntCodePrmtr", value) Then
                 m_strPrtcpntCodePrmtr = value
                 m_colParameters.Item("PrtcpntCodePrmtr") = value
             End If
@@ -1816,7 +1817,7 @@ Friend Class clsParameters
             Return m_strPrflBtnLbl
         End Get
         Set(ByVal value As String)
-            If Not m_strPrflBtnLbl = value Then
+            If IsNewParameterValue("PrflBtnLbl", value) Then
                 m_strPrflBtnLbl = value
                 m_colParameters.Item("PrflBtnLbl") = value
             End If
@@ -1829,7 +1830,7 @@ Friend Class clsParameters
             Return m_strPrflBtnTlTp
         End Get
         Set(ByVal value As String)
-            If Not m_strPrflBtnTlTp = value Then
+            If IsNewParameterValue("PrflBtnTlTp", value) Then
                 m_strPrflBtnTlTp = value
                 m_colParameters.Item("PrflBtnTlTp") = value
             End If
@@ -1842,7 +1843,7 @@ Friend Class clsParameters
             Return m_strUserGuideURL
         End Get
         Set(ByVal value As String)
-            If Not m_strUserGuideURL = value Then
+            If IsNewParameterValue("UserGuideURL", value) Then
                 m_strUserGuideURL = value
                 m_colParameters.Item("UserGuideURL") = value
             End If
@@ -1855,7 +1856,7 @@ Friend Class clsParameters
             Return m_strHdrFontSz
         End Get
         Set(ByVal value As String)
-            If Not m_strHdrFontSz = value Then
+            If IsNewParameterValue("HdrFontSz", value) Then
                 m_strHdrFontSz = value
                 m_colParameters.Item("HdrFontSz") = value
             End If
@@ -1868,7 +1869,7 @@ Friend Class clsParameters
             Return m_strHdrBold
         End Get
         Set(ByVal value As String)
-            If Not m_strHdrBold = value Then
+            If IsNewParameterValue("HdrBold", value) Then
                 m_strHdrBold = value
                 m_colParameters.Item("HdrBold") = value
             End If
@@ -1881,7 +1882,7 @@ Friend Class clsParameters
             Return m_strUI_Text_Language
         End Get
         Set(ByVal value As String)
-            If Not m_strUI_Text_Language = value Then
+            If IsNewParameterValue("UI_Text_Language", value) Then
                 m_strUI_Text_Language = value
                 m_colParameters.Item("UI_Text_Language") = value
             End If
@@ -1894,7 +1895,7 @@ Friend Class clsParameters
             Return m_strDanskdaDKButton0
         End Get
         Set(ByVal value As String)
-            If Not m_strDanskdaDKButton0 = value Then
+            If IsNewParameterValue("DanskdaDKButton0", value) Then
                 m_strDanskdaDKButton0 = value
                 m_colParameters.Item("DanskdaDKButton0") = value
             End If
@@ -1907,7 +1908,7 @@ Friend Class clsParameters
             Return m_strDanskdaDKButton1
         End Get
         Set(ByVal value As String)
-            If Not m_strDanskdaDKButton1 = value Then
+            If IsNewParameterValue("DanskdaDKButton1", value) Then
                 m_strDanskdaDKButton1 = value
                 m_colParameters.Item("DanskdaDKButton1") = value
             End If
@@ -1920,7 +1921,7 @@ Friend Class clsParameters
             Return m_strDanskdaDKButton2
         End Get
         Set(ByVal value As String)
-            If Not m_strDanskdaDKButton2 = value Then
+            If IsNewParameterValue("DanskdaDKButton2", value) Then
                 m_strDanskdaDKButton2 = value
                 m_colParameters.Item("DanskdaDKButton2") = value
             End If
@@ -1933,7 +1934,7 @@ Friend Class clsParameters
             Return m_strDanskdaDKButton3
         End Get
         Set(ByVal value As String)
-            If Not m_strDanskdaDKButton3 = value Then
+            If IsNewParameterValue("DanskdaDKButton3", value) Then
                 m_strDanskdaDKButton3 = value
                 m_colParameters.Item("DanskdaDKButton3") = value
             End If
@@ -1946,7 +1947,7 @@ Friend Class clsParameters
             Return m_strDeutschdeDEButton0
         End Get
         Set(ByVal value As String)
-            If Not m_strDeutschdeDEButton0 = value Then
+            If IsNewParameterValue("DeutschdeDEButton0", value) Then
                 m_strDeutschdeDEButton0 = value
                 m_colParameters.Item("DeutschdeDEButton0") = value
             End If
@@ -1959,7 +1960,7 @@ Friend Class clsParameters
             Return m_strDeutschdeDEButton1
         End Get
         Set(ByVal value As String)
-            If Not m_strDeutschdeDEButton1 = value Then
+            If IsNewParameterValue("DeutschdeDEButton1", value) Then
                 m_strDeutschdeDEButton1 = value
                 m_colParameters.Item("DeutschdeDEButton1") = value
             End If
@@ -1972,7 +1973,7 @@ Friend Class clsParameters
             Return m_strDeutschdeDEButton2
         End Get
         Set(ByVal value As String)
-            If Not m_strDeutschdeDEButton2 = value Then
+            If IsNewParameterValue("DeutschdeDEButton2", value) Then
                 m_strDeutschdeDEButton2 = value
                 m_colParameters.Item("DeutschdeDEButton2") = value
             End If
@@ -1985,7 +1986,7 @@ Friend Class clsParameters
             Return m_strDeutschdeDEButton3
         End Get
         Set(ByVal value As String)
-            If Not m_strDeutschdeDEButton3 = value Then
+            If IsNewParameterValue("DeutschdeDEButton3", value) Then
                 m_strDeutschdeDEButton3 = value
                 m_colParameters.Item("DeutschdeDEButton3") = value
             End If
@@ -1998,7 +1999,7 @@ Friend Class clsParameters
             Return m_strEnglishenGBButton0
         End Get
         Set(ByVal value As String)
-            If Not m_strEnglishenGBButton0 = value Then
+            If IsNewParameterValue("EnglishenGBButton0", value) Then
                 m_strEnglishenGBButton0 = value
                 m_colParameters.Item("EnglishenGBButton0") = value
             End If
@@ -2011,7 +2012,7 @@ Friend Class clsParameters
             Return m_strEnglishenGBButton1
         End Get
         Set(ByVal value As String)
-            If Not m_strEnglishenGBButton1 = value Then
+            If IsNewParameterValue("EnglishenGBButton1", value) Then
                 m_strEnglishenGBButton1 = value
                 m_colParameters.Item("EnglishenGBButton1") = value
             End If
@@ -2024,7 +2025,7 @@ Friend Class clsParameters
             Return m_strEnglishenGBButton2
         End Get
         Set(ByVal value As String)
-            If Not m_strEnglishenGBButton2 = value Then
+            If IsNewParameterValue("EnglishenGBButton2", value) Then
                 m_strEnglishenGBButton2 = value
                 m_colParameters.Item("EnglishenGBButton2") = value
             End If
@@ -2037,7 +2038,7 @@ Friend Class clsParameters
             Return m_strEnglishenGBButton3
         End Get
         Set(ByVal value As String)
-            If Not m_strEnglishenGBButton3 = value Then
+            If IsNewParameterValue("EnglishenGBButton3", value) Then
                 m_strEnglishenGBButton3 = value
                 m_colParameters.Item("EnglishenGBButton3") = value
             End If
@@ -2050,7 +2051,7 @@ Friend Class clsParameters
             Return m_strNorsknbNOButton0
         End Get
         Set(ByVal value As String)
-            If Not m_strNorsknbNOButton0 = value Then
+            If IsNewParameterValue("NorsknbNOButton0", value) Then
                 m_strNorsknbNOButton0 = value
                 m_colParameters.Item("NorsknbNOButton0") = value
             End If
@@ -2063,7 +2064,7 @@ Friend Class clsParameters
             Return m_strNorsknbNOButton1
         End Get
         Set(ByVal value As String)
-            If Not m_strNorsknbNOButton1 = value Then
+            If IsNewParameterValue("NorsknbNOButton1", value) Then
                 m_strNorsknbNOButton1 = value
                 m_colParameters.Item("NorsknbNOButton1") = value
             End If
@@ -2076,7 +2077,7 @@ Friend Class clsParameters
             Return m_strNorsknbNOButton2
         End Get
         Set(ByVal value As String)
-            If Not m_strNorsknbNOButton2 = value Then
+            If IsNewParameterValue("NorsknbNOButton2", value) Then
                 m_strNorsknbNOButton2 = value
                 m_colParameters.Item("NorsknbNOButton2") = value
             End If
@@ -2089,7 +2090,7 @@ Friend Class clsParameters
             Return m_strNorsknbNOButton3
         End Get
         Set(ByVal value As String)
-            If Not m_strNorsknbNOButton3 = value Then
+            If IsNewParameterValue("NorsknbNOButton3", value) Then
                 m_strNorsknbNOButton3 = value
                 m_colParameters.Item("NorsknbNOButton3") = value
             End If
@@ -2102,7 +2103,7 @@ Friend Class clsParameters
             Return m_strSvenskasvSEButton0
         End Get
         Set(ByVal value As String)
-            If Not m_strSvenskasvSEButton0 = value Then
+            If IsNewParameterValue("SvenskasvSEButton0", value) Then
                 m_strSvenskasvSEButton0 = value
                 m_colParameters.Item("SvenskasvSEButton0") = value
             End If
@@ -2115,7 +2116,7 @@ Friend Class clsParameters
             Return m_strSvenskasvSEButton1
         End Get
         Set(ByVal value As String)
-            If Not m_strSvenskasvSEButton1 = value Then
+            If IsNewParameterValue("SvenskasvSEButton1", value) Then
                 m_strSvenskasvSEButton1 = value
                 m_colParameters.Item("SvenskasvSEButton1") = value
             End If
@@ -2128,7 +2129,7 @@ Friend Class clsParameters
             Return m_strSvenskasvSEButton2
         End Get
         Set(ByVal value As String)
-            If Not m_strSvenskasvSEButton2 = value Then
+            If IsNewParameterValue("SvenskasvSEButton2", value) Then
                 m_strSvenskasvSEButton2 = value
                 m_colParameters.Item("SvenskasvSEButton2") = value
             End If
@@ -2141,7 +2142,7 @@ Friend Class clsParameters
             Return m_strSvenskasvSEButton3
         End Get
         Set(ByVal value As String)
-            If Not m_strSvenskasvSEButton3 = value Then
+            If IsNewParameterValue("SvenskasvSEButton3", value) Then
                 m_strSvenskasvSEButton3 = value
                 m_colParameters.Item("SvenskasvSEButton3") = value
             End If
@@ -2154,7 +2155,7 @@ Friend Class clsParameters
             Return m_strUseINI
         End Get
         Set(ByVal value As String)
-            If Not m_strUseINI = value Then
+            If IsNewParameterValue("UseINI", value) Then
                 m_strUseINI = value
                 m_colParameters.Item("UseINI") = value
             End If
@@ -2172,7 +2173,7 @@ Friend Class clsParameters
             Return m_strstrfrmStUpTtl
         End Get
         Set(ByVal value As String)
-            If Not m_strstrfrmStUpTtl = value Then
+            If IsNewParameterValue("strfrmStUpTtl", value) Then
                 m_strstrfrmStUpTtl = value
                 m_colParameters.Item("strfrmStUpTtl") = value
             End If
@@ -2378,12 +2379,20 @@ Friend Class clsParameters
 
     ''' <summary>
     ''' Adds the key when absent and otherwise replaces the value. The cached field of the matching
-    ''' property is not updated. That property's setter keeps comparing against the older cached
-    ''' value until its getter is read.
+    ''' property is not updated; the setters compare against the dictionary.
     ''' </summary>
     Friend Sub UpdateParameter(PrmtrNm As String, PrmtrVlu As String)
         m_colParameters(PrmtrNm) = PrmtrVlu
     End Sub
+
+    ''' <summary>
+    ''' The setters' test: True when the dictionary has no entry for strKey or holds another value
+    ''' there. Under Option Compare Text the comparison ignores case, and VB treats Nothing and ""
+    ''' as equal.
+    ''' </summary>
+    Private Function IsNewParameterValue(strKey As String, strValue As String) As Boolean
+        Return Not m_colParameters.ContainsKey(strKey) OrElse m_colParameters(strKey) <> strValue
+    End Function
 
     ''' <summary>
     ''' Throws ArgumentException if the key already exists under any casing, and

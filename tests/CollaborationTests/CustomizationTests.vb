@@ -191,10 +191,11 @@ Public Class CustomizationTests
         Job("cmdBtn4", Sub(objForm)
                            With CType(objForm, frmCstmzBtns)
                                .txtFrmTtl.Text = "My setup" : .txtCSPPrmtrLbl2.Text = "Room:" : .txtLst0.Text = "US 1" & vbCrLf & "UK 2"
+                               .txtCSPPrmtrLbl0.Text = ""
                                .cmdOK.PerformClick()
                            End With
                        End Sub)
-        Assert.Equal({"My setup", "Room:", "US 1#NewLine#UK 2", "4"}, {g_Parameters.CSPStUpFrmTtl, g_Parameters.CSPPRMTRLBL2, g_Parameters.CSPLST0, CBButtonArray(13, 4)})
+        Assert.Equal({"My setup", "Room:", "", "US 1#NewLine#UK 2", "4"}, {g_Parameters.CSPStUpFrmTtl, g_Parameters.CSPPRMTRLBL2, g_Parameters.CSPPRMTRLBL0, g_Parameters.CSPLST0, CBButtonArray(13, 4)})
     End Sub
 
     <Fact>
